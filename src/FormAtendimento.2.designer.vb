@@ -1,0 +1,55 @@
+Partial Class FormAtendimento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents rtbApoio As RichTextBox
+    Friend WithEvents GrpBiometria As GroupBox
+    Friend WithEvents lblSenha As Label
+    Public WithEvents picMain As PictureBox
+    Friend WithEvents lblSituacao As Label
+    Public WithEvents grdIdentifica As DataGridView
+    Friend WithEvents GrpResponsavel As GroupBox
+    Protected WithEvents ViewResponsavel As DataGridView
+    Friend WithEvents GrpUpload As GroupBox
+    Friend WithEvents txtArquivoDespesas As TextBox
+    Friend WithEvents PicBuscarArquivo As PictureBox
+    Friend WithEvents btnValidaSenha As Button
+    Friend WithEvents mskSenha As MaskedTextBox
+    Friend WithEvents grpSenha As GroupBox
+    Friend WithEvents NotifyIcon1 As NotifyIcon
+    Friend WithEvents GrpMedico As GroupBox
+    Friend WithEvents cmbMedico As ComboBox
+    Friend WithEvents AxGrFingerXCtrl1 As AxGrFingerXLib.AxGrFingerXCtrl
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents GrpFechamentoHospitalar As GroupBox
+    Friend WithEvents DatAlta As DateTimePicker
+    Friend WithEvents DatBaixa As DateTimePicker
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label25 As Label
+    Friend WithEvents cmbMedicoAnestesista As ComboBox
+    Friend WithEvents cmbMedicoAux2 As ComboBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents cmbMedicoAux1 As ComboBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents cmbMedicoP2 As ComboBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents cmbMedicoP1 As ComboBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents Label23 As Label
+    Friend WithEvents btnConsultarSessoes As Button
+    Friend WithEvents BtnExcluir As Button
+    Friend WithEvents PicAutorizacao As PictureBox
+    Friend WithEvents GrpSenhaGerencial As GroupBox
+    Friend WithEvents BtnSenhaGerecnial As Button
+    Friend WithEvents MskSenhaGerencial As MaskedTextBox
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents BtnGravar As Button
+    Friend WithEvents lblTotal As Label
+    Friend WithEvents mskTotal As MaskedTextBox
+    Friend WithEvents LogList As ListBox
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents grpStatus As GroupBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents txtCPF As TextBox
+    Friend WithEvents lblPessoa As Label
+    Friend WithEvents Panel2 As Panel
+End Class

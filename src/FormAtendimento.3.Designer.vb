@@ -1,0 +1,57 @@
+Partial Class FormAtendimento
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BtnImprimir As System.Windows.Forms.Button
+    Friend WithEvents BtnNaoCompareceu As System.Windows.Forms.Button
+    Friend WithEvents BtnLimpar As System.Windows.Forms.Button
+    Protected WithEvents grdContribuintes As System.Windows.Forms.DataGridView
+    Friend WithEvents btnMatricula As System.Windows.Forms.Button
+    Friend WithEvents lblMatricula As System.Windows.Forms.Label
+    Friend WithEvents grpIdentificação As System.Windows.Forms.GroupBox
+    Friend WithEvents rtbPessoa As System.Windows.Forms.RichTextBox
+    Friend WithEvents PicPessoa As System.Windows.Forms.PictureBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents grpEstatistica As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnAutorizacao As System.Windows.Forms.Button
+    Friend WithEvents BtnCorrigir As System.Windows.Forms.Button
+    Friend WithEvents BtnQrCode As System.Windows.Forms.Button
+    Friend WithEvents BtnSMS As System.Windows.Forms.Button
+    Friend WithEvents BtnAlerta As System.Windows.Forms.Button
+    Friend WithEvents CmbMatricula As System.Windows.Forms.ComboBox
+    Friend WithEvents TabAtendimento As System.Windows.Forms.TabControl
+    Friend WithEvents TabPrincipal As System.Windows.Forms.TabPage
+    Friend WithEvents chkRegistraSomenteExames As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbProcedimento As System.Windows.Forms.ComboBox
+    Friend WithEvents mskValor As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblValor As System.Windows.Forms.Label
+    Friend WithEvents GrpGridServicos As System.Windows.Forms.GroupBox
+    Protected WithEvents DrgServicosAtendimento As System.Windows.Forms.DataGridView
+    Friend WithEvents GrpServicoInformado As System.Windows.Forms.GroupBox
+    Friend WithEvents TxtCBHPM_auxiliar As System.Windows.Forms.TextBox
+    Friend WithEvents MskValorServico As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents BtnAdicionarServico As System.Windows.Forms.Button
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents BtnPesquisarServico As System.Windows.Forms.Button
+    Friend WithEvents TxtServico As System.Windows.Forms.TextBox
+    Friend WithEvents GrpGuia As System.Windows.Forms.GroupBox
+    Friend WithEvents LblGuia As System.Windows.Forms.Label
+    Friend WithEvents LblDataGuia As System.Windows.Forms.Label
+    Friend WithEvents TabHospitalar As System.Windows.Forms.TabPage
+    Friend WithEvents BtnDespesas As System.Windows.Forms.Button
+    Friend WithEvents TabOdontologico As System.Windows.Forms.TabPage
+    Friend WithEvents MskValorOdontologico As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents CmbProcedimentosOdontologicos As System.Windows.Forms.ComboBox
+    Friend WithEvents MskDente As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents LblDente As Label
+    Friend WithEvents PicArcadaDentaria As PictureBox
+    Protected WithEvents DrgProcedimentos As DataGridView
+    Friend WithEvents BtnImportarDespesas As Button
+    Friend WithEvents GrpServicoCombo As GroupBox
+    Friend WithEvents Lbl11 As Label
+    Friend WithEvents Lbl12 As Label
+    Friend WithEvents Lbl13 As Label
+    Friend WithEvents Lbl14 As Label
+    Friend WithEvents Lbl15 As Label
+End Class

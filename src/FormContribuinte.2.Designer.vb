@@ -1,0 +1,56 @@
+Partial Class FormContribuinte
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCidade As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtEndereco As System.Windows.Forms.TextBox
+    Friend WithEvents BtnVerCPF As System.Windows.Forms.Button
+    Friend WithEvents BtnUploadCPF As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtCPF As System.Windows.Forms.TextBox
+    Friend WithEvents BtnVerRG As System.Windows.Forms.Button
+    Friend WithEvents BtnUploadRG As System.Windows.Forms.Button
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtRG As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnVerEndereco As System.Windows.Forms.Button
+    Friend WithEvents BtnUploadEndereco As System.Windows.Forms.Button
+    Friend WithEvents cmbSexo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtBairro As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtCelular As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtTelefone As System.Windows.Forms.TextBox
+    Friend WithEvents BtnVerEstadoCivil As System.Windows.Forms.Button
+    Friend WithEvents BtnUploadEstadoCivil As System.Windows.Forms.Button
+    Friend WithEvents cmbEstadoCivil As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents cmbTipoUsuario As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents DatLiberaPericia As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DatNascimento As System.Windows.Forms.DateTimePicker
+    Friend WithEvents BtnHistoricoAutorizacoes As System.Windows.Forms.Button
+    Friend WithEvents BtnSalvarRecadastramento As System.Windows.Forms.Button
+    Friend WithEvents BtnHistoricoCarteirinhas As System.Windows.Forms.Button
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtNome As System.Windows.Forms.TextBox
+    Protected WithEvents grdContribuintes As System.Windows.Forms.DataGridView
+    Friend WithEvents picPessoa As System.Windows.Forms.PictureBox
+    Friend WithEvents lblIdade As System.Windows.Forms.Label
+    Friend WithEvents CmbCargo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents CmbSecretaria As System.Windows.Forms.ComboBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents DatGestante As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents BtnImprimir As System.Windows.Forms.Button
+    Friend WithEvents btnPesquisar As Button
+End Class
