@@ -1,0 +1,37 @@
+#!/usr/bin/env bash
+# Solsalia: ./solsalia.sh         compila e abre o programa (banco solsalia criado do esquema se faltar)
+#           ./solsalia.sh test    compila e roda os testes num banco solsalia_test novo
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+
+inicia_postgres() {
+  pg_lsclusters -h | grep -q "^15 *main .*online" || pg_ctlcluster 15 main start
+  su postgres -c "psql -tAc \"select 1 from pg_roles where rolname='solsalia'\"" | grep -q 1 ||
+    su postgres -c "psql -qc \"create role solsalia login password 'solsalia'\""
+}
+
+# cria_banco NOME ESQUEMA [recriar]
+cria_banco() {
+  if [ "${3:-}" = recriar ]; then su postgres -c "dropdb --if-exists $1"; fi
+  if ! su postgres -c "psql -tAc \"select 1 from pg_database where datname='$1'\"" | grep -q 1; then
+    su postgres -c "createdb -O solsalia -E LATIN1 --lc-collate=C --lc-ctype=C -T template0 $1"
+    PGPASSWORD=solsalia psql -q -h localhost -U solsalia -d "$1" -v ON_ERROR_STOP=1 -f "$2" >/dev/null
+  fi
+}
+
+inicia_postgres
+if [ "${1:-}" = test ]; then
+  banco=${SOLSALIA_TESTE_BANCO:-solsalia_test}
+  export SOLSALIA_TESTE_CONEXAO="Host=localhost;Port=5432;Database=$banco;Username=solsalia;Password=solsalia;"
+  export SOLSALIA_TESTE_TRANSP="Host=localhost;Port=5432;Database=${banco}_transp;Username=solsalia;Password=solsalia;"
+  cria_banco "$banco" src/db/solsalia.sql recriar
+  cria_banco "${banco}_transp" stubs/transp.sql recriar
+  xvfb-run -a dotnet test tests/Solsalia.Tests.vbproj -nologo
+else
+  cria_banco solsalia src/db/solsalia.sql
+  cria_banco solsalia_transp stubs/transp.sql
+  dotnet build src/Solsalia.vbproj -nologo -v q
+  exe=src/bin/Debug/net48/Solsalia.exe
+  if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a mono "$exe"; fi
+fi

@@ -1,0 +1,3 @@
+Public Class ClsMedico
+
+End Class

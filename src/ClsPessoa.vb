@@ -1,0 +1,3 @@
+Public Class ClsPessoa
+
+End Class

@@ -1,0 +1,3 @@
+Public Class ClsSessao
+
+End Class

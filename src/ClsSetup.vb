@@ -1,0 +1,3 @@
+Public Class ClsSetup
+
+End Class

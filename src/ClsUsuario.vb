@@ -1,0 +1,3 @@
+Public Class ClsUsuario
+
+End Class

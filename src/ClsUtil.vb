@@ -1,0 +1,3 @@
+Public Class ClsUtil
+
+End Class

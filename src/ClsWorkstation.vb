@@ -1,0 +1,3 @@
+Public Class ClsWorkstation
+
+End Class

@@ -1,0 +1,3 @@
+Public Class clsSiFam
+
+End Class
