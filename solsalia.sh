@@ -32,6 +32,15 @@ else
   cria_banco solsalia src/db/solsalia.sql
   cria_banco solsalia_transp stubs/transp.sql
   dotnet build src/Solsalia.vbproj -nologo -v q
+  # substitutos do provedor de SMS (porta 8095) e do servidor SMTP (porta 8025), ver App.config
+  if ! (exec 3<>/dev/tcp/127.0.0.1/8095) 2>/dev/null; then
+    dotnet build stubs/ProvedorSMS/ProvedorSMS.vbproj -nologo -v q
+    nohup mono stubs/ProvedorSMS/bin/Debug/net48/ProvedorSMS.exe 8095 >/dev/null 2>&1 &
+  fi
+  if ! (exec 3<>/dev/tcp/127.0.0.1/8025) 2>/dev/null; then
+    # o python3 do Debian (pacote python3-aiosmtpd); as mensagens recebidas vão para o log
+    nohup /usr/bin/python3 -u -m aiosmtpd -n -l 127.0.0.1:8025 >>/tmp/solsalia-emails.log 2>&1 &
+  fi
   exe=src/bin/Debug/net48/Solsalia.exe
   if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a mono "$exe"; fi
 fi
