@@ -6,7 +6,9 @@ Imports System.Text.RegularExpressions
 ''' A conexão principal (Conectar/Desconectar) recebe os Execute, as transações (begin/commit
 ''' enviados por Execute) e as leituras do estado da sessão (lastval/currval). Cada DrQuery abre
 ''' o seu leitor numa conexão própria, que se fecha com o leitor: assim um leitor pode continuar
-''' aberto enquanto se executam outros comandos, como as rotinas do programa fazem.
+''' aberto enquanto se executam outros comandos, como as rotinas do programa fazem; ele se
+''' fecha quando o mesmo ponto do código pede outro, ou no Desconectar depois que o método que
+''' o pediu terminou.
 ''' Os valores de SQL novo vão como parâmetros @p1, @p2, ... na ordem dada.
 ''' </summary>
 Public Class ClsBancoNPG
@@ -14,7 +16,8 @@ Public Class ClsBancoNPG
     Private vsConexao As String
     Private cnPrincipal As NpgsqlConnection
     Private drPrincipal As NpgsqlDataReader
-    Private lstLeitores As New List(Of KeyValuePair(Of WeakReference, NpgsqlConnection))
+    ' leitores abertos em conexões próprias, com o método e o ponto do código que os pediu
+    Private lstLeitores As New List(Of Tuple(Of NpgsqlDataReader, Reflection.MethodBase, Integer))
     Private vbFalhaTransacao As Boolean = False
 
     Public Property RetornoExecute As Boolean = False
@@ -45,7 +48,9 @@ Public Class ClsBancoNPG
         FechaLeitorPrincipal()
         If cnPrincipal IsNot Nothing Then cnPrincipal.Close()
         cnPrincipal = Nothing
-        LiberaLeitores(False)
+        ' os leitores dos métodos que já terminaram não serão mais lidos
+        Dim lstAtivos As New HashSet(Of Reflection.MethodBase)(New StackTrace().GetFrames().Select(Function(f) f.GetMethod()))
+        LiberaLeitores(Function(l) Not lstAtivos.Contains(l.Item2))
     End Sub
 
     Private Sub FechaLeitorPrincipal()
@@ -54,17 +59,12 @@ Public Class ClsBancoNPG
     End Sub
 
     ''' <summary>
-    ''' Devolve ao pool as conexões dos leitores já fechados ou abandonados pelo chamador.
+    ''' Fecha os leitores (devolvendo as suas conexões) já fechados ou que atendem a condição.
     ''' </summary>
-    Private Sub LiberaLeitores(ByVal vbColetar As Boolean)
-        If vbColetar Then
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
-        End If
+    Private Sub LiberaLeitores(ByVal fnFechar As Func(Of Tuple(Of NpgsqlDataReader, Reflection.MethodBase, Integer), Boolean))
         For i As Integer = lstLeitores.Count - 1 To 0 Step -1
-            Dim dr As NpgsqlDataReader = CType(lstLeitores(i).Key.Target, NpgsqlDataReader)
-            If dr Is Nothing OrElse dr.IsClosed Then
-                lstLeitores(i).Value.Close()
+            If lstLeitores(i).Item1.IsClosed OrElse fnFechar(lstLeitores(i)) Then
+                lstLeitores(i).Item1.Close()
                 lstLeitores.RemoveAt(i)
             End If
         Next
@@ -99,7 +99,10 @@ Public Class ClsBancoNPG
                 Return drPrincipal
             End If
 
-            LiberaLeitores(lstLeitores.Count >= 20)
+            ' um novo leitor pedido do mesmo ponto do código (a mesma variável, num laço)
+            ' substitui o anterior
+            Dim sfChamador As New StackFrame(1)
+            LiberaLeitores(Function(l) l.Item2 Is sfChamador.GetMethod() And l.Item3 = sfChamador.GetILOffset())
             Dim cn As New NpgsqlConnection(vsConexao)
             cn.Open()
             Dim cmd As New NpgsqlCommand(StrSQL, cn)
@@ -111,7 +114,7 @@ Public Class ClsBancoNPG
                 cn.Close()
                 Throw
             End Try
-            lstLeitores.Add(New KeyValuePair(Of WeakReference, NpgsqlConnection)(New WeakReference(dr), cn))
+            lstLeitores.Add(Tuple.Create(dr, sfChamador.GetMethod(), sfChamador.GetILOffset()))
             Return dr
         Catch ex As Exception
             TrataErro(ex, vbMostraErro)
@@ -126,7 +129,7 @@ Public Class ClsBancoNPG
         Dim cn As New NpgsqlConnection(vsConexao)
         cn.Open()
         Dim dr As NpgsqlDataReader = New NpgsqlCommand("select null where false", cn).ExecuteReader(CommandBehavior.CloseConnection)
-        lstLeitores.Add(New KeyValuePair(Of WeakReference, NpgsqlConnection)(New WeakReference(dr), cn))
+        lstLeitores.Add(Tuple.Create(dr, CType(Nothing, Reflection.MethodBase), 0))
         Return dr
     End Function
 
