@@ -513,7 +513,7 @@ BuscaData:
         'Caso seja laboratório, verificar se o limite mensal está ok
         If oMedicoConveniado.LaboratorioAnalisesClinicas And Not oMedicoConveniado.LiberaDigitacaoDireta Then
             'Verifica se já atingiu limite de realizações desse ano
-            If _Pessoa(0) > _setup.limite_maximo_exames_analises_clinicas Then
+            If _Pessoa.ExamesClinicosRealizadosNoAnoCorrente > _setup.limite_maximo_exames_analises_clinicas Then
                 MsgBox("Paciente já usou seu limite máximo de Exames de Análises Clinicas no ano corrente." & vbCr + "São permitidos " & _setup.limite_maximo_exames_analises_clinicas & " exames a cada ano, conforme legislação vigente.", MsgBoxStyle.Information, "Impossível registrar atendimento!")
                 GoTo Desconecta
             End If
