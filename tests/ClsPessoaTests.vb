@@ -60,7 +60,8 @@ Public Class ClsPessoaTests
                 vetMotivos.Add(_Autorizacao.ImpeditivosDeUso(dr))
                 dr.Close()
             Next
-            Assert.Equal(2, dlg.Mensagens.Count)
+            ' o motivo é mostrado ao usuário
+            Assert.Contains(vetMotivos(1), dlg.Mensagens)
         End Using
         Assert.Contains("cancelada", vetMotivos(0))
         Assert.Contains("sessões", vetMotivos(1))
