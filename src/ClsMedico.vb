@@ -57,10 +57,10 @@ Public Class ClsMedico
         TipoPessoa = Texto(r("tipo_pessoa"))
         Modo = Val(Texto(r("modo")))
         Categoria = Texto(r("categoria"))
-        Especialidade = Val(Texto(r("id_especialidade")))
-        Especialidade2 = Val(Texto(r("id_especialidade2")))
-        Especialidade3 = Val(Texto(r("id_especialidade3")))
-        Especialidade4 = Val(Texto(r("id_especialidade4")))
+        Especialidade = Val(Texto(r("especialidade")))
+        Especialidade2 = Val(Texto(r("especialidade2")))
+        Especialidade3 = Val(Texto(r("especialidade3")))
+        Especialidade4 = Val(Texto(r("especialidade4")))
         Dentista = Marcado(r("dentista"))
         Fisioterapeuta = Marcado(r("fisioterapeuta"))
         Nutricionista = Marcado(r("nutricionista"))
@@ -78,9 +78,10 @@ Public Class ClsMedico
         LiberaCorrecoes = Marcado(r("libera_correcoes"))
         LiberaDigitacaoDireta = Marcado(r("libera_digitacao_direta"))
         LiberaDigitacaoOffLine = Marcado(r("libera_digitacao_offline"))
-        LiberaRestricoesDigitacaoRPJ = Marcado(r("libera_restricoes_rpj"))
+        LiberaRestricoesDigitacaoRPJ = Marcado(r("libera_restricoes_digitacao_rpj"))
         ResponsavelFinanceiro_Id = Val(Texto(r("id_responsavel_financeiro")))
         Expirar = Val(Texto(r("expirar")))
+        If Texto(r("ordem_classificacao_servicos")) <> "" Then OrdemClassificacaoServicos = Texto(r("ordem_classificacao_servicos"))
     End Sub
 
 #Region "Metodos"

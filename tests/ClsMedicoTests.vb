@@ -6,7 +6,7 @@ Public Class ClsMedicoTests
 
     <Fact>
     Public Sub NewCarregaModoEMarcacoesDoPrestador()
-        Dim IdPrestador As Integer = Valor("insert into prestador (nome, tipo_pessoa, modo, id_especialidade2, dentista, usa_grid, fisioterapeuta, expirar) values ('CLINICA TESTE', 'J', 4, 23, 'S', 'S', 'N', 15) returning id_prestador")
+        Dim IdPrestador As Integer = Valor("insert into prestador (nome, tipo_pessoa, modo, especialidade2, dentista, usa_grid, fisioterapeuta, expirar) values ('CLINICA TESTE', 'J', 4, 23, 'S', 'S', 'N', 15) returning id_prestador")
 
         Dim oMedico As New ClsMedico(IdPrestador)
 
