@@ -31,18 +31,22 @@ Public Class ClsSessao
 
         If _w Is Nothing OrElse _w.idWorkstation = 0 Then Exit Sub
 
-        Dim oManager As ClsBancoNPG = _PG
+        ' o gerenciador (setup_host 'manager2'); sem ele, ou fora do ar, o banco do programa
+        Dim oManager As ClsBancoNPG = Nothing
         If _e IsNot Nothing Then
             _e.LoadManager()
             If _e.DatabaseHost <> "" Then
                 oManager = New ClsBancoNPG("Host=" & _e.DatabaseHost & ";Port=" & _e.DatabasePort & ";Database=" & _e.DatabaseName & ";Username=" & _e.DatabaseUser & ";Password=" & _e.DatabasePW & ";")
+                If Not oManager.Conectar(False) Then oManager = Nothing
             End If
         End If
-        If oManager.Conectar(False) Then
-            oManager.Execute("update workstation set login=@p1, ip=@p2, atividade=@p3, dt_atividade=current_date, hr_atividade=substring(cast(current_timestamp as text) from 12 for 5) where id_workstation=@p4",
-                             False, If(_u IsNot Nothing, _u.Login, ""), IP, vsAtividade, _w.idWorkstation)
-            oManager.Desconectar()
+        If oManager Is Nothing Then
+            oManager = New ClsBancoNPG(StrConection_NPG_Solsalia)
+            If Not oManager.Conectar(False) Then Exit Sub
         End If
+        oManager.Execute("update workstation set login=@p1, ip=@p2, atividade=@p3, dt_alteracao=current_date, hr_alteracao=substring(cast(current_timestamp as text) from 12 for 5) where id_workstation=@p4",
+                         False, If(_u IsNot Nothing, _u.Login, ""), IP, vsAtividade, _w.idWorkstation)
+        oManager.Desconectar()
     End Sub
 
 #End Region
@@ -94,7 +98,7 @@ Public Class ClsSessao
                 ' conexão própria: o registro não depende da transação de quem chama
                 Dim oPG As New ClsBancoNPG(StrConection_NPG_Solsalia)
                 If oPG.Conectar(False) Then
-                    oPG.Execute("insert into ocorrencia (tipo, codigo, origem, rotina, mensagem, id_pessoa, id_empresa, complemento, login, workstation, ip, dt_ocorrencia, hr_ocorrencia) " &
+                    oPG.Execute("insert into ocorrencia (tipo, codigo, origem, rotina, mensagem, id_pessoa, id_empresa, extra, login, workstation, ip, dt_alteracao, hr_alteracao) " &
                                 "values (@p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, current_date, substring(cast(current_timestamp as text) from 12 for 8))",
                                 False, vsTipo, vsCodigo, vsOrigem, vsRotina, vsMensagem, IdPessoa, idEmpresa, vsComplemento, vsLogin, vsEstacao, vsIP)
                     oPG.Desconectar()
