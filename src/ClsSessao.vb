@@ -11,7 +11,7 @@ Public Class ClsSessao
     Public Property idEmpresa As Long = 0
     ' Grava as ocorrências na tabela ocorrencia
     Public Property UsaLogRemoto As Boolean = True
-    ' Grava login, estação e IP junto das ocorrências
+    ' Grava login e IP junto das ocorrências
     Public Property UsaRastreamentoLog As Boolean = True
     ' Data do banco de dados; ano 1 enquanto não carregada (Controle_Manager carrega)
     Public Property DataServidor As Date
@@ -23,7 +23,7 @@ Public Class ClsSessao
     ''' Chamado a cada minuto pelo painel do supervisor: recarrega DataServidor e grava a
     ''' atividade desta estação (tabela workstation) no banco do gerenciador (setup_host
     ''' 'manager2', ClsEmpresa.LoadManager), ou no banco do programa quando não há gerenciador.
-    ''' vsAtividade: o que a estação faz agora ("" só registra a presença).
+    ''' vsAtividade: todos os chamadores passam ""; só a presença (login, IP, data e hora) é gravada.
     ''' </summary>
     Public Sub Controle_Manager(ByVal vsAtividade As String)
         Dim ds As DataSet = _PG.DsQuery("select current_date")
@@ -44,8 +44,8 @@ Public Class ClsSessao
             oManager = New ClsBancoNPG(StrConection_NPG_Solsalia)
             If Not oManager.Conectar(False) Then Exit Sub
         End If
-        oManager.Execute("update workstation set login=@p1, ip=@p2, atividade=@p3, dt_alteracao=current_date, hr_alteracao=substring(cast(current_timestamp as text) from 12 for 5) where id_workstation=@p4",
-                         False, If(_u IsNot Nothing, _u.Login, ""), IP, vsAtividade, _w.idWorkstation)
+        oManager.Execute("update workstation set login=@p1, ip=@p2, dt_alteracao=current_date, hr_alteracao=substring(cast(current_timestamp as text) from 12 for 5) where id_workstation=@p3",
+                         False, If(_u IsNot Nothing, _u.Login, ""), IP, _w.idWorkstation)
         oManager.Desconectar()
     End Sub
 
@@ -72,7 +72,7 @@ Public Class ClsSessao
     '''                   rotinas em lote de frmMain passam False para não encher o arquivo.
     '''   vbLogRemoto   - grava na tabela ocorrencia (quando UsaLogRemoto); todos passam True
     '''                   ("só a falha do auxiliar chega a este aviso", frmMain.3.vb).
-    '''   vbRastreamento - grava também login, estação e IP (quando UsaRastreamentoLog); as
+    '''   vbRastreamento - grava também login e IP (quando UsaRastreamentoLog); as
     '''                   rotinas em lote passam False.
     '''   vbExibeMensagem - mostra a mensagem ao usuário; todos passam False, pois quem chama já
     '''                   mostra a sua própria mensagem.
@@ -85,22 +85,21 @@ Public Class ClsSessao
         Try
             Dim vbRastreia As Boolean = vbRastreamento And UsaRastreamentoLog
             Dim vsLogin As String = If(vbRastreia And _u IsNot Nothing, _u.Login, "")
-            Dim vsEstacao As String = If(vbRastreia And _w IsNot Nothing, _w.Nome, "")
             Dim vsIP As String = If(vbRastreia, IP, "")
 
             If vbLogLocal And _e IsNot Nothing AndAlso _e.UsaLogLocalTXT Then
                 Dim oUtil As ClsUtil = If(_util, New ClsUtil)
                 oUtil.Log_Gravar2(vsTipo & ";" & vsCodigo & ";" & vsOrigem & ";" & vsRotina & ";" & vsMensagem & ";" & vsComplemento &
-                                  If(vbRastreia, ";" & vsLogin & ";" & vsEstacao & ";" & vsIP, ""), CStr(IdPessoa), CStr(idEmpresa))
+                                  If(vbRastreia, ";" & vsLogin & ";" & vsIP, ""), CStr(IdPessoa), CStr(idEmpresa))
             End If
 
             If vbLogRemoto And UsaLogRemoto Then
                 ' conexão própria: o registro não depende da transação de quem chama
                 Dim oPG As New ClsBancoNPG(StrConection_NPG_Solsalia)
                 If oPG.Conectar(False) Then
-                    oPG.Execute("insert into ocorrencia (tipo, codigo, origem, rotina, mensagem, id_pessoa, id_empresa, extra, login, workstation, ip, dt_alteracao, hr_alteracao) " &
-                                "values (@p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, current_date, substring(cast(current_timestamp as text) from 12 for 8))",
-                                False, vsTipo, vsCodigo, vsOrigem, vsRotina, vsMensagem, IdPessoa, idEmpresa, vsComplemento, vsLogin, vsEstacao, vsIP)
+                    oPG.Execute("insert into ocorrencia (tipo, codigo, origem, rotina, mensagem, id_pessoa, id_empresa, extra, login, ip, dt_alteracao, hr_alteracao) " &
+                                "values (@p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, current_date, substring(cast(current_timestamp as text) from 12 for 8))",
+                                False, vsTipo, vsCodigo, vsOrigem, vsRotina, vsMensagem, IdPessoa, idEmpresa, vsComplemento, vsLogin, vsIP)
                     oPG.Desconectar()
                 End If
             End If
