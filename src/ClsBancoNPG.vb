@@ -102,7 +102,7 @@ Public Class ClsBancoNPG
             ' um novo leitor pedido do mesmo ponto do código (a mesma variável, num laço)
             ' substitui o anterior
             Dim sfChamador As New StackFrame(1)
-            LiberaLeitores(Function(l) l.Item2 Is sfChamador.GetMethod() And l.Item3 = sfChamador.GetILOffset())
+            LiberaLeitores(Function(l) l.Item2 Is sfChamador.GetMethod() And l.Item3 = sfChamador.GetNativeOffset())
             Dim cn As New NpgsqlConnection(vsConexao)
             cn.Open()
             Dim cmd As New NpgsqlCommand(StrSQL, cn)
@@ -114,7 +114,7 @@ Public Class ClsBancoNPG
                 cn.Close()
                 Throw
             End Try
-            lstLeitores.Add(Tuple.Create(dr, sfChamador.GetMethod(), sfChamador.GetILOffset()))
+            lstLeitores.Add(Tuple.Create(dr, sfChamador.GetMethod(), sfChamador.GetNativeOffset()))
             Return dr
         Catch ex As Exception
             TrataErro(ex, vbMostraErro)
