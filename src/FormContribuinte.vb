@@ -51,7 +51,7 @@ Partial Public Class FormContribuinte
     Private WithEvents lblTitular As Label
     Private WithEvents TabProventos As TabPage
     Private WithEvents BtnFichaFuncional As Button
-    Private WithEvents CmbMatricula As ComboBox
+    Friend WithEvents CmbMatricula As ComboBox
     Private WithEvents CmbPesquisaCargo As ComboBox
     Private WithEvents Label25 As Label
     Private WithEvents CmbPesquisaSecretaria As ComboBox

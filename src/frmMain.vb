@@ -280,6 +280,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub TesteEmailToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TesteEmailToolStripMenuItem.Click
+        _Pessoa = If(frmAtendimento Is Nothing, New ClsPessoa, frmAtendimento._Pessoa)
         If _Pessoa.EmailTitular <> "" And _Pessoa.TipoComunicacaoTitular = "E" Or _Pessoa.Email <> "" And _Pessoa.TipoComunicacao = "E" Then   '  pessoa tem tipo de comunicação Email, notificar por Email
 
             Dim mail As New ClsMail("Pelrenor - Solsalia")
