@@ -53,6 +53,11 @@ Module Main
         _e = New ClsEmpresa
 
         formSplash.Close()
+
+        ' Prestador do usuário logado; retaguarda sem prestador (Id 0)
+        oMedicoConveniado = New ClsMedico(If(_u.vbUsuarioPrestador, _u.IdPrestador, 0))
+
+        Application.Run(frmMain)
     End Sub
 
 End Module
