@@ -24,7 +24,7 @@ Partial Public Class frmMain
             BolCarregandoMesGrafico = False
         End If
 
-        vdInicio = New Date(CInt(Mid(cmbMesGrafico.Text, 4, 4)), CInt(Left(cmbMesGrafico.Text, 2)), 1)
+        vdInicio = New Date(CInt(Mid(cmbMesGrafico.Text, 4, 4)), CInt(Mid(cmbMesGrafico.Text, 1, 2)), 1)
 
         Dim ds As DataSet = _PG.DsQuery("SELECT extract(day from dt_alteracao)::integer, count(*)::integer FROM atendimento " &
                                         "WHERE id_medico=@p1 and dt_alteracao between @p2 and @p3 GROUP BY 1 ORDER BY 1",
