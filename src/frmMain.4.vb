@@ -30,9 +30,12 @@ Partial Public Class frmMain
                                         "WHERE id_medico=@p1 and dt_alteracao between @p2 and @p3 GROUP BY 1 ORDER BY 1",
                                         oMedicoConveniado.Id, vdInicio, vdInicio.AddMonths(1).AddDays(-1))
 
-        Chart1.Series(0).Points.Clear()
+        ' um ponto por dia (Points.Clear e AddXY não existem no Mono)
+        Do While Chart1.Series(0).Points.Count > 0
+            Chart1.Series(0).Points.RemoveAt(0)
+        Loop
         For Each dr As DataRow In ds.Tables(0).Rows
-            Chart1.Series(0).Points.AddXY(dr(0), dr(1))
+            Chart1.Series(0).Points.Add(New DataVisualization.Charting.DataPoint(dr(0), dr(1)))
             vnTotal += dr(1)
         Next
         txtTotalAtendimentosGrafico.Text = vnTotal

@@ -74,7 +74,6 @@ Partial Class frmMain
         Me.MenuStrip1.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
         Me.panGrafico.SuspendLayout()
-        CType(Me.Chart1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'MenuStrip1
@@ -427,7 +426,6 @@ Partial Class frmMain
         Me.StatusStrip1.PerformLayout()
         Me.panGrafico.ResumeLayout(False)
         Me.panGrafico.PerformLayout()
-        CType(Me.Chart1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
