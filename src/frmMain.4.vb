@@ -35,7 +35,7 @@ Partial Public Class frmMain
             Chart1.Series(0).Points.RemoveAt(0)
         Loop
         For Each dr As DataRow In ds.Tables(0).Rows
-            Chart1.Series(0).Points.Add(New DataVisualization.Charting.DataPoint(dr(0), dr(1)))
+            Chart1.Series(0).Points.Add(New DataVisualization.Charting.DataPoint(CDbl(dr(0)), CDbl(dr(1))))
             vnTotal += dr(1)
         Next
         txtTotalAtendimentosGrafico.Text = vnTotal
