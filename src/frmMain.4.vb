@@ -4,6 +4,8 @@ Partial Public Class frmMain
     ' Tipo de upload das planilhas de fechamento do prestador (tabela upload)
     Public Const IdTipoUploadPlanilhaFechamento As Integer = 44
     Dim BolCarregandoMesGrafico As Boolean = False
+    ' Atendimentos por dia do mês do gráfico
+    Public SerieGrafico As DataVisualization.Charting.Series
 
 #Region "Gráfico de atendimentos"
 
@@ -30,14 +32,20 @@ Partial Public Class frmMain
                                         "WHERE id_medico=@p1 and dt_alteracao between @p2 and @p3 GROUP BY 1 ORDER BY 1",
                                         oMedicoConveniado.Id, vdInicio, vdInicio.AddMonths(1).AddDays(-1))
 
-        ' um ponto por dia (Points.Clear e AddXY não existem no Mono)
-        Do While Chart1.Series(0).Points.Count > 0
-            Chart1.Series(0).Points.RemoveAt(0)
-        Loop
+        ' um ponto por dia
+        SerieGrafico = New DataVisualization.Charting.Series("Atendimentos")
+        SerieGrafico.IsValueShownAsLabel = True
         For Each dr As DataRow In ds.Tables(0).Rows
-            Chart1.Series(0).Points.Add(New DataVisualization.Charting.DataPoint(CDbl(dr(0)), CDbl(dr(1))))
+            SerieGrafico.Points.Add(New DataVisualization.Charting.DataPoint(CDbl(dr(0)), CDbl(dr(1))))
             vnTotal += dr(1)
         Next
+        ' O Chart do Mono não aceita áreas nem séries (NotImplementedException): lá fica vazio e vale o total
+        Try
+            If Chart1.ChartAreas.Count = 0 Then Chart1.ChartAreas.Add(New DataVisualization.Charting.ChartArea("ChartArea1"))
+            Chart1.Series.Clear()
+            Chart1.Series.Add(SerieGrafico)
+        Catch ex As NotImplementedException
+        End Try
         txtTotalAtendimentosGrafico.Text = vnTotal
     End Sub
 

@@ -23,8 +23,6 @@ Partial Class frmMain
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim ChartArea1 As System.Windows.Forms.DataVisualization.Charting.ChartArea = New System.Windows.Forms.DataVisualization.Charting.ChartArea()
-        Dim Series1 As System.Windows.Forms.DataVisualization.Charting.Series = New System.Windows.Forms.DataVisualization.Charting.Series()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.MnuAtendimento = New System.Windows.Forms.ToolStripMenuItem()
         Me.MnuCadastro = New System.Windows.Forms.ToolStripMenuItem()
@@ -349,14 +347,8 @@ Partial Class frmMain
         Me.Chart1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        ChartArea1.Name = "ChartArea1"
-        Me.Chart1.ChartAreas.Add(ChartArea1)
         Me.Chart1.Location = New System.Drawing.Point(10, 40)
         Me.Chart1.Name = "Chart1"
-        Series1.ChartArea = "ChartArea1"
-        Series1.IsValueShownAsLabel = True
-        Series1.Name = "Atendimentos"
-        Me.Chart1.Series.Add(Series1)
         Me.Chart1.Size = New System.Drawing.Size(964, 580)
         Me.Chart1.TabIndex = 3
         Me.Chart1.Text = "Chart1"

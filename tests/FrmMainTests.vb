@@ -20,7 +20,7 @@ Public Class FrmMainTests
         Using frm As New frmMain
             frm.MontaGraficoAtendimentos()
             Assert.Equal("3", frm.txtTotalAtendimentosGrafico.Text)
-            Assert.Equal({2.0, 1.0}, frm.Chart1.Series(0).Points.Select(Function(p) p.YValues(0)).ToArray())
+            Assert.Equal({2.0, 1.0}, frm.SerieGrafico.Points.Select(Function(p) p.YValues(0)).ToArray())
 
             frm.cmbMesGrafico.SelectedIndex = 1
             Assert.Equal("1", frm.txtTotalAtendimentosGrafico.Text)
