@@ -4,8 +4,6 @@ Partial Public Class frmMain
     ' Tipo de upload das planilhas de fechamento do prestador (tabela upload)
     Public Const IdTipoUploadPlanilhaFechamento As Integer = 44
     Dim BolCarregandoMesGrafico As Boolean = False
-    ' Atendimentos por dia do mês do gráfico
-    Public SerieGrafico As DataVisualization.Charting.Series
 
 #Region "Gráfico de atendimentos"
 
@@ -28,24 +26,23 @@ Partial Public Class frmMain
 
         vdInicio = New Date(CInt(Mid(cmbMesGrafico.Text, 4, 4)), CInt(Mid(cmbMesGrafico.Text, 1, 2)), 1)
 
-        Dim ds As DataSet = _PG.DsQuery("SELECT extract(day from dt_alteracao)::integer, count(*)::integer FROM atendimento " &
+        Dim ds As DataSet = _PG.DsQuery("SELECT extract(day from dt_alteracao)::integer as dia, count(*)::integer as atendimentos FROM atendimento " &
                                         "WHERE id_medico=@p1 and dt_alteracao between @p2 and @p3 GROUP BY 1 ORDER BY 1",
                                         oMedicoConveniado.Id, vdInicio, vdInicio.AddMonths(1).AddDays(-1))
 
         ' um ponto por dia
-        SerieGrafico = New DataVisualization.Charting.Series("Atendimentos")
-        SerieGrafico.IsValueShownAsLabel = True
         For Each dr As DataRow In ds.Tables(0).Rows
-            SerieGrafico.Points.Add(New DataVisualization.Charting.DataPoint(CDbl(dr(0)), CDbl(dr(1))))
-            vnTotal += dr(1)
+            vnTotal += dr("atendimentos")
         Next
-        ' O Chart do Mono não aceita áreas nem séries (NotImplementedException): lá fica vazio e vale o total
-        Try
-            If Chart1.ChartAreas.Count = 0 Then Chart1.ChartAreas.Add(New DataVisualization.Charting.ChartArea("ChartArea1"))
-            Chart1.Series.Clear()
-            Chart1.Series.Add(SerieGrafico)
-        Catch ex As NotImplementedException
-        End Try
+        Chart1.DataSource = ds.Tables(0)
+        ' O Chart do Mono é só casca (sem áreas, séries nem DataBind): lá o gráfico fica vazio e vale o total
+        If Chart1.Series IsNot Nothing Then
+            If Chart1.Series.Count = 0 Then
+                Chart1.ChartAreas.Add(New DataVisualization.Charting.ChartArea("ChartArea1"))
+                Chart1.Series.Add(New DataVisualization.Charting.Series("Atendimentos") With {.XValueMember = "dia", .YValueMembers = "atendimentos", .IsValueShownAsLabel = True})
+            End If
+            Chart1.DataBind()
+        End If
         txtTotalAtendimentosGrafico.Text = vnTotal
     End Sub
 
