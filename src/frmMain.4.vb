@@ -4,6 +4,8 @@ Partial Public Class frmMain
     ' Tipo de upload das planilhas de fechamento do prestador (tabela upload)
     Public Const IdTipoUploadPlanilhaFechamento As Integer = 44
     Dim BolCarregandoMesGrafico As Boolean = False
+    ' Atendimentos por dia (dia, atendimentos) do mês do gráfico
+    Public dtGraficoAtendimentos As DataTable
 
 #Region "Gráfico de atendimentos"
 
@@ -31,12 +33,13 @@ Partial Public Class frmMain
                                         oMedicoConveniado.Id, vdInicio, vdInicio.AddMonths(1).AddDays(-1))
 
         ' um ponto por dia
-        For Each dr As DataRow In ds.Tables(0).Rows
+        dtGraficoAtendimentos = ds.Tables(0)
+        For Each dr As DataRow In dtGraficoAtendimentos.Rows
             vnTotal += dr("atendimentos")
         Next
-        Chart1.DataSource = ds.Tables(0)
-        ' O Chart do Mono é só casca (sem áreas, séries nem DataBind): lá o gráfico fica vazio e vale o total
+        ' O Chart do Mono é só casca (sem séries nem dados): lá o gráfico fica vazio e vale o total
         If Chart1.Series IsNot Nothing Then
+            Chart1.DataSource = dtGraficoAtendimentos
             If Chart1.Series.Count = 0 Then
                 Chart1.ChartAreas.Add(New DataVisualization.Charting.ChartArea("ChartArea1"))
                 Chart1.Series.Add(New DataVisualization.Charting.Series("Atendimentos") With {.XValueMember = "dia", .YValueMembers = "atendimentos", .IsValueShownAsLabel = True})

@@ -20,7 +20,7 @@ Public Class FrmMainTests
         Using frm As New frmMain
             frm.MontaGraficoAtendimentos()
             Assert.Equal("3", frm.txtTotalAtendimentosGrafico.Text)
-            Assert.Equal({2, 1}, CType(frm.Chart1.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CInt(r("atendimentos"))).ToArray())
+            Assert.Equal({2, 1}, frm.dtGraficoAtendimentos.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("atendimentos"))).ToArray())
 
             frm.cmbMesGrafico.SelectedIndex = 1
             Assert.Equal("1", frm.txtTotalAtendimentosGrafico.Text)
