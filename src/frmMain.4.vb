@@ -37,15 +37,16 @@ Partial Public Class frmMain
         For Each dr As DataRow In dtGraficoAtendimentos.Rows
             vnTotal += dr("atendimentos")
         Next
-        ' O Chart do Mono é só casca (sem séries nem dados): lá o gráfico fica vazio e vale o total
-        If Chart1.Series IsNot Nothing Then
+        ' O Chart do Mono não implementa áreas, séries nem DataBind (NotImplementedException): lá fica vazio e vale o total
+        Try
             Chart1.DataSource = dtGraficoAtendimentos
             If Chart1.Series.Count = 0 Then
                 Chart1.ChartAreas.Add(New DataVisualization.Charting.ChartArea("ChartArea1"))
                 Chart1.Series.Add(New DataVisualization.Charting.Series("Atendimentos") With {.XValueMember = "dia", .YValueMembers = "atendimentos", .IsValueShownAsLabel = True})
             End If
             Chart1.DataBind()
-        End If
+        Catch ex As NotImplementedException
+        End Try
         txtTotalAtendimentosGrafico.Text = vnTotal
     End Sub
 
