@@ -71,11 +71,15 @@ Module Main
         ' usuário de prestador: a sessão é desse prestador; retaguarda fica no modo 0
         If _u.IdPrestador > 0 Then
             IdGlo_Medico = _u.IdPrestador
-            ' PRESTADOR (ClsMedico): carregar oMedicoConveniado de IdGlo_Medico e
-            ' vnGlo_ModoAtual = oMedicoConveniado.Modo
+            oMedicoConveniado = New ClsMedico(IdGlo_Medico)
+            vnGlo_ModoAtual = oMedicoConveniado.Modo
         Else
+            ' retaguarda: sem prestador (Id 0)
+            oMedicoConveniado = New ClsMedico(0)
             vnGlo_ModoAtual = 0
         End If
+
+        ' Application.Run(frmMain): volta junto com frmMain*.vb no build (Compile Remove em Solsalia.vbproj)
     End Sub
 
 #Region "Visualizadores"
