@@ -14,6 +14,7 @@ Partial Public Class FormContribuinte
         If Not _Pessoa.CarregarPessoa(IntPessoa) Then
             Exit Function
         End If
+        Main._gPessoa = _Pessoa
 
         Dim dt As TimeSpan = System.DateTime.Today.Subtract(_Pessoa.DataNascimento)
         lblIdade.Text = "Idade: " & New DateTime(dt.Ticks).ToString("yy") + " anos." & vbCr
