@@ -54,7 +54,7 @@ Partial Public Class FormContribuinte
         End If
 
         'campos na ordem de @p1 a @p19; @p20 é o id_pessoa na alteração
-        Dim vetCampos() As Object = {Trim(CmbMatricula.Text), Trim(txtNome.Text), RetornaSituacao(cmbSituacao), CStr(IdDoCombo(cmbSituacaoAuxiliar)),
+        Dim vetCampos() As Object = {Trim(CmbMatricula.Text), Trim(txtNome.Text), RetornaSituacao(cmbSituacao), IdDoCombo(cmbSituacaoAuxiliar),
             txtCPF.Text, txtRG.Text, txtEndereco.Text, txtTelefone.Text, txtCelular.Text, IIf(cmbSexo.SelectedIndex = 1, "F", IIf(cmbSexo.SelectedIndex = 0, "M", "")),
             IdDoCombo(cmbEstadoCivil), IdDoCombo(cmbTipoUsuario), IdDoCombo(CmbSecretaria), IdDoCombo(CmbCargo),
             IIf(CmbComunicacao.SelectedIndex < 0, "N", "NESW".Substring(Math.Max(CmbComunicacao.SelectedIndex, 0), 1)), DataDoCampo(DatNascimento), txtEmail.Text,
@@ -537,10 +537,10 @@ Partial Public Class FormContribuinte
             Exit Sub
         End If
         'copia as digitais para as outras pessoas de mesmo nome e nascimento (outras matriculas da pessoa)
-        Main._PG.Execute("insert into digital (id_pessoa, template, login, dt_alteracao, hr_alteracao) " &
-                         "select p.id_pessoa, d.template, @p2, current_date, substring(cast(current_timestamp as text) from 12 for 5) from digital d, pessoas p " &
+        Main._PG.Execute("insert into digital (id_pessoa, template, login, ip, dt_alteracao, hr_alteracao) " &
+                         "select p.id_pessoa, d.template, @p2, @p5, current_date, substring(cast(current_timestamp as text) from 12 for 5) from digital d, pessoas p " &
                          "where d.id_pessoa=@p1 and p.nome=@p3 and p.dt_nascimento=@p4 and p.id_pessoa<>@p1", True,
-                         _Pessoa.Id, Main._u.Login, _Pessoa.Nome, _Pessoa.DataNascimento.Date)
+                         _Pessoa.Id, Main._u.Login, _Pessoa.Nome, _Pessoa.DataNascimento.Date, Main._t.ObtemEnderecoIP)
         Main._PG.Desconectar()
         If Main._PG.RetornoExecute Then
             MsgBox("Biometrias replicadas com sucesso.")
