@@ -1,0 +1,220 @@
+Imports System.Net
+Imports System.Reflection
+
+''' <summary>
+''' O cadastro de contribuintes pelos próprios tratadores de eventos do formulário.
+''' </summary>
+Public Class FormContribuinteTests
+    Implements IDisposable
+
+    Private ReadOnly frm As FormContribuinte
+    Private ReadOnly vsUnico As String = CStr(New Random().Next(10000000, 99999999))
+
+    Public Sub New()
+        BancoTeste.Prepara()
+        Main._s = New ClsSessao
+        Main._t = New cTools
+        Main._u = New ClsUsuario With {.Login = "teste_contrib"}
+        Main._w = New ClsWorkstation
+        Main._gPessoa = Nothing
+        Main.StrConection_NPG_Transp = Environment.GetEnvironmentVariable("SOLSALIA_TESTE_TRANSP")
+        frm = New FormContribuinte
+        frm.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        frm.Close()
+        frm.Dispose()
+    End Sub
+
+#Region "Apoio"
+    Private Function Ctl(Of T As Control)(ByVal vsNome As String) As T
+        Return CType(frm.Controls.Find(vsNome, True)(0), T)
+    End Function
+
+    ' o evento como o Windows Forms o dispara (controles privados do formulário incluídos)
+    Private Sub Dispara(ByVal oCtl As Control, ByVal vsMetodo As String, ByVal oArgs As EventArgs)
+        oCtl.GetType().GetMethod(vsMetodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {oArgs.GetType()}, Nothing).Invoke(oCtl, {oArgs})
+        Application.DoEvents()
+    End Sub
+
+    Private Sub Clica(ByVal vsNome As String)
+        Dispara(Ctl(Of Control)(vsNome), "OnClick", EventArgs.Empty)
+    End Sub
+
+    ' "uma configuração do App.config" vale para este teste
+    Private Sub Configura(ByVal vsChave As String, ByVal vsValor As String)
+        Dim cfg As Specialized.NameValueCollection = Configuration.ConfigurationManager.AppSettings
+        GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(cfg, False)
+        cfg(vsChave) = vsValor
+    End Sub
+
+    Private Shared Function CPFValido(ByVal vsBase As String) As String
+        Dim vsNum As String = vsBase.Substring(0, 9)
+        For d As Integer = 0 To 1
+            Dim vnSoma As Integer = 0
+            For i As Integer = 0 To vsNum.Length - 1
+                vnSoma += Val(vsNum(i)) * (vsNum.Length + 1 - i)
+            Next
+            vsNum &= CStr(If(vnSoma Mod 11 < 2, 0, 11 - vnSoma Mod 11))
+        Next
+        Return Format(CLng(vsNum), "000\.000\.000\-00")
+    End Function
+
+    ' titular ativo de matricula única; carregado no formulário pela matricula (Enter)
+    Private Function CarregaTitular() As Integer
+        Dim vnId As Integer = Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario, cpf, dt_nascimento, sexo, num_celular, email) " &
+                                    "values (@p1, @p2, 'A', 2, @p3, '1980-05-10', 'M', @p4, @p5) returning id_pessoa",
+                                    vsUnico, "TITULAR " & vsUnico, CPFValido(vsUnico & "1"), "11" & vsUnico, "t" & vsUnico & "@exemplo.test")
+        Ctl(Of ComboBox)("CmbMatricula").Text = vsUnico
+        Dispara(Ctl(Of ComboBox)("CmbMatricula"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Return vnId
+    End Function
+#End Region
+
+    <Fact>
+    Public Sub PesquisaPorMatriculaNomeECPF()
+        CarregaTitular()
+        Assert.Equal("TITULAR " & vsUnico, frm.txtNome.Text)
+
+        Clica("BtnLimpar")
+        frm.txtNome.Text = "TITULAR " & vsUnico
+        Clica("btnPesquisar")
+        Assert.Equal(vsUnico, Ctl(Of ComboBox)("CmbMatricula").Text)
+
+        Clica("BtnLimpar")
+        Ctl(Of TextBox)("txtCPFPesquisa").Text = "123.456.789-00"
+        Using dlg As New Dialogos()
+            Clica("BtnPesquisaCPF")
+            Assert.Contains("CPF inválido !", dlg.Mensagens)
+        End Using
+        Ctl(Of TextBox)("txtCPFPesquisa").Text = CPFValido(vsUnico & "1")
+        Clica("BtnPesquisaCPF")
+        Assert.Equal("TITULAR " & vsUnico, frm.txtNome.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SalvaAlteracaoENovoDependente()
+        Dim vnTitular As Integer = CarregaTitular()
+        Assert.Same(Main._gPessoa, GetType(FormContribuinte).GetField("_Pessoa", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
+
+        frm.txtEndereco.Text = "RUA NOVA " & vsUnico
+        Using New Dialogos("mudou de endereço")
+            Clica("BtnSalvar")
+        End Using
+        Assert.Equal("RUA NOVA " & vsUnico, Valor("select endereco from pessoas where id_pessoa=@p1", vnTitular))
+        Assert.Equal("mudou de endereço", Valor("select motivo from alteracao where id_usuario=@p1", vnTitular))
+
+        Clica("BtnSalvarDependente")
+        Assert.Equal("", frm.txtNome.Text)
+        frm.txtNome.Text = "DEPENDENTE " & vsUnico
+        Main._t.PosicionaCombo(frm.cmbTipoUsuario, 1)
+        Using New Dialogos()
+            Clica("BtnSalvar")
+        End Using
+        Assert.Equal(1, Valor("select id_tipo_usuario from pessoas where matricula=@p1 and nome=@p2", vsUnico, "DEPENDENTE " & vsUnico))
+        Assert.Equal("Titular: TITULAR " & vsUnico, Ctl(Of Label)("lblTitular").Text)
+
+        frm.TabControl1.SelectedTab = frm.TabDependentes
+        Clica("TabControl1")
+        Assert.Equal(2, frm.GrdDependentes.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DocumentoEnviaMostraEApaga()
+        Dim vnId As Integer = CarregaTitular()
+        Dim vsArquivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "cpf_" & vsUnico & ".jpg")
+        Using bmp As New Bitmap(40, 30)
+            bmp.Save(vsArquivo, Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim dlgArquivo As OpenFileDialog = GetType(FormContribuinte).GetProperty("OpenFileDialog1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
+        dlgArquivo.FileName = vsArquivo
+        Using New Dialogos(DialogResult.OK)
+            Clica("BtnUploadCPF")
+        End Using
+        Assert.Equal(1L, Valor("select count(*) from upload where id_tabela_vinculada=@p1 and id_tipo_upload=22", vnId))
+        Assert.True(frm.BtnVerCPF.Enabled)
+
+        Clica("BtnVerCPF")
+        Dim frmDoc As formExibeDocumento = Application.OpenForms.OfType(Of formExibeDocumento)().Single()
+        Assert.Equal(40, frmDoc.picDocumento.Image.Width)
+        frmDoc.Close()
+
+        Using New Dialogos(DialogResult.Yes)
+            Clica("BtnApagarCPF")
+        End Using
+        Assert.Equal(0L, Valor("select count(*) from upload where id_tabela_vinculada=@p1 and id_tipo_upload=22", vnId))
+        Assert.False(frm.BtnVerCPF.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub EnviaSMSAoCelular()
+        CarregaTitular()
+        Dim tcp As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        tcp.Start()
+        Dim vnPorta As Integer = CType(tcp.LocalEndpoint, IPEndPoint).Port
+        tcp.Stop()
+        Using ouvinte As New HttpListener
+            ouvinte.Prefixes.Add("http://localhost:" & vnPorta & "/")
+            ouvinte.Start()
+            Dim vsRecebido As String = ""
+            Dim tarefa As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                                                              Dim ctx As HttpListenerContext = ouvinte.GetContext()
+                                                                              vsRecebido = WebUtility.UrlDecode(New IO.StreamReader(ctx.Request.InputStream).ReadToEnd())
+                                                                              ctx.Response.OutputStream.Write(Text.Encoding.UTF8.GetBytes("OK"), 0, 2)
+                                                                              ctx.Response.Close()
+                                                                          End Sub)
+            Configura("ProvedorSMS", "http://localhost:" & vnPorta & "/")
+            Using dlg As New Dialogos("Compareça ao recadastramento")
+                Clica("PicCelular")
+                Assert.Contains("SMS enviado com sucesso.", dlg.Mensagens)
+            End Using
+            Assert.True(tarefa.Wait(5000))
+            Assert.Contains("destino=11" & vsUnico, vsRecebido)
+            Assert.Contains("mensagem=Compareça ao recadastramento", vsRecebido)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnviaEmailAoContribuinte()
+        CarregaTitular()
+        Dim tcp As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        tcp.Start()
+        Dim vsDialogo As New Text.StringBuilder
+        ' servidor SMTP mínimo: responde a cada comando e guarda o que recebeu
+        Dim tarefa As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
+                                                                          Using cli As Sockets.TcpClient = tcp.AcceptTcpClient()
+                                                                              Dim leitor As New IO.StreamReader(cli.GetStream())
+                                                                              Dim escritor As New IO.StreamWriter(cli.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
+                                                                              escritor.WriteLine("220 localhost")
+                                                                              Dim vbDados As Boolean = False
+                                                                              Do
+                                                                                  Dim vsLinha As String = leitor.ReadLine()
+                                                                                  If vsLinha Is Nothing Then Exit Do
+                                                                                  vsDialogo.AppendLine(vsLinha)
+                                                                                  If vbDados Then
+                                                                                      If vsLinha = "." Then vbDados = False : escritor.WriteLine("250 OK")
+                                                                                  ElseIf vsLinha.StartsWith("DATA") Then
+                                                                                      vbDados = True : escritor.WriteLine("354 fim com .")
+                                                                                  ElseIf vsLinha.StartsWith("QUIT") Then
+                                                                                      escritor.WriteLine("221 fim") : Exit Do
+                                                                                  Else
+                                                                                      escritor.WriteLine("250 OK")
+                                                                                  End If
+                                                                              Loop
+                                                                          End Using
+                                                                      End Sub)
+        Configura("SmtpServidor", "127.0.0.1")
+        Configura("SmtpPorta", CStr(CType(tcp.LocalEndpoint, IPEndPoint).Port))
+        Configura("SmtpRemetente", "solsalia@localhost")
+        Using dlg As New Dialogos("Sua carteirinha está pronta")
+            Clica("PicEmail")
+            Assert.Contains("Email enviado com sucesso.", dlg.Mensagens)
+        End Using
+        Assert.True(tarefa.Wait(5000))
+        tcp.Stop()
+        Assert.Contains("RCPT TO:<t" & vsUnico & "@exemplo.test>", vsDialogo.ToString)
+    End Sub
+
+End Class
