@@ -43,13 +43,6 @@ Public Class FormContribuinteTests
         Dispara(Ctl(Of Control)(vsNome), "OnClick", EventArgs.Empty)
     End Sub
 
-    ' "uma configuração do App.config" vale para este teste
-    Private Sub Configura(ByVal vsChave As String, ByVal vsValor As String)
-        Dim cfg As Specialized.NameValueCollection = Configuration.ConfigurationManager.AppSettings
-        GetType(Specialized.NameObjectCollectionBase).GetProperty("IsReadOnly", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(cfg, False)
-        cfg(vsChave) = vsValor
-    End Sub
-
     Private Shared Function CPFValido(ByVal vsBase As String) As String
         Dim vsNum As String = vsBase.Substring(0, 9)
         For d As Integer = 0 To 1
@@ -128,11 +121,23 @@ Public Class FormContribuinteTests
         Using bmp As New Bitmap(40, 30)
             bmp.Save(vsArquivo, Imaging.ImageFormat.Jpeg)
         End Using
-        Dim dlgArquivo As OpenFileDialog = GetType(FormContribuinte).GetProperty("OpenFileDialog1", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm)
-        dlgArquivo.FileName = vsArquivo
-        Using New Dialogos(DialogResult.OK)
-            Clica("BtnUploadCPF")
-        End Using
+        ' escolhe o arquivo na janela de arquivos (nome digitado, botão Abrir); depois responde o aviso
+        Dim tmArquivo As New Timer With {.Interval = 50}
+        Dim dlgAviso As Dialogos = Nothing
+        AddHandler tmArquivo.Tick, Sub()
+                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                           Dim btnAbrir As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                                           If btnAbrir Is Nothing Then Continue For
+                                           tmArquivo.Stop()
+                                           f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = vsArquivo
+                                           btnAbrir.PerformClick()
+                                           dlgAviso = New Dialogos()
+                                       Next
+                                   End Sub
+        tmArquivo.Start()
+        Clica("BtnUploadCPF")
+        tmArquivo.Dispose()
+        dlgAviso.Dispose()
         Assert.Equal(1L, Valor("select count(*) from upload where id_tabela_vinculada=@p1 and id_tipo_upload=22", vnId))
         Assert.True(frm.BtnVerCPF.Enabled)
 
@@ -165,7 +170,7 @@ Public Class FormContribuinteTests
                                                                               ctx.Response.OutputStream.Write(Text.Encoding.UTF8.GetBytes("OK"), 0, 2)
                                                                               ctx.Response.Close()
                                                                           End Sub)
-            Configura("ProvedorSMS", "http://localhost:" & vnPorta & "/")
+            CType(GetType(FormContribuinte).GetField("_SMS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ClsSMS).vsProvedorSMS = "http://localhost:" & vnPorta & "/"
             Using dlg As New Dialogos("Compareça ao recadastramento")
                 Clica("PicCelular")
                 Assert.Contains("SMS enviado com sucesso.", dlg.Mensagens)
@@ -179,7 +184,8 @@ Public Class FormContribuinteTests
     <Fact>
     Public Sub EnviaEmailAoContribuinte()
         CarregaTitular()
-        Dim tcp As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        ' o servidor SMTP do App.config dos testes
+        Dim tcp As New Sockets.TcpListener(IPAddress.Loopback, Val(System.Configuration.ConfigurationManager.AppSettings("SmtpPorta")))
         tcp.Start()
         Dim vsDialogo As New Text.StringBuilder
         ' servidor SMTP mínimo: responde a cada comando e guarda o que recebeu
@@ -205,9 +211,6 @@ Public Class FormContribuinteTests
                                                                               Loop
                                                                           End Using
                                                                       End Sub)
-        Configura("SmtpServidor", "127.0.0.1")
-        Configura("SmtpPorta", CStr(CType(tcp.LocalEndpoint, IPEndPoint).Port))
-        Configura("SmtpRemetente", "solsalia@localhost")
         Using dlg As New Dialogos("Sua carteirinha está pronta")
             Clica("PicEmail")
             Assert.Contains("Email enviado com sucesso.", dlg.Mensagens)
