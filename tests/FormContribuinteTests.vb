@@ -18,6 +18,8 @@ Public Class FormContribuinteTests
         Main._w = New ClsWorkstation
         Main._gPessoa = Nothing
         Main.StrConection_NPG_Transp = Environment.GetEnvironmentVariable("SOLSALIA_TESTE_TRANSP")
+        ' a pasta do leitor biométrico (substituto): cada imagem nova nela é uma digital lida
+        Environment.SetEnvironmentVariable("SOLSALIA_LEITOR_PASTA", IO.Path.Combine(IO.Path.GetTempPath(), "leitor_" & vsUnico))
         frm = New FormContribuinte
         frm.Show()
         Application.DoEvents()
@@ -41,6 +43,30 @@ Public Class FormContribuinteTests
 
     Private Sub Clica(ByVal vsNome As String)
         Dispara(Ctl(Of Control)(vsNome), "OnClick", EventArgs.Empty)
+    End Sub
+
+    Private Sub Espera(ByVal vbPronto As Func(Of Boolean))
+        Dim dtLimite As Date = Now.AddSeconds(15)
+        Do Until vbPronto() Or Now > dtLimite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.True(vbPronto())
+    End Sub
+
+    ' coloca no leitor a imagem de um dedo (cristas onduladas) e espera a leitura
+    Private Sub ColocaDedo(ByVal vsArquivo As String)
+        Dim vnLidas As Integer = frm.ListBox1.Items.Count
+        Using bmp As New Bitmap(256, 256)
+            For y As Integer = 0 To 255
+                For x As Integer = 0 To 255
+                    Dim vnTom As Integer = 128 + 120 * Math.Sin((x + 0.3 * y + 8 * Math.Sin(y / 20.0)) / 3.0)
+                    bmp.SetPixel(x, y, Color.FromArgb(vnTom, vnTom, vnTom))
+                Next
+            Next
+            bmp.Save(IO.Path.Combine(Environment.GetEnvironmentVariable("SOLSALIA_LEITOR_PASTA"), vsArquivo), Imaging.ImageFormat.Png)
+        End Using
+        Espera(Function() frm.ListBox1.Items.Cast(Of Object).Skip(vnLidas).Any(Function(i) CStr(i).StartsWith("Digital extraída")))
     End Sub
 
     Private Shared Function CPFValido(ByVal vsBase As String) As String
@@ -151,6 +177,23 @@ Public Class FormContribuinteTests
         End Using
         Assert.Equal(0L, Valor("select count(*) from upload where id_tabela_vinculada=@p1 and id_tipo_upload=22", vnId))
         Assert.False(frm.BtnVerCPF.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub BiometriaCadastradaPelaImagemEIdentificada()
+        Dim vnId As Integer = CarregaTitular()
+        Espera(Function() frm.lblSituacao.Text = "Conectado")
+        ColocaDedo("dedo1.png")
+        Using New Dialogos()
+            Clica("BtnSalvarBiometria")
+        End Using
+        Assert.Equal(1L, Valor("select count(*) from digital where id_pessoa=@p1", vnId))
+
+        ColocaDedo("dedo2.png")
+        Using dlg As New Dialogos()
+            Clica("BtnConsultaBiomatria")
+            Assert.Contains(dlg.Mensagens, Function(m) m.StartsWith("Digital identificada. ID = " & Valor("select id_digital from digital where id_pessoa=@p1", vnId)))
+        End Using
     End Sub
 
     <Fact>
