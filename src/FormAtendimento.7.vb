@@ -288,27 +288,27 @@ VerificaPendencias:
     End Sub
 
 
-    Private Sub PicEstrelaCheia1_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaCheia1_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia1.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaCheia2_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaCheia2_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia2.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaCheia3_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaCheia3_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia3.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaCheia4_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaCheia4_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia4.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaCheia5_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaCheia5_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia5.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaVazia1_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaVazia1_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia1.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
@@ -320,27 +320,27 @@ VerificaPendencias:
 
     End Sub
 
-    Private Sub PicEstrelaVazia2_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaVazia2_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia2.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaVazia3_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaVazia3_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia3.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaVazia4_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaVazia4_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia4.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicEstrelaVazia5_Click(sender As Object, e As EventArgs)
+    Private Sub PicEstrelaVazia5_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia5.Click
         System.Diagnostics.Process.Start(Avaliacao_Ahref)
     End Sub
 
-    Private Sub PicPrestador_Click(sender As Object, e As EventArgs)
+    Private Sub PicPrestador_Click(sender As Object, e As EventArgs) Handles PicPrestador.Click
         MostraDocumento(34, "", oMedicoConveniado.Id)
     End Sub
 
-    Private Sub PicNFSe_Click(sender As Object, e As EventArgs)
+    Private Sub PicNFSe_Click(sender As Object, e As EventArgs) Handles PicNFSe.Click
         Dim strArquivo As String = ""
 
         If _Atendimento.IdAtendimento = 0 Then
@@ -370,7 +370,7 @@ VerificaPendencias:
         End If
     End Sub
 
-    Private Sub PicPrescricao_Click_1(sender As Object, e As EventArgs)
+    Private Sub PicPrescricao_Click_1(sender As Object, e As EventArgs) Handles PicPrescricao.Click
         GrpUpload.Visible = False
         If idUploadAtendimento > 0 Then
             MostraDocumento(idUploadAtendimento, "", 0)
