@@ -1,0 +1,163 @@
+Public Class FormAtendimentoTests
+
+    Private Shared Function Unico() As String
+        Return (DateTime.Now.Ticks Mod 10000000000L).ToString
+    End Function
+
+    ''' <summary>Prestador de teste (com um usuário seu) e os globais que o formulário lê.</summary>
+    Private Shared Function PreparaPrestador(ByVal vnModo As Integer, ByVal vsUsaGrid As String, ByVal vsLiberaCorrecoes As String) As Integer
+        BancoTeste.Prepara()
+        Main._s = New ClsSessao
+        Main._t = New cTools
+        Main._setup = New ClsSetup
+        Main._util = New ClsUtil
+        Main._w = New ClsWorkstation
+        Dim IdPrestador As Integer = CInt(BancoTeste.Valor("INSERT INTO prestador (nome, modo, usa_grid, libera_correcoes) VALUES (@p1, @p2, @p3, @p4) RETURNING id_prestador",
+                                                            "PRESTADOR " & Unico(), vnModo, vsUsaGrid, vsLiberaCorrecoes))
+        BancoTeste.Valor("INSERT INTO usuario (login, senha, nome, perfil, id_prestador) VALUES (@p1, 'gerente', 'Usuario Teste', 'O', @p2)", "u" & Unico(), IdPrestador)
+        Main._u = New ClsUsuario With {.Login = "teste", .IdPrestador = IdPrestador, .vbUsuarioPrestador = True, .vbUsuarioValidado = True}
+        Main.IdGlo_Medico = IdPrestador
+        Main.vnGlo_ModoAtual = vnModo
+        Main.oMedicoConveniado = New ClsMedico(IdPrestador)
+        Return IdPrestador
+    End Function
+
+    ''' <summary>Titular com senha do ano corrente e recadastramento em dia.</summary>
+    Private Shared Function NovaPessoa(ByVal vsMatricula As String) As Integer
+        Return CInt(BancoTeste.Valor("INSERT INTO pessoas (matricula, nome, dt_nascimento, situacao, id_tipo_usuario, senha, senha_data, solsalia_senha, dt_recadastramento, num_celular)" &
+                                     " VALUES (@p1, @p2, '1980-05-10', 'A', 2, '1234', current_date, 'S', current_date, '') RETURNING id_pessoa", vsMatricula, "PACIENTE " & vsMatricula))
+    End Function
+
+    Private Shared Function AbreFormulario() As FormAtendimento
+        Dim f As New FormAtendimento
+        Using New Dialogos()
+            f.Show()
+            Application.DoEvents()
+        End Using
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Matricula_e_senha_gravam_o_atendimento()
+        Dim IdPrestador As Integer = PreparaPrestador(2, "N", "N")
+        Dim vsMatricula As String = Unico()
+        Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            f.CmbMatricula.Text = vsMatricula
+            Using New Dialogos()
+                Assert.True(f.PesquisaMatricula())
+            End Using
+            Assert.Equal(IdPessoa, f._Pessoa.Id)
+            Assert.True(f.grpSenha.Visible)
+
+            ' senha errada não identifica
+            f.mskSenha.Text = "9999"
+            Using dlg As New Dialogos()
+                f.btnValidaSenha.PerformClick()
+                Assert.Contains("Senha informada não confere !", dlg.Mensagens)
+            End Using
+            Assert.Equal(0L, CLng(BancoTeste.Valor("SELECT count(*) FROM atendimento WHERE id_pessoa=@p1", IdPessoa)))
+
+            ' no modo 2 a senha certa grava direto: mensagem de sucesso e as cópias (0) do comprovante
+            f.grpSenha.Visible = True
+            f.mskSenha.Text = "1234"
+            Using New Dialogos("0", "0", "0", "0", "0")
+                f.btnValidaSenha.PerformClick()
+            End Using
+            Assert.Equal(1L, CLng(BancoTeste.Valor("SELECT count(*) FROM atendimento a INNER JOIN atendimento_servico s USING (id_atendimento)" &
+                                                   " WHERE a.id_pessoa=@p1 and a.id_medico=@p2 and s.id_servico=1", IdPessoa, IdPrestador)))
+            ' e o formulário volta a um novo atendimento
+            Assert.Equal(0, f._Pessoa.Id)
+            Assert.False(f.BtnGravar.Enabled)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Servicos_pesquisados_somam_no_total()
+        Dim IdPrestador As Integer = PreparaPrestador(3, "S", "N")
+        Dim vsCodigo As String = "C" & Unico()
+        Dim IdServico1 As Integer = CInt(BancoTeste.Valor("INSERT INTO servico (descricao, cbhpm_capitulo, valor) VALUES (@p1, @p2, 35.50) RETURNING id_servico", "HEMOGRAMA " & vsCodigo, vsCodigo))
+        Dim IdServico2 As Integer = CInt(BancoTeste.Valor("INSERT INTO servico (descricao, valor) VALUES (@p1, 20) RETURNING id_servico", "GLICOSE " & vsCodigo))
+        BancoTeste.Valor("INSERT INTO prestador_servicos (id_prestador, id_servico) VALUES (@p1, @p2), (@p1, @p3)", IdPrestador, IdServico1, IdServico2)
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            ' pelo código CBHPM
+            f.TxtServico.Text = vsCodigo
+            f.PesquisaServico()
+            Assert.Equal("HEMOGRAMA " & vsCodigo, f.TxtServico.Text)
+            f.InserirItemGrid()
+            ' pela descrição
+            f.TxtServico.Text = "glicose " & vsCodigo
+            f.PesquisaServico()
+            f.InserirItemGrid()
+            Assert.Equal(55.5D, CDec(f.mskTotal.Text))
+            ' serviço sem valor não entra
+            f.TxtServico.Text = ""
+            Using dlg As New Dialogos()
+                f.InserirItemGrid()
+                Assert.Contains("Código do item não localizado.", dlg.Mensagens)
+            End Using
+            Assert.Equal(55.5D, CDec(f.mskTotal.Text))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Correcao_e_cancelamento_do_atendimento()
+        Dim IdPrestador As Integer = PreparaPrestador(2, "N", "S")
+        Dim vsMatricula As String = Unico()
+        Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
+        Dim IdAtendimento As Integer = CInt(BancoTeste.Valor("INSERT INTO atendimento (id_pessoa, matricula, id_medico, tipo_servico, situacao, valor, dt_alteracao, hr_alteracao, login)" &
+                                                             " VALUES (@p1, @p2, @p3, 'CM', 'A', 0, current_date, '10:00', 'teste') RETURNING id_atendimento", IdPessoa, vsMatricula, IdPrestador))
+        BancoTeste.Valor("INSERT INTO atendimento_servico (id_atendimento, id_servico, valor) VALUES (@p1, 1, 0)", IdAtendimento)
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            Using New Dialogos(IdAtendimento.ToString)
+                f.BtnCorrigir_Click(Nothing, EventArgs.Empty)
+            End Using
+            Assert.Equal(IdPessoa, f._Pessoa.Id)
+            f.mskValor.Text = "150"
+            Using New Dialogos("Valor da consulta corrigido", "0", "0", "0")
+                f.BtnGravar.PerformClick()
+            End Using
+            Assert.Equal(150D, CDec(BancoTeste.Valor("SELECT sum(valor) FROM atendimento_servico WHERE id_atendimento=@p1", IdAtendimento)))
+
+            Using New Dialogos(IdAtendimento.ToString)
+                f.BtnCorrigir_Click(Nothing, EventArgs.Empty)
+            End Using
+            Using New Dialogos(DialogResult.Yes, DialogResult.OK)
+                f.BtnExcluir.PerformClick()
+            End Using
+            Assert.Equal("C", CStr(BancoTeste.Valor("SELECT situacao FROM atendimento WHERE id_atendimento=@p1", IdAtendimento)))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Relatorio_de_fisioterapia_escreve_as_sessoes()
+        Dim IdPrestador As Integer = PreparaPrestador(2, "N", "N")
+        Dim vsMatricula As String = Unico()
+        Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
+        BancoTeste.Valor("INSERT INTO fisioterapia_sessoes (id_medicos, id_requisitante, matricula, dt_realizada, hr_realizada, login, dt_alteracao)" &
+                         " VALUES (@p1, @p2, @p3, '2024-03-04', '08:30', 'fisio1', '2024-03-04'), (@p1, @p2, @p3, '2024-03-06', '09:15', 'fisio1', '2024-03-06')," &
+                         " (@p1, @p2, @p3, '2024-04-01', '10:00', 'fisio1', '2024-04-01')", IdPrestador, IdPessoa, vsMatricula)
+        Dim f As New FormAtendimento
+        Try
+            Assert.True(f.RelatorioFisioterapiasRealizadasPaciente(IdPessoa, IdPrestador, "FISIO", vsMatricula,
+                        " fisioterapia_sessoes.dt_alteracao >='2024/03/01' and fisioterapia_sessoes.dt_alteracao <= '2024/03/31'", "01/03/2024-31/03/2024"))
+            Dim html As String = IO.File.ReadAllText(IO.Path.GetTempPath & "FisioterapiaPaciente.htm")
+            Assert.Contains("PACIENTE " & vsMatricula, html)
+            Assert.Contains("08:30", html)
+            Assert.Contains("09:15", html)
+            Assert.DoesNotContain("10:00", html)
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+End Class
