@@ -693,7 +693,7 @@ Partial Public Class FormAtendimento
         If _Atendimento.BuscaAutorizacao(_Pessoa.Id) = 0 Then Exit Sub
         IntAutorizacaoHospitalar = _Atendimento.IdAutorizacaoHospitalar
         bolUsouAutorizacao = True
-        dsHospitalar = _PG.DsQuery("SELECT * FROM atendimento_autorizacao WHERE id_atendimento_autorizacao=@p1", IntAutorizacaoHospitalar)
+        dsHospitalar = _PG.DsQuery("SELECT * FROM hospitalar WHERE id_hospitalar=@p1", IntAutorizacaoHospitalar)
         GrpGuia.Visible = True
         GrpGuia.BringToFront()
         LblGuia.Text = "Guia N. " & IntAutorizacaoHospitalar

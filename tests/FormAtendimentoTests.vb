@@ -19,6 +19,8 @@ Public Class FormAtendimentoTests
         Main.IdGlo_Medico = IdPrestador
         Main.vnGlo_ModoAtual = vnModo
         Main.oMedicoConveniado = New ClsMedico(IdPrestador)
+        ' a consulta médica (serviço 1) é o serviço principal do modo 2
+        BancoTeste.Valor("INSERT INTO servico (id_servico, descricao) SELECT 1, 'CONSULTA MEDICA' WHERE NOT EXISTS (SELECT 1 FROM servico WHERE id_servico=1)")
         Return IdPrestador
     End Function
 
@@ -79,8 +81,10 @@ Public Class FormAtendimentoTests
     Public Sub Servicos_pesquisados_somam_no_total()
         Dim IdPrestador As Integer = PreparaPrestador(3, "S", "N")
         Dim vsCodigo As String = "C" & Unico()
-        Dim IdServico1 As Integer = CInt(BancoTeste.Valor("INSERT INTO servico (descricao, cbhpm_capitulo, valor) VALUES (@p1, @p2, 35.50) RETURNING id_servico", "HEMOGRAMA " & vsCodigo, vsCodigo))
-        Dim IdServico2 As Integer = CInt(BancoTeste.Valor("INSERT INTO servico (descricao, valor) VALUES (@p1, 20) RETURNING id_servico", "GLICOSE " & vsCodigo))
+        Dim IdServico1 As Integer = New Random().Next(900000, 999999999)
+        Dim IdServico2 As Integer = IdServico1 + 1
+        BancoTeste.Valor("INSERT INTO servico (id_servico, descricao, cbhpm_capitulo, valor) VALUES (@p1, @p2, @p3, 35.50), (@p4, @p5, null, 20)",
+                         IdServico1, "HEMOGRAMA " & vsCodigo, vsCodigo, IdServico2, "GLICOSE " & vsCodigo)
         BancoTeste.Valor("INSERT INTO prestador_servicos (id_prestador, id_servico) VALUES (@p1, @p2), (@p1, @p3)", IdPrestador, IdServico1, IdServico2)
         Dim f As FormAtendimento = AbreFormulario()
         Try
