@@ -46,10 +46,18 @@ Partial Public Class FormAtendimento
         If Not Main._toolsSiFam Is Nothing Then Main._toolsSiFam.FinalizeGrFinger(Me)
     End Sub
 
+    'SENSOR CONECTADO (SensorPlug), PARA REINICIAR A CAPTURA
+    Private StrIdSensor As String = ""
+
+    Private Sub AxGrFingerXCtrl1_SensorPlug_Id(sender As Object, e As AxGrFingerXLib._IGrFingerXCtrlEvents_SensorPlugEvent) Handles AxGrFingerXCtrl1.SensorPlug
+        StrIdSensor = e.idSensor
+    End Sub
+
     Private Sub IniciaLeitor()
-        'REINICIA O COMPONENTE BIOMÉTRICO, QUE VOLTA A CAPTURAR (SensorPlug)
+        'REINICIA O COMPONENTE BIOMÉTRICO E A CAPTURA DO SENSOR CONECTADO
         BolLeitorBiometricoAtivado = True
         Main._toolsSiFam = New clsSiFam(LogList, picMain, AxGrFingerXCtrl1)
+        If StrIdSensor <> "" Then AxGrFingerXCtrl1.CapStartCapture(StrIdSensor)
     End Sub
 
     Private Sub grpStatus_Click(sender As Object, e As EventArgs) Handles grpStatus.Click
