@@ -84,17 +84,17 @@ Public Class FormAtendimentoTests
         Dim IdServico1 As Integer = New Random().Next(900000, 999999999)
         Dim IdServico2 As Integer = IdServico1 + 1
         BancoTeste.Valor("INSERT INTO servico (id_servico, descricao, cbhpm_capitulo, valor) VALUES (@p1, @p2, @p3, 35.50), (@p4, @p5, null, 20)",
-                         IdServico1, "HEMOGRAMA " & vsCodigo, vsCodigo, IdServico2, "GLICOSE " & vsCodigo)
+                         IdServico1, "HEMOGRAMA " & StrReverse(vsCodigo), vsCodigo, IdServico2, "GLICOSE " & StrReverse(vsCodigo))
         BancoTeste.Valor("INSERT INTO prestador_servicos (id_prestador, id_servico) VALUES (@p1, @p2), (@p1, @p3)", IdPrestador, IdServico1, IdServico2)
         Dim f As FormAtendimento = AbreFormulario()
         Try
             ' pelo código CBHPM
             f.TxtServico.Text = vsCodigo
             f.PesquisaServico()
-            Assert.Equal("HEMOGRAMA " & vsCodigo, f.TxtServico.Text)
+            Assert.Equal("HEMOGRAMA " & StrReverse(vsCodigo), f.TxtServico.Text)
             f.InserirItemGrid()
             ' pela descrição
-            f.TxtServico.Text = "glicose " & vsCodigo
+            f.TxtServico.Text = "glicose " & StrReverse(vsCodigo)
             f.PesquisaServico()
             f.InserirItemGrid()
             Assert.Equal(55.5D, CDec(f.mskTotal.Text))
