@@ -79,7 +79,7 @@ Module Main
             vnGlo_ModoAtual = 0
         End If
 
-        ' Application.Run(frmMain): volta junto com frmMain*.vb no build (Compile Remove em Solsalia.vbproj)
+        Application.Run(frmMain)
     End Sub
 
 #Region "Visualizadores"
