@@ -68,17 +68,6 @@ Module Main
         ' carrega _s.DataServidor e registra a estação no gerenciador
         _s.Controle_Manager("")
 
-        ' usuário de prestador: a sessão é desse prestador; retaguarda fica no modo 0
-        If _u.IdPrestador > 0 Then
-            IdGlo_Medico = _u.IdPrestador
-            oMedicoConveniado = New ClsMedico(IdGlo_Medico)
-            vnGlo_ModoAtual = oMedicoConveniado.Modo
-        Else
-            ' retaguarda: sem prestador (Id 0)
-            oMedicoConveniado = New ClsMedico(0)
-            vnGlo_ModoAtual = 0
-        End If
-
         Application.Run(frmMain)
     End Sub
 

@@ -5,8 +5,8 @@ Public Class formRelatoriosCadastro
 
     Public vsRelatorio As String = "Atendimentos"
 
-    ' O formulário pode já estar aberto: a cada ativação mostra a pessoa atual
-    Private Sub formRelatoriosCadastro_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    ' O formulário pode já estar aberto: a cada ativação mostra a pessoa atual (e ao abrir: sem gerenciador de janelas não há ativação)
+    Private Sub formRelatoriosCadastro_Activated(sender As Object, e As EventArgs) Handles Me.Activated, MyBase.Load
         CarregaRelatorio()
     End Sub
 

@@ -24,6 +24,11 @@ Public Class frmLogin
         End With
         oUsuario.vbUsuarioValidado = True
         _u = oUsuario
+        ' usuário de prestador: a sessão é desse prestador; retaguarda sem prestador (Id 0), no modo 0.
+        ' Vale também na troca de usuário pela barra de status.
+        IdGlo_Medico = oUsuario.IdPrestador
+        oMedicoConveniado = New ClsMedico(IdGlo_Medico)
+        vnGlo_ModoAtual = oMedicoConveniado.Modo
 
         _w = New ClsWorkstation
         _w.Carregar()

@@ -59,7 +59,8 @@ Partial Public Class frmMain
 #Region "Menus"
 
     Private Sub CorreçõesEmProcedimentosToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CorreçõesEmProcedimentosToolStripMenuItem.Click
-        ChamaAtendimento()
+        ' com o atendimento já aberto, a correção é nele: ChamaAtendimento abriria outra instância (a padrão)
+        If frmAtendimento Is Nothing OrElse frmAtendimento.IsDisposed Then ChamaAtendimento() Else frmAtendimento.Activate()
         frmAtendimento.BtnCorrigir.PerformClick()
     End Sub
 

@@ -10,12 +10,16 @@ Public Class LoginTests
     <Fact>
     Public Sub LoginCertoPreencheUsuarioEEstacao()
         Dim vsLogin As String = "lg" & Guid.NewGuid().ToString("N").Substring(0, 12)
-        Valor("insert into usuario (login, senha, nome, perfil, id_prestador) values (@p1, 'x9', 'Clínica Teste', 'O', 77)", vsLogin)
+        Dim IdPrestador As Integer = Valor("insert into prestador (nome, modo) values ('Clínica Login', 3) returning id_prestador")
+        Valor("insert into usuario (login, senha, nome, perfil, id_prestador) values (@p1, 'x9', 'Clínica Teste', 'O', @p2)", vsLogin, IdPrestador)
         Using frm As New frmLogin
             Assert.True(frm.ValidaLogin(vsLogin, "x9"))
         End Using
         Assert.True(_u.vbUsuarioValidado And _u.vbUsuarioPrestador And Not _u.vbUsuarioSuporte)
-        Assert.Equal(77, _u.IdPrestador)
+        Assert.Equal(IdPrestador, _u.IdPrestador)
+        ' a sessão é do prestador do usuário, também na troca de usuário pela barra de status
+        Assert.Equal(IdPrestador, oMedicoConveniado.Id)
+        Assert.Equal(3, vnGlo_ModoAtual)
         Assert.Equal("Clínica Teste", _u.Nome)
         Assert.Equal(Environment.MachineName, CStr(Valor("select nome from workstation where id_workstation=@p1", _w.idWorkstation)))
     End Sub

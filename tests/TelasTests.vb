@@ -108,7 +108,7 @@ Public Class TelasTests
         Main._gPessoa = New ClsPessoa With {.Id = IdPessoa, .Nome = "Contribuinte Relatório"}
 
         Using frm As New formRelatoriosCadastro
-            frm.CarregaRelatorio()
+            frm.Show()
             Dim dt As DataTable = frm.DgvRelatorio.DataSource
             Assert.Equal(2, dt.Rows.Count)
             Assert.Equal("Clinica Tela", dt.Rows(0)("Prestador"))
@@ -125,6 +125,7 @@ Public Class TelasTests
         Using dlg As New Dialogos()
             Using frm As New FrmUploadDocumentos
                 frm.Show()
+                Assert.Equal("Pendente", frm.MskAuditoria.Text)
                 frm.MskDependentes.Text = "2"
                 frm.MskEmail.Text = "clinica@exemplo.com"
                 ' o arquivo que BtnPesquisarRG escolheria na janela de arquivos

@@ -489,3 +489,5 @@ CREATE TABLE IF NOT EXISTS sms_enviado (
   dt_alteracao date,
   hr_alteracao time
 );
+-- issue 10 (FrmUploadDocumentos): o Load lê prestador.dep_ir com Trim, sem IsDBNull; prestador novo nasce com ''
+ALTER TABLE prestador ALTER COLUMN dep_ir SET DEFAULT '';
