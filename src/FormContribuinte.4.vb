@@ -17,7 +17,7 @@ Partial Public Class FormContribuinte
         Main._gPessoa = _Pessoa
 
         Dim dt As TimeSpan = System.DateTime.Today.Subtract(_Pessoa.DataNascimento)
-        lblIdade.Text = "Idade: " & New DateTime(dt.Ticks).ToString("yy") + " anos." & vbCr
+        lblIdade.Text = "Idade: " & CStr(New DateTime(dt.Ticks).Year - 1) + " anos." & vbCr
         CmbMatricula.Text = _Pessoa.Matricula
 
         Try

@@ -5,8 +5,8 @@ Public Class formRelatoriosCadastro
 
     Public vsRelatorio As String = "Atendimentos"
 
-    ' O formulário pode já estar aberto: a cada ativação mostra a pessoa atual
-    Private Sub formRelatoriosCadastro_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    ' O formulário pode já estar aberto: a cada ativação mostra a pessoa atual (e ao ser mostrado: sem gerenciador de janelas, o Mono não ativa a janela)
+    Private Sub formRelatoriosCadastro_Activated(sender As Object, e As EventArgs) Handles Me.Activated, Me.Shown
         CarregaRelatorio()
     End Sub
 

@@ -96,6 +96,8 @@ Public Class FormContribuinteTests
     Public Sub PesquisaPorMatriculaNomeECPF()
         CarregaTitular()
         Assert.Equal("TITULAR " & vsUnico, frm.txtNome.Text)
+        ' nascido em 10/05/1980: a idade em anos completos
+        Assert.StartsWith("Idade: " & (Today.Year - 1980 - If(Today < New Date(Today.Year, 5, 10), 1, 0)) & " anos.", frm.lblIdade.Text)
 
         Clica("BtnLimpar")
         frm.txtNome.Text = "TITULAR " & vsUnico

@@ -108,7 +108,8 @@ Public Class TelasTests
         Main._gPessoa = New ClsPessoa With {.Id = IdPessoa, .Nome = "Contribuinte Relatório"}
 
         Using frm As New formRelatoriosCadastro
-            frm.CarregaRelatorio()
+            frm.Show()
+            Application.DoEvents()
             Dim dt As DataTable = frm.DgvRelatorio.DataSource
             Assert.Equal(2, dt.Rows.Count)
             Assert.Equal("Clinica Tela", dt.Rows(0)("Prestador"))
