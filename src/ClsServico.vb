@@ -1,5 +1,5 @@
 ''' <summary>
-''' Serviço (tabela servico) com o valor do prestador (prestador_servicos).
+''' Serviço (tabela servico).
 ''' </summary>
 Public Class ClsServico
 
@@ -14,16 +14,15 @@ Public Class ClsServico
 
 #Region "Metodos"
     ''' <summary>
-    ''' Carrega o serviço; o valor próprio do prestador (prestador_servicos.valor) vale sobre o da tabela
-    ''' servico, e um vnValor informado (maior que zero) vale sobre ambos.
+    ''' Carrega o serviço (tabela servico, onde está o valor: prestador_servicos só vincula o serviço ao
+    ''' prestador); um vnValor informado (maior que zero) vale sobre o da tabela.
     ''' </summary>
     Public Sub Carregar(ByVal IdServico As Integer, ByVal Medico As ClsMedico, ByVal vnValor As Decimal, ByVal StrTexto As String, ByVal Pessoa As ClsPessoa, ByVal Setup As ClsSetup)
         Id = IdServico
         Valor = 0 : ValorPrestador = 0 : ValorContribuinte = 0 : ValorExcedente = 0 : TetoAtendimentos = 0
 
-        Dim ds As DataSet = _PG.DsQuery("SELECT s.valor, s.valor_prestador, s.valor_contribuinte, s.valor_excedente, s.teto_atendimentos, ps.valor" &
-                                        " FROM servico s LEFT JOIN prestador_servicos ps ON ps.id_servico=s.id_servico and ps.id_prestador=@p2" &
-                                        " WHERE s.id_servico=@p1", IdServico, If(Medico Is Nothing, 0, Medico.Id))
+        Dim ds As DataSet = _PG.DsQuery("SELECT s.valor, s.valor_prestador, s.valor_contribuinte, s.valor_excedente, s.teto_atendimentos" &
+                                        " FROM servico s WHERE s.id_servico=@p1", IdServico)
         If ds.Tables(0).Rows.Count = 0 Then Exit Sub
 
         Dim r As DataRow = ds.Tables(0).Rows(0)
@@ -32,10 +31,6 @@ Public Class ClsServico
         ValorContribuinte = Numero(r(2))
         ValorExcedente = Numero(r(3))
         TetoAtendimentos = Numero(r(4))
-        If Numero(r(5)) > 0 Then
-            Valor = Numero(r(5))
-            ValorPrestador = Valor
-        End If
         If vnValor > 0 Then Valor = vnValor
     End Sub
 #End Region

@@ -225,9 +225,9 @@ Partial Public Class FormAtendimento
         End If
         CmbMatricula.Text = _Pessoa.Matricula
         lblPessoa.Text = _Pessoa.Nome
-        rtbPessoa.Text = "Matrícula: " & _Pessoa.Matricula & vbCr &
-                         "Titular: " & _Pessoa.NomeTitular & vbCr &
-                         "Nascimento: " & _Pessoa.DataNascimento.ToShortDateString & vbCr &
+        rtbPessoa.Text = "Matrícula: " & _Pessoa.Matricula & vbLf &
+                         "Titular: " & _Pessoa.NomeTitular & vbLf &
+                         "Nascimento: " & _Pessoa.DataNascimento.ToShortDateString & vbLf &
                          "Celular: " & _Pessoa.Celular
         Try
             PicPessoa.Image = Image.FromStream(New IO.MemoryStream(CarregaDocumentoGED(33, _Pessoa.Id)))
@@ -775,11 +775,12 @@ Partial Public Class FormAtendimento
             Exit Sub
         End If
         DatAtendimento.Value = CDate(dsCorrecao.Tables(0).Rows(0).Item("dt_alteracao"))
-        'SERVIÇOS DO ATENDIMENTO: O PRINCIPAL NO COMBO, OS DEMAIS NA GRADE
+        'SERVIÇOS DO ATENDIMENTO: O PRINCIPAL NO COMBO (SE O ATENDIMENTO O TEM), OS DEMAIS NA GRADE
+        cmbProcedimento.SelectedIndex = -1 : mskValor.Text = "" : _Atendimento.ValorServicoPrincipal = 0
         For Each dr As DataRow In _PG.DsQuery("SELECT ats.id_servico, to_ascii(s.descricao,'LATIN1') as descricao, ats.valor, s.cbhpm_capitulo" &
                                               " FROM atendimento_servico ats inner join servico s on s.id_servico=ats.id_servico WHERE ats.id_atendimento=@p1", IdInformado).Tables(0).Rows
-            _t.PosicionaCombo(cmbProcedimento, dr("id_servico"))
-            If cmbProcedimento.SelectedIndex >= 0 AndAlso CType(cmbProcedimento.SelectedItem, ComboData).Id = dr("id_servico") Then
+            If cmbProcedimento.SelectedIndex = -1 AndAlso cmbProcedimento.Items.OfType(Of ComboData).Any(Function(c) c.Id = dr("id_servico")) Then
+                _t.PosicionaCombo(cmbProcedimento, dr("id_servico"))
                 mskValor.Text = dr("valor")
                 _Atendimento.ValorServicoPrincipal = dr("valor")
             Else

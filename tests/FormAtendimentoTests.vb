@@ -117,18 +117,23 @@ Public Class FormAtendimentoTests
         Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
         Dim IdAtendimento As Integer = CInt(BancoTeste.Valor("INSERT INTO atendimento (id_pessoa, matricula, id_medico, tipo_servico, situacao, valor, dt_alteracao, hr_alteracao, login)" &
                                                              " VALUES (@p1, @p2, @p3, 'CM', 'A', 0, current_date, '10:00', 'teste') RETURNING id_atendimento", IdPessoa, vsMatricula, IdPrestador))
-        BancoTeste.Valor("INSERT INTO atendimento_servico (id_atendimento, id_servico, valor) VALUES (@p1, 1, 0)", IdAtendimento)
+        Dim IdExame As Integer = New Random().Next(900000, 999999999)
+        BancoTeste.Valor("INSERT INTO servico (id_servico, descricao, valor) VALUES (@p1, 'EXAME DA CORRECAO', 30)", IdExame)
+        BancoTeste.Valor("INSERT INTO atendimento_servico (id_atendimento, id_servico, valor) VALUES (@p1, 1, 0), (@p1, @p2, 30)", IdAtendimento, IdExame)
         Dim f As FormAtendimento = AbreFormulario()
         Try
             Using New Dialogos(IdAtendimento.ToString)
                 f.BtnCorrigir_Click(Nothing, EventArgs.Empty)
             End Using
             Assert.Equal(IdPessoa, f._Pessoa.Id)
+            ' a consulta no combo, o exame na grade
+            Assert.Equal(0, f.cmbProcedimento.SelectedIndex)
+            Assert.Equal(30D, CDec(f.mskTotal.Text))
             f.mskValor.Text = "150"
             Using New Dialogos("Valor da consulta corrigido", "0", "0", "0")
                 f.BtnGravar.PerformClick()
             End Using
-            Assert.Equal(150D, CDec(BancoTeste.Valor("SELECT sum(valor) FROM atendimento_servico WHERE id_atendimento=@p1", IdAtendimento)))
+            Assert.Equal(180D, CDec(BancoTeste.Valor("SELECT sum(valor) FROM atendimento_servico WHERE id_atendimento=@p1", IdAtendimento)))
 
             Using New Dialogos(IdAtendimento.ToString)
                 f.BtnCorrigir_Click(Nothing, EventArgs.Empty)
