@@ -452,3 +452,7 @@ INSERT INTO setup_host (name, host, host_user, host_port)
 -- Primeiro usuário (suporte): trocar a senha após o primeiro acesso
 INSERT INTO usuario (login, senha, nome, perfil, id_prestador)
     VALUES ('admin', 'admin', 'Administrador', 'S', 0);
+
+-- issue 4: ClsPessoa, ClsMedico, ClsServico, ClsAutorizacao
+-- valor próprio do prestador para o serviço (0 usa o da tabela servico), lido por ClsServico.Carregar
+ALTER TABLE prestador_servicos ADD COLUMN IF NOT EXISTS valor numeric(12,2) DEFAULT 0;
