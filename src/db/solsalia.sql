@@ -489,7 +489,3 @@ CREATE TABLE IF NOT EXISTS sms_enviado (
   dt_alteracao date,
   hr_alteracao time
 );
-
--- issue 4: ClsPessoa, ClsMedico, ClsServico, ClsAutorizacao
--- valor próprio do prestador para o serviço (0 usa o da tabela servico), lido por ClsServico.Carregar
-ALTER TABLE prestador_servicos ADD COLUMN IF NOT EXISTS valor numeric(12,2) DEFAULT 0;
