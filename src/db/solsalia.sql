@@ -446,9 +446,6 @@ INSERT INTO situacao_matricula (descricao, tipo) VALUES
 INSERT INTO setup (data_fechamento_sistema, limite_anual_hospitalar, limite_maximo_exames_analises_clinicas)
     VALUES ('2000-01-01', 10000.00, 30);
 
-INSERT INTO setup_host (name, host, host_user, host_port)
-    VALUES ('manager2', 'localhost', 'solsalia', '5432');
-
 -- Primeiro usuário (suporte): trocar a senha após o primeiro acesso
 INSERT INTO usuario (login, senha, nome, perfil, id_prestador)
     VALUES ('admin', 'admin', 'Administrador', 'S', 0);
