@@ -109,6 +109,7 @@ Public Class TelasTests
 
         Using frm As New formRelatoriosCadastro
             frm.Show()
+            Application.DoEvents()
             Dim dt As DataTable = frm.DgvRelatorio.DataSource
             Assert.Equal(2, dt.Rows.Count)
             Assert.Equal("Clinica Tela", dt.Rows(0)("Prestador"))
