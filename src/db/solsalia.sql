@@ -39,7 +39,16 @@ CREATE TABLE atendimento (
     login           varchar(50),
     ip              varchar(45),
     dt_alteracao    date,
-    hr_alteracao    varchar(30)
+    hr_alteracao    varchar(30),
+    autorizacao_remota bigint DEFAULT 0,
+    autorizacao_hospitalar integer DEFAULT 0,
+    dente           integer DEFAULT 0,
+    validacao_senha char(1) DEFAULT 'N',
+    justificativa   varchar(200),
+    data_baixa      date,
+    data_alta       date,
+    dias_internacao integer DEFAULT 0,
+    valor_visita_hospitalar numeric(12,2) DEFAULT 0
 );
 
 -- Autorizações (remota, SMS, fisioterapia)
@@ -145,7 +154,11 @@ CREATE TABLE hospitalar (
     login              varchar(50),
     ip                 varchar(45),
     dt_alteracao       date,
-    hr_alteracao       varchar(30)
+    hr_alteracao       varchar(30),
+    -- guia: situacao A aberta, U utilizada, C cancelada
+    sem_limite      char(1) DEFAULT 'N',
+    visita_hospitalar char(1) DEFAULT 'N',
+    valor_visita    numeric(12,2) DEFAULT 0
 );
 
 -- Leitores biométricos conhecidos (chave = id do sensor)
@@ -283,7 +296,7 @@ CREATE TABLE prestador (
     libera_restricoes_digitacao_rpj varchar(1) DEFAULT 'N',
     libera_correcoes            varchar(1) DEFAULT 'N',
     usa_log_local               varchar(1) DEFAULT 'N',
-    dep_ir              varchar(20),
+    dep_ir              varchar(20) DEFAULT '',
     limite_atendimentos integer DEFAULT 0,
     imagem_leitor       varchar(100),
     login               varchar(50),
@@ -353,7 +366,8 @@ CREATE TABLE servico (
 CREATE TABLE setup (
     data_fechamento_sistema date,
     limite_anual_hospitalar numeric(12,2),
-    limite_maximo_exames_analises_clinicas integer
+    limite_maximo_exames_analises_clinicas integer,
+    limite_anual_consultas integer DEFAULT 12   -- consultas por ano antes de a consulta virar excedente (0 = sem limite)
 );
 
 -- Servidores de banco conhecidos (ClsEmpresa.LoadManager lê 'manager2')
@@ -417,6 +431,27 @@ CREATE TABLE workstation (
     hr_alteracao         varchar(30)
 );
 
+-- equipe do atendimento hospitalar: P1 e P2 médicos, A1 e A2 auxiliares, AN anestesista
+CREATE TABLE atendimento_equipe (
+    id_atendimento_equipe serial PRIMARY KEY,
+    id_atendimento bigint NOT NULL,
+    id_medico integer NOT NULL,
+    funcao varchar(2) NOT NULL
+);
+
+-- SMS enviados: situacao E enviado, F falhou
+CREATE TABLE sms_enviado (
+    id_sms serial PRIMARY KEY,
+    id_cliente integer,
+    id_referencia bigint DEFAULT 0,
+    remetente varchar(100),
+    destino varchar(20),
+    mensagem text,
+    situacao char(1),
+    retorno varchar(200),
+    dt_alteracao date,
+    hr_alteracao time
+);
 
 -- ---------------------------------------------------------------------
 -- Linhas iniciais
@@ -449,42 +484,3 @@ INSERT INTO setup (data_fechamento_sistema, limite_anual_hospitalar, limite_maxi
 -- Primeiro usuário (suporte): trocar a senha após o primeiro acesso
 INSERT INTO usuario (login, senha, nome, perfil, id_prestador)
     VALUES ('admin', 'admin', 'Administrador', 'S', 0);
-
--- issue 5: ClsAtendimento, ClsSMS
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS autorizacao_remota bigint DEFAULT 0;
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS autorizacao_hospitalar integer DEFAULT 0;
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS dente integer DEFAULT 0;
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS validacao_senha char(1) DEFAULT 'N';
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS justificativa varchar(200);
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS data_baixa date;
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS data_alta date;
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS dias_internacao integer DEFAULT 0;
-ALTER TABLE atendimento ADD COLUMN IF NOT EXISTS valor_visita_hospitalar numeric(12,2) DEFAULT 0;
--- equipe do atendimento hospitalar: P1 e P2 médicos, A1 e A2 auxiliares, AN anestesista
-CREATE TABLE IF NOT EXISTS atendimento_equipe (
-  id_atendimento_equipe serial PRIMARY KEY,
-  id_atendimento bigint NOT NULL,
-  id_medico integer NOT NULL,
-  funcao varchar(2) NOT NULL
-);
--- guia de autorização hospitalar (situacao: A aberta, U utilizada, C cancelada)
-ALTER TABLE hospitalar ADD COLUMN IF NOT EXISTS sem_limite char(1) DEFAULT 'N';
-ALTER TABLE hospitalar ADD COLUMN IF NOT EXISTS visita_hospitalar char(1) DEFAULT 'N';
-ALTER TABLE hospitalar ADD COLUMN IF NOT EXISTS valor_visita numeric(12,2) DEFAULT 0;
--- consultas por ano antes de a consulta virar excedente (0 = sem limite)
-ALTER TABLE setup ADD COLUMN IF NOT EXISTS limite_anual_consultas integer DEFAULT 12;
--- SMS enviados: situacao E enviado, F falhou
-CREATE TABLE IF NOT EXISTS sms_enviado (
-  id_sms serial PRIMARY KEY,
-  id_cliente integer,
-  id_referencia bigint DEFAULT 0,
-  remetente varchar(100),
-  destino varchar(20),
-  mensagem text,
-  situacao char(1),
-  retorno varchar(200),
-  dt_alteracao date,
-  hr_alteracao time
-);
--- issue 10 (FrmUploadDocumentos): o Load lê prestador.dep_ir com Trim, sem IsDBNull; prestador novo nasce com ''
-ALTER TABLE prestador ALTER COLUMN dep_ir SET DEFAULT '';
