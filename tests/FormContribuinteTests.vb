@@ -201,67 +201,29 @@ Public Class FormContribuinteTests
     <Fact>
     Public Sub EnviaSMSAoCelular()
         CarregaTitular()
-        Dim tcp As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        tcp.Start()
-        Dim vnPorta As Integer = CType(tcp.LocalEndpoint, IPEndPoint).Port
-        tcp.Stop()
-        Using ouvinte As New HttpListener
-            ouvinte.Prefixes.Add("http://localhost:" & vnPorta & "/")
-            ouvinte.Start()
-            Dim vsRecebido As String = ""
-            Dim tarefa As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
-                                                                              Dim ctx As HttpListenerContext = ouvinte.GetContext()
-                                                                              vsRecebido = WebUtility.UrlDecode(New IO.StreamReader(ctx.Request.InputStream).ReadToEnd())
-                                                                              ctx.Response.OutputStream.Write(Text.Encoding.UTF8.GetBytes("OK"), 0, 2)
-                                                                              ctx.Response.Close()
-                                                                          End Sub)
-            CType(GetType(FormContribuinte).GetField("_SMS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ClsSMS).vsProvedorSMS = "http://localhost:" & vnPorta & "/"
-            Using dlg As New Dialogos("Compareça ao recadastramento")
-                Clica("PicCelular")
-                Assert.Contains("SMS enviado com sucesso.", dlg.Mensagens)
-            End Using
-            Assert.True(tarefa.Wait(5000))
-            Assert.Contains("destino=11" & vsUnico, vsRecebido)
-            Assert.Contains("mensagem=Compareça ao recadastramento", vsRecebido)
+        Dim vnPorta As Integer = PortaLivre()
+        Dim tarefa As Threading.Tasks.Task(Of String) = EscutaSMS(vnPorta)
+        CType(GetType(FormContribuinte).GetField("_SMS", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm), ClsSMS).vsProvedorSMS = "http://localhost:" & vnPorta & "/"
+        Using dlg As New Dialogos("Compareça ao recadastramento")
+            Clica("PicCelular")
+            Assert.Contains("SMS enviado com sucesso.", dlg.Mensagens)
         End Using
+        Assert.True(tarefa.Wait(5000))
+        Assert.Contains("destino=11" & vsUnico, WebUtility.UrlDecode(tarefa.Result))
+        Assert.Contains("mensagem=Compareça ao recadastramento", WebUtility.UrlDecode(tarefa.Result))
     End Sub
 
     <Fact>
     Public Sub EnviaEmailAoContribuinte()
         CarregaTitular()
         ' o servidor SMTP do App.config dos testes
-        Dim tcp As New Sockets.TcpListener(IPAddress.Loopback, Val(System.Configuration.ConfigurationManager.AppSettings("SmtpPorta")))
-        tcp.Start()
         Dim vsDialogo As New Text.StringBuilder
-        ' servidor SMTP mínimo: responde a cada comando e guarda o que recebeu
-        Dim tarefa As Threading.Tasks.Task = Threading.Tasks.Task.Run(Sub()
-                                                                          Using cli As Sockets.TcpClient = tcp.AcceptTcpClient()
-                                                                              Dim leitor As New IO.StreamReader(cli.GetStream())
-                                                                              Dim escritor As New IO.StreamWriter(cli.GetStream()) With {.AutoFlush = True, .NewLine = vbCrLf}
-                                                                              escritor.WriteLine("220 localhost")
-                                                                              Dim vbDados As Boolean = False
-                                                                              Do
-                                                                                  Dim vsLinha As String = leitor.ReadLine()
-                                                                                  If vsLinha Is Nothing Then Exit Do
-                                                                                  vsDialogo.AppendLine(vsLinha)
-                                                                                  If vbDados Then
-                                                                                      If vsLinha = "." Then vbDados = False : escritor.WriteLine("250 OK")
-                                                                                  ElseIf vsLinha.StartsWith("DATA") Then
-                                                                                      vbDados = True : escritor.WriteLine("354 fim com .")
-                                                                                  ElseIf vsLinha.StartsWith("QUIT") Then
-                                                                                      escritor.WriteLine("221 fim") : Exit Do
-                                                                                  Else
-                                                                                      escritor.WriteLine("250 OK")
-                                                                                  End If
-                                                                              Loop
-                                                                          End Using
-                                                                      End Sub)
+        Dim tarefa As Threading.Tasks.Task = EscutaSMTP(Val(System.Configuration.ConfigurationManager.AppSettings("SmtpPorta")), vsDialogo)
         Using dlg As New Dialogos("Sua carteirinha está pronta")
             Clica("PicEmail")
             Assert.Contains("Email enviado com sucesso.", dlg.Mensagens)
         End Using
         Assert.True(tarefa.Wait(5000))
-        tcp.Stop()
         Assert.Contains("RCPT TO:<t" & vsUnico & "@exemplo.test>", vsDialogo.ToString)
     End Sub
 
