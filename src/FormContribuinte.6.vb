@@ -17,6 +17,13 @@ Partial Public Class FormContribuinte
     End Sub
 
     Private Sub BtnPesquisaAvançada_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPesquisaAvançada.Click
+        'o primeiro clique abre os filtros (tipo de usuário, secretaria e cargo), o segundo pesquisa
+        If Panel3.Height < CmbPesquisaCargo.Bottom Then
+            Panel3.Height = CmbPesquisaCargo.Bottom + 6
+            Panel3.BringToFront()
+            Exit Sub
+        End If
+        Panel3.Height = BtnPesquisaAvançada.Bottom + 6
         'a pesquisa avançada exibe a matricula no grid
         BolPesquisaAvancada = True
         CarregaMatricula()

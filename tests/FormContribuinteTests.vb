@@ -116,6 +116,25 @@ Public Class FormContribuinteTests
     End Sub
 
     <Fact>
+    Public Sub PesquisaAvancadaPelosFiltrosVisiveis()
+        Dim vnSecretaria As Integer = Valor("insert into secretaria (nome) values (@p1) returning id_secretaria", "SEC " & vsUnico)
+        For Each vsNome As String In {"A1", "A2"}
+            Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario, id_secretaria) values (@p1, @p1, 'A', 2, @p2) returning id_pessoa", vsNome & vsUnico, vnSecretaria)
+        Next
+        Main._t.CarregaCombo(Ctl(Of ComboBox)("CmbPesquisaSecretaria"), "SELECT id_secretaria, nome FROM secretaria order by nome")
+        Dim pnFiltros As Panel = Ctl(Of Panel)("Panel3")
+        ' o primeiro clique mostra os filtros; o segundo pesquisa por eles e exibe a matricula
+        Clica("BtnPesquisaAvançada")
+        Assert.True(Ctl(Of ComboBox)("CmbPesquisaCargo").Bottom <= pnFiltros.ClientSize.Height)
+        Main._t.PosicionaCombo(Ctl(Of ComboBox)("CmbPesquisaSecretaria"), vnSecretaria)
+        Clica("BtnPesquisaAvançada")
+        Dim grd As DataGridView = Ctl(Of DataGridView)("grdContribuintes")
+        Assert.Equal(2, grd.Rows.Count)
+        Assert.True(grd.Columns(7).Visible)
+        Assert.True(Ctl(Of ComboBox)("CmbPesquisaCargo").Top >= pnFiltros.ClientSize.Height)
+    End Sub
+
+    <Fact>
     Public Sub SalvaAlteracaoENovoDependente()
         Dim vnTitular As Integer = CarregaTitular()
         Assert.Same(Main._gPessoa, GetType(FormContribuinte).GetField("_Pessoa", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
