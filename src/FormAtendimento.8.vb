@@ -121,6 +121,7 @@ Partial Public Class FormAtendimento
         Next
         For Each cmb As ComboBox In {cmbMedicoP1, cmbMedicoP2, cmbMedicoAux1, cmbMedicoAux2, cmbMedicoAnestesista}
             cmb.SelectedIndex = -1
+            cmb.Enabled = False
         Next
         DatAlta.Value = Now
         DatBaixa.Value = Now
@@ -707,11 +708,10 @@ Partial Public Class FormAtendimento
         LblGuia.Text = "Guia N. " & IntAutorizacaoHospitalar
         If dsHospitalar.Tables(0).Rows.Count > 0 Then LblDataGuia.Text = CDate(dsHospitalar.Tables(0).Rows(0).Item("dt_alteracao")).ToShortDateString
         'EQUIPE MÉDICA
-        If cmbMedicoP1.Items.Count = 0 Then
-            For Each cmb As ComboBox In {cmbMedicoP1, cmbMedicoP2, cmbMedicoAux1, cmbMedicoAux2, cmbMedicoAnestesista}
-                _t.CarregaCombo(cmb, "SELECT id_prestador, to_ascii(nome,'LATIN1') as nome FROM prestador WHERE tipo_pessoa='F' ORDER BY 2")
-            Next
-        End If
+        For Each cmb As ComboBox In {cmbMedicoP1, cmbMedicoP2, cmbMedicoAux1, cmbMedicoAux2, cmbMedicoAnestesista}
+            If cmb.Items.Count = 0 Then _t.CarregaCombo(cmb, "SELECT id_prestador, to_ascii(nome,'LATIN1') as nome FROM prestador WHERE tipo_pessoa='F' ORDER BY 2")
+            cmb.Enabled = True
+        Next
         BtnGravar.Enabled = True
         If oMedicoConveniado.Modo = 1 Then DatBaixa.Focus()
     End Sub

@@ -163,7 +163,7 @@ Partial Public Class FormAtendimento
     '----------------------------------------------------------------------
 
     '------------------- Variáveis de Digitação Humanizada ----------------
-    Dim vsJustificativa As String
+    Friend vsJustificativa As String
     Dim BolCarregandoCombo As Boolean
 
     Dim ds As DataSet

@@ -201,6 +201,7 @@ Partial Public Class frmMain
         Else
             vbModoOFFLine = True
             vbModoRPJ = True
+            frmAtendimento.vsJustificativa = vsJustificativa
             frmAtendimento.grpSenha.Visible = False
             frmAtendimento.lblSenha.Visible = False
             frmAtendimento.lblSituacao.Text = ""
