@@ -4,6 +4,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+# o programa é do português do Brasil (datas dd/mm/aaaa, vírgula decimal): a cultura do Mono vem do LANG
+cultura="LANG=pt_BR.UTF-8 DOTNET_CLI_UI_LANGUAGE=en"
 
 inicia_postgres() {
   pg_lsclusters -h | grep -q "^15 *main .*online" || pg_ctlcluster 15 main start
@@ -27,7 +29,7 @@ if [ "${1:-}" = test ]; then
   export SOLSALIA_TESTE_TRANSP="Host=localhost;Port=5432;Database=${banco}_transp;Username=solsalia;Password=solsalia;"
   cria_banco "$banco" src/db/solsalia.sql recriar
   cria_banco "${banco}_transp" stubs/transp.sql recriar
-  xvfb-run -a dotnet test tests/Solsalia.Tests.vbproj -nologo
+  env $cultura xvfb-run -a dotnet test tests/Solsalia.Tests.vbproj -nologo
 else
   cria_banco solsalia src/db/solsalia.sql
   cria_banco solsalia_transp stubs/transp.sql
@@ -53,5 +55,5 @@ else
     lpadmin -d PDF
   fi
   exe=src/bin/Debug/net48/Solsalia.exe
-  if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a mono "$exe"; fi
+  if [ -n "${DISPLAY:-}" ]; then env $cultura mono "$exe"; else env $cultura xvfb-run -a mono "$exe"; fi
 fi
