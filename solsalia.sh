@@ -29,7 +29,7 @@ if [ "${1:-}" = test ]; then
   export SOLSALIA_TESTE_TRANSP="Host=localhost;Port=5432;Database=${banco}_transp;Username=solsalia;Password=solsalia;"
   cria_banco "$banco" src/db/solsalia.sql recriar
   cria_banco "${banco}_transp" stubs/transp.sql recriar
-  env $cultura xvfb-run -a dotnet test tests/Solsalia.Tests.vbproj -nologo
+  env $cultura xvfb-run -a dotnet test tests/Solsalia.Tests.vbproj -nologo --blame-hang-timeout 5m --blame-hang-dump-type none
 else
   cria_banco solsalia src/db/solsalia.sql
   cria_banco solsalia_transp stubs/transp.sql

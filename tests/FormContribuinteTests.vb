@@ -168,23 +168,25 @@ Public Class FormContribuinteTests
         Using bmp As New Bitmap(40, 30)
             bmp.Save(vsArquivo, Imaging.ImageFormat.Jpeg)
         End Using
-        ' escolhe o arquivo na janela de arquivos (nome digitado, botão Abrir); depois responde o aviso
+        ' a janela de arquivos do Mono abre na última pasta que guardou ou, se ela não existe mais, na Área de
+        ' Trabalho, e sem pasta existente não aceita nome nenhum
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        ' escolhe o arquivo na janela de arquivos (nome digitado, botão Abrir); depois responde OK ao aviso
         Dim tmArquivo As New Timer With {.Interval = 50}
-        Dim dlgAviso As Dialogos = Nothing
         AddHandler tmArquivo.Tick, Sub()
-                                       For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                           Dim btnAbrir As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
-                                           If btnAbrir Is Nothing Then Continue For
-                                           tmArquivo.Stop()
+                                       Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
+                                       If f Is Nothing Then Return
+                                       Dim btnAbrir As Button = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                                       If btnAbrir Is Nothing Then
+                                           f.DialogResult = DialogResult.OK
+                                       Else
                                            f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = vsArquivo
                                            btnAbrir.PerformClick()
-                                           dlgAviso = New Dialogos()
-                                       Next
+                                       End If
                                    End Sub
         tmArquivo.Start()
         Clica("BtnUploadCPF")
         tmArquivo.Dispose()
-        dlgAviso.Dispose()
         Assert.Equal(1L, Valor("select count(*) from upload where id_tabela_vinculada=@p1 and id_tipo_upload=22", vnId))
         Assert.True(frm.BtnVerCPF.Enabled)
 
