@@ -160,9 +160,7 @@ Public Class ClsAtendimento
         If IdServicoPrincipal > 0 Then
             vnValor = ValorServicoPrincipal
         Else
-            For i As Integer = 0 To IntServico.Length - 1
-                If IntServico(i) <> 0 Then vnValor += DecValor(i)
-            Next
+            vnValor = ValorServicosGrid()
             If VisitaHospitalar Then vnValor += ValorVisitaHospitalar
         End If
 
@@ -227,10 +225,7 @@ Public Class ClsAtendimento
     ''' no histórico.
     ''' </summary>
     Public Function SalvarCorrecoes(ByVal IdAtendimentoCorrecao As Long, ByVal Medico As ClsMedico, ByVal StrJustificativa As String, ByVal IdMedicoOriginal As Integer, ByVal Pessoa As ClsPessoa) As Boolean
-        Dim vnValor As Decimal = 0
-        For i As Integer = 0 To IntServico.Length - 1
-            If IntServico(i) <> 0 Then vnValor += DecValor(i)
-        Next
+        Dim vnValor As Decimal = ValorServicosGrid()
         Dim vsObservacao As String = StrJustificativa
         If IdMedicoOriginal > 0 And IdMedicoOriginal <> Medico.Id Then vsObservacao &= " (prestador " & IdMedicoOriginal & " para " & Medico.Id & ")"
 
@@ -291,6 +286,13 @@ Public Class ClsAtendimento
             End If
         Next
     End Sub
+
+    ' Valor dos serviços do grid (posições com serviço informado)
+    Private Function ValorServicosGrid() As Decimal
+        For i As Integer = 0 To IntServico.Length - 1
+            If IntServico(i) <> 0 Then ValorServicosGrid += DecValor(i)
+        Next
+    End Function
 
     ' CURRENT_DATE (ou vazio) vira Nothing, para o banco usar a data dele; 'yyyy/MM/dd' vira a data
     Private Function DataSQL(ByVal vsData As String) As Object

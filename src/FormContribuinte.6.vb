@@ -269,9 +269,10 @@ Partial Public Class FormContribuinte
     End Function
 
     ''' <summary>
-    ''' Apaga, após confirmação, os documentos do tipo informado da pessoa.
+    ''' Apaga, após confirmação, os documentos do tipo informado da pessoa; apagados, limpa o arquivo e
+    ''' o id do documento na tela e desabilita os controles de ver e apagar.
     ''' </summary>
-    Private Function ApagarDocumento(ByVal IdTipo As Integer) As Boolean
+    Private Function ApagarDocumento(ByVal IdTipo As Integer, ByRef StrNew As String, ByRef IdUpload As Integer, ByVal ParamArray ctlDocumento() As Control) As Boolean
         ApagarDocumento = False
         If _Pessoa.Id = 0 Then
             Exit Function
@@ -286,6 +287,11 @@ Partial Public Class FormContribuinte
         Main._PG.Desconectar()
         If ApagarDocumento Then
             MsgBox("Documento apagado com sucesso.")
+            StrNew = ""
+            IdUpload = 0
+            For Each ctl As Control In ctlDocumento
+                ctl.Enabled = False
+            Next
         End If
     End Function
 
@@ -338,49 +344,23 @@ Partial Public Class FormContribuinte
     End Sub
 
     Private Sub BtnApagarRG_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnApagarRG.Click
-        If ApagarDocumento(21) Then
-            StrNew21 = ""
-            IdUpload21 = 0
-            BtnVerRG.Enabled = False
-            BtnApagarRG.Enabled = False
-        End If
+        ApagarDocumento(21, StrNew21, IdUpload21, BtnVerRG, BtnApagarRG)
     End Sub
 
     Private Sub BtnApagarCPF_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnApagarCPF.Click
-        If ApagarDocumento(22) Then
-            StrNew22 = ""
-            IdUpload22 = 0
-            BtnVerCPF.Enabled = False
-            BtnApagarCPF.Enabled = False
-        End If
+        ApagarDocumento(22, StrNew22, IdUpload22, BtnVerCPF, BtnApagarCPF)
     End Sub
 
     Private Sub BtnApagarEndereco_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnApagarEndereco.Click
-        If ApagarDocumento(24) Then
-            StrNew24 = ""
-            IdUpload24 = 0
-            btnVerEndereco.Enabled = False
-            BtnApagarEndereco.Enabled = False
-        End If
+        ApagarDocumento(24, StrNew24, IdUpload24, btnVerEndereco, BtnApagarEndereco)
     End Sub
 
     Private Sub BtnApagarCargo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnApagarCargo.Click
-        If ApagarDocumento(25) Then
-            StrNew25 = ""
-            IdUpload25 = 0
-            BtnVerCargo.Enabled = False
-            BtnApagarCargo.Enabled = False
-        End If
+        ApagarDocumento(25, StrNew25, IdUpload25, BtnVerCargo, BtnApagarCargo)
     End Sub
 
     Private Sub BtnApagarFoto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnApagarFoto.Click
-        If ApagarDocumento(33) Then
-            StrNewFoto = ""
-            IdUpload33 = 0
-            picPessoa.Image = Nothing
-            picPessoa.Enabled = False
-            BtnApagarFoto.Enabled = False
-        End If
+        If ApagarDocumento(33, StrNewFoto, IdUpload33, picPessoa, BtnApagarFoto) Then picPessoa.Image = Nothing
     End Sub
 
 #End Region

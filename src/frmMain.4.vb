@@ -124,12 +124,7 @@ Partial Public Class frmMain
 
     ' Mantém a linha da sessão na barra de status
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        If _u IsNot Nothing AndAlso _u.vbUsuarioValidado = True Then
-            ToolStripStatusLabel1.Text = "Estação: " & _w.Nome & ", IP: " & _w.IP & ", Usuário: " & _u.Nome
-            If _u.vbUsuarioPrestador = True Then ToolStripStatusLabel1.Text &= ", Perfil: OPERAÇÃO"
-            If _u.vbUsuarioCadastro = True Then ToolStripStatusLabel1.Text &= ", Perfil: CADASTRO"
-            If _u.vbUsuarioSuporte = True Then ToolStripStatusLabel1.Text &= ", Perfil: SUPORTE"
-        End If
+        If _u IsNot Nothing Then AtualizaLinhaSessao()
     End Sub
 
 End Class

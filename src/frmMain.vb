@@ -415,6 +415,11 @@ Partial Public Class frmMain
         End If
         frmLogin.Show()
 
+        AtualizaLinhaSessao()
+    End Sub
+
+    ' A linha da sessão na barra de status: estação, usuário e perfis (também a cada volta do Timer1)
+    Private Sub AtualizaLinhaSessao()
         If _u.vbUsuarioValidado = True Then
             ToolStripStatusLabel1.Text = "Estação: " & _w.Nome & ", IP: " & _w.IP & ", Usuário: " & _u.Nome
             If _u.vbUsuarioPrestador = True Then ToolStripStatusLabel1.Text &= ", Perfil: OPERAÇÃO"
