@@ -60,7 +60,7 @@ Partial Public Class FormContribuinte
             End If
         End If
 
-        'campos na ordem de @p1 a @p19; @p20 é o id_pessoa na alteração
+        'campos na ordem de @p1 a @p21; @p22 é o id_pessoa na alteração; @p23 e @p24 o login e o IP
         Dim vetCampos() As Object = {Trim(CmbMatricula.Text), Trim(txtNome.Text), RetornaSituacao(cmbSituacao), IdDoCombo(cmbSituacaoAuxiliar),
             txtCPF.Text, txtRG.Text, txtEndereco.Text, txtTelefone.Text, txtCelular.Text, IIf(cmbSexo.SelectedIndex = 1, "F", IIf(cmbSexo.SelectedIndex = 0, "M", "")),
             IdDoCombo(cmbEstadoCivil), IdDoCombo(cmbTipoUsuario), IdDoCombo(CmbSecretaria), IdDoCombo(CmbCargo),
