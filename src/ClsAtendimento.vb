@@ -24,7 +24,9 @@ Public Class ClsAtendimento
     Public BolGuiaSemLimite As Boolean = False
     Public VisitaHospitalar As Boolean = False
     Public ValorVisitaHospitalar As Decimal = 0
-    Public DiasInternacao As Integer = 0
+    ' valor_visita da guia (a diária)
+    Public ValorVisitaDiaria As Decimal = 0
+    Private vnDiasInternacao As Integer = 0
     Public DataBaixa As Date
     Public DataAlta As Date
     Public IntDente As Integer = 0
@@ -45,6 +47,20 @@ Public Class ClsAtendimento
 
 #Region "Inicialização e totais"
 
+    ''' <summary>
+    ''' Dias da internação. Informar os dias volta o valor da visita à diária da guia, que o
+    ''' formulário multiplica pelos dias a cada gravação.
+    ''' </summary>
+    Public Property DiasInternacao As Integer
+        Get
+            Return vnDiasInternacao
+        End Get
+        Set(value As Integer)
+            vnDiasInternacao = value
+            ValorVisitaHospitalar = ValorVisitaDiaria
+        End Set
+    End Property
+
     Public Sub Inicializar()
         IdAtendimento = 0
         IdAtendimentoPendente = 0
@@ -62,6 +78,7 @@ Public Class ClsAtendimento
         BolGuiaSemLimite = False
         VisitaHospitalar = False
         ValorVisitaHospitalar = 0
+        ValorVisitaDiaria = 0
         DiasInternacao = 0
         DataBaixa = Nothing
         DataAlta = Nothing
@@ -90,7 +107,7 @@ Public Class ClsAtendimento
         vnTotalServicosGrid = 0
         vnContaServicosGrid = 0
         For i As Integer = 0 To Grid.Rows.Count - 1
-            If Val(Grid.Rows(i).Cells(vnColuna).Value & "") > 0 Then
+            If Grid.Rows(i).Cells(vnColuna).Value > 0 Then
                 vnTotalServicosGrid += CDec(Grid.Rows(i).Cells(vnColuna).Value)
                 vnContaServicosGrid += 1
             End If
@@ -116,7 +133,8 @@ Public Class ClsAtendimento
         IdAutorizacaoHospitalar = linha("id_hospitalar")
         BolGuiaSemLimite = (linha("sem_limite").ToString = "S")
         VisitaHospitalar = (linha("visita_hospitalar").ToString = "S")
-        ValorVisitaHospitalar = Val(linha("valor_visita").ToString)
+        ValorVisitaDiaria = If(IsDBNull(linha("valor_visita")), 0D, CDec(linha("valor_visita")))
+        ValorVisitaHospitalar = ValorVisitaDiaria
         Return IdAutorizacaoHospitalar
     End Function
 
@@ -277,12 +295,15 @@ Public Class ClsAtendimento
         Return vbGravou
     End Function
 
-    ' Serviços do grid (posições com serviço informado)
+    ' Serviços do grid (posições com serviço informado), com as parcelas do prestador e do
+    ' contribuinte do próprio serviço, como no serviço principal
     Private Sub GravaServicosGrid(ByVal vnIdAtendimento As Long)
+        Dim oServico As New ClsServico
         For i As Integer = 0 To IntServico.Length - 1
             If IntServico(i) <> 0 Then
-                _PG.Execute("insert into atendimento_servico (id_atendimento, id_servico, valor, valor_prestador) values (@p1, @p2, @p3, @p3)", False,
-                            vnIdAtendimento, IntServico(i), DecValor(i))
+                oServico.Carregar(IntServico(i), Nothing, 0D, "", Nothing, Nothing)
+                _PG.Execute("insert into atendimento_servico (id_atendimento, id_servico, valor, valor_prestador, valor_contribuinte) values (@p1, @p2, @p3, @p4, @p5)", False,
+                            vnIdAtendimento, IntServico(i), DecValor(i), oServico.ValorPrestador, oServico.ValorContribuinte)
             End If
         Next
     End Sub
@@ -325,13 +346,13 @@ Public Class ClsAtendimento
         e.Graphics.DrawString("Matrícula: " & dr(1).ToString, fTexto, Brushes.Black, x, y) : y += vnLinha
         e.Graphics.DrawString("Paciente: " & dr(2).ToString, fTexto, Brushes.Black, x, y) : y += vnLinha
         e.Graphics.DrawString("Prestador: " & dr(6).ToString & "   Tipo: " & dr(12).ToString & IIf(dr(7).ToString = "P", "   (PENDENTE)", ""), fTexto, Brushes.Black, x, y) : y += vnLinha + 4
-        Dim vsValorTotal As String = FormatNumber(Val(dr(4).ToString), 2, , TriState.True)
+        Dim vsValorTotal As String = FormatNumber(dr(4), 2, , TriState.True)
         Dim vsData As String = IIf(IsDBNull(dr(9)), "", Format(dr(9), "dd/MM/yyyy"))
         Dim vsHora As String = dr(10).ToString
         Dim vsLogin As String = dr(11).ToString
         Do
             e.Graphics.DrawString(dr(3).ToString, fTexto, Brushes.Black, x, y)
-            e.Graphics.DrawString("R$ " & FormatNumber(Val(dr(8).ToString), 2, , TriState.True), fTexto, Brushes.Black, e.MarginBounds.Right - 90, y)
+            e.Graphics.DrawString("R$ " & FormatNumber(dr(8), 2, , TriState.True), fTexto, Brushes.Black, e.MarginBounds.Right - 90, y)
             y += vnLinha
         Loop While dr.Read()
         y += 4

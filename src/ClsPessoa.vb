@@ -93,7 +93,7 @@ Public Class ClsPessoa
         DataNascimentoTitular = Data(r("dt_nascimento_titular"))
         DataGestante = Data(r("dt_gestante"))
         DataConsignacao = Data(r("dt_consignacao"))
-        ValorConsignacao = Val(Texto(r("valor_consignacao")))
+        ValorConsignacao = If(IsDBNull(r("valor_consignacao")), 0D, CDec(r("valor_consignacao")))
         DataLiberaçãoPericia = Data(r("dt_libera_pericia"))
         DataLiberaçãoExtracao3M = Data(r("dt_libera_extracao"))
         DataRecadastramento = Data(r("dt_recadastramento"))

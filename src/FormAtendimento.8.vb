@@ -130,6 +130,8 @@ Partial Public Class FormAtendimento
         chkRegistraSomenteExames.Checked = False
         MskDente.Text = ""
         _Atendimento.Inicializar()
+        ' o último atendimento gravado continua o do botão cancelar (CancelarAtendimento com 0)
+        _Atendimento.IdAtendimento = IdUltimoAtendimento
         'NO PRONTO ATENDIMENTO E NO ODONTOLÓGICO O SERVIÇO PRINCIPAL É ESCOLHIDO A CADA ATENDIMENTO
         If Not oMedicoConveniado Is Nothing AndAlso (oMedicoConveniado.Modo = 4 Or oMedicoConveniado.Dentista) Then
             cmbProcedimento.SelectedIndex = -1

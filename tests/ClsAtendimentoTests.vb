@@ -18,7 +18,7 @@ Public Class ClsAtendimentoTests
 
     Private Function NovoServico(ByVal vsDescricao As String) As Integer
         Dim vnId As Integer = New Random().Next(900000, 999999999)
-        Valor("insert into servico (id_servico, descricao, valor) values (@p1, @p2, 10)", vnId, vsDescricao)
+        Valor("insert into servico (id_servico, descricao, valor, valor_prestador, valor_contribuinte) values (@p1, @p2, 10, 7, 3)", vnId, vsDescricao)
         Return vnId
     End Function
 
@@ -48,7 +48,8 @@ Public Class ClsAtendimentoTests
         Dim vnIdGrid As Long = GravaComGrid(oAtend, oPessoa)
         Assert.True(vnIdGrid > vnId)
         Assert.Equal("P|15.50", Valor("select situacao||'|'||valor from atendimento where id_atendimento=@p1", vnIdGrid))
-        Assert.Equal(2L, Valor("select count(*) from atendimento_servico where id_atendimento=@p1", vnIdGrid))
+        ' as parcelas do prestador e do contribuinte vêm do serviço, como no principal
+        Assert.Equal("2|14.00|6.00", Valor("select count(*)||'|'||sum(valor_prestador)||'|'||sum(valor_contribuinte) from atendimento_servico where id_atendimento=@p1", vnIdGrid))
     End Sub
 
     <Fact>
@@ -92,17 +93,14 @@ Public Class ClsAtendimentoTests
             ' com 0, cancela o último gravado por este objeto
             Assert.True(oAtend.CancelarAtendimento("canc_teste", 0))
         End Using
-        Assert.Equal(CStr(vnServico), CStr(Valor("select string_agg(id_servico::text, ',') from atendimento_servico where id_atendimento=@p1", vnId)))
+        Assert.Equal(vnServico & "|3.00", CStr(Valor("select string_agg(id_servico||'|'||valor_contribuinte, ',') from atendimento_servico where id_atendimento=@p1", vnId)))
         Assert.Equal("30.00|2024-06-03|C", Valor("select valor||'|'||dt_alteracao||'|'||situacao from atendimento where id_atendimento=@p1", vnId))
         Assert.Equal("A,C", Valor("select string_agg(operacao, ',' order by operacao) from historico where tabela='atendimento' and valor=@p1", CStr(vnId)))
         Assert.Equal(1L, Valor("select count(*) from historico where tabela='atendimento' and valor=@p1 and usuario='canc_teste'", CStr(vnId)))
     End Sub
 
-    <Fact>
-    Public Sub ImprimirReciboDesenhaTodosOsServicos()
-        Dim oAtend As New ClsAtendimento
-        Dim vnId As Long = GravaComGrid(oAtend, NovaPessoa())
-        ' a mesma consulta do ImprimirComprovante
+    ' Desenha o comprovante do atendimento com a mesma consulta do ImprimirComprovante
+    Private Function DesenhaRecibo(ByVal oAtend As ClsAtendimento, ByVal vnId As Long) As Bitmap
         _PG.Conectar(False)
         Dim dr As NpgsqlDataReader = _PG.DrQuery("SELECT id_atendimento, p.matricula, to_ascii(p.nome ,'LATIN1') nome_paciente," &
                                                   "to_ascii(s.descricao ,'LATIN1') nome_servico, a.valor, id_juridica, id_medico, " &
@@ -110,22 +108,42 @@ Public Class ClsAtendimentoTests
                                                   " FROM atendimento a inner join atendimento_servico ats using(id_atendimento)" &
                                                   " inner join servico s using(id_servico)" &
                                                   " inner join pessoas p using(id_pessoa)" &
-                                                  " where a.id_atendimento=" & vnId, False)
+                                                  " where a.id_atendimento=" & vnId & " order by ats.valor", False)
         Assert.True(dr.Read())
-        Using bmp As New Bitmap(400, 600), g As Graphics = Graphics.FromImage(bmp)
+        Dim bmp As New Bitmap(400, 600)
+        Using g As Graphics = Graphics.FromImage(bmp)
             g.Clear(Color.White)
             oAtend.ImprimirRecibo(New PrintPageEventArgs(g, New Rectangle(20, 20, 360, 560), New Rectangle(0, 0, 400, 600), New PageSettings()), dr, "Solsalia Versão 1.0.00")
-            ' as duas linhas de serviço foram lidas, e algo foi desenhado
-            Assert.False(dr.Read())
-            Dim vnEscuros As Integer = 0
-            For x As Integer = 0 To bmp.Width - 1 Step 2
-                For y As Integer = 0 To bmp.Height - 1 Step 2
-                    If bmp.GetPixel(x, y).GetBrightness() < 0.5 Then vnEscuros += 1
-                Next
-            Next
-            Assert.True(vnEscuros > 200)
         End Using
+        ' as duas linhas de serviço foram lidas
+        Assert.False(dr.Read())
         _PG.Desconectar()
+        Return bmp
+    End Function
+
+    <Fact>
+    Public Sub ImprimirReciboDesenhaTodosOsServicosComOsCentavos()
+        Dim oAtend As New ClsAtendimento
+        Dim vnId As Long = GravaComGrid(oAtend, NovaPessoa())
+        Dim bmpCentavos As Bitmap = DesenhaRecibo(oAtend, vnId)
+        Dim vnEscuros As Integer = 0
+        For x As Integer = 0 To bmpCentavos.Width - 1 Step 2
+            For y As Integer = 0 To bmpCentavos.Height - 1 Step 2
+                If bmpCentavos.GetPixel(x, y).GetBrightness() < 0.5 Then vnEscuros += 1
+            Next
+        Next
+        Assert.True(vnEscuros > 200)
+        ' 5,50 e o total 15,50 sem os centavos desenham outro comprovante
+        Valor("update atendimento_servico set valor=trunc(valor) where id_atendimento=@p1", vnId)
+        Valor("update atendimento set valor=trunc(valor) where id_atendimento=@p1", vnId)
+        Dim bmpInteiros As Bitmap = DesenhaRecibo(oAtend, vnId)
+        Dim vbDiferentes As Boolean = False
+        For x As Integer = 0 To bmpCentavos.Width - 1
+            For y As Integer = 0 To bmpCentavos.Height - 1
+                If bmpCentavos.GetPixel(x, y) <> bmpInteiros.GetPixel(x, y) Then vbDiferentes = True
+            Next
+        Next
+        Assert.True(vbDiferentes)
     End Sub
 
 End Class

@@ -12,7 +12,7 @@ Public Class ClsPessoaTests
     Public Sub CarregarPessoaTrazDadosDoTitularDaMatricula()
         Dim vsMatricula As String = NovaMatricula()
         Valor("insert into pessoas (matricula, nome, id_tipo_usuario, email, tipo_comunicacao, dt_nascimento, situacao) values (@p1, 'TITULAR TESTE', 2, 'titular@teste.example', 'E', '1970-03-15', 'A') returning id_pessoa", vsMatricula)
-        Dim IdDependente As Integer = Valor("insert into pessoas (matricula, nome, id_tipo_usuario, tipo_comunicacao, dt_nascimento, situacao) values (@p1, 'DEPENDENTE TESTE', 3, 'N', current_date - 3650, 'A') returning id_pessoa", vsMatricula)
+        Dim IdDependente As Integer = Valor("insert into pessoas (matricula, nome, id_tipo_usuario, tipo_comunicacao, dt_nascimento, situacao, valor_consignacao) values (@p1, 'DEPENDENTE TESTE', 3, 'N', current_date - 3650, 'A', 1234.56) returning id_pessoa", vsMatricula)
         Dim IdAutorizacao As Integer = Valor("insert into atendimento_autorizacao (id_pessoa, matricula, sessoes_autorizadas, sessoes_realizadas, situacao, data) values (@p1, @p2, 10, 2, 'A', current_date) returning id_atendimento_autorizacao", IdDependente, vsMatricula)
 
         Dim _Pessoa As New ClsPessoa
@@ -26,6 +26,7 @@ Public Class ClsPessoaTests
         Assert.Equal(#3/15/1970#, _Pessoa.DataNascimentoTitular)
         Assert.True(_Pessoa.Menor12anos)
         Assert.Equal(Date.MinValue, _Pessoa.DataGestante)
+        Assert.Equal(1234.56D, _Pessoa.ValorConsignacao)
         Assert.Equal(1, _Pessoa.AutorizacoesEmAberto)
         Assert.Equal(IdAutorizacao, _Pessoa.AutorizacaoFisioterapia)
     End Sub

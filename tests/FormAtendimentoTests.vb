@@ -46,6 +46,11 @@ Public Class FormAtendimentoTests
         Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
         Dim f As FormAtendimento = AbreFormulario()
         Try
+            ' nada gravado ainda: nada a cancelar
+            Using dlg As New Dialogos()
+                f.BtnExcluir.PerformClick()
+                Assert.Contains("Nenhum atendimento foi gravado para ser cancelado.", dlg.Mensagens)
+            End Using
             f.CmbMatricula.Text = vsMatricula
             Using New Dialogos()
                 Assert.True(f.PesquisaMatricula())
@@ -72,6 +77,13 @@ Public Class FormAtendimentoTests
             ' e o formulário volta a um novo atendimento
             Assert.Equal(0, f._Pessoa.Id)
             Assert.False(f.BtnGravar.Enabled)
+            ' o cancelar depois da gravação cancela o atendimento gravado
+            Dim IdAtendimento As Integer = CInt(BancoTeste.Valor("SELECT id_atendimento FROM atendimento WHERE id_pessoa=@p1", IdPessoa))
+            Using dlg As New Dialogos(DialogResult.Yes)
+                f.BtnExcluir.PerformClick()
+                Assert.Contains("Confirma o cancelamento do atendimento N. " & IdAtendimento & " ?", dlg.Mensagens)
+            End Using
+            Assert.Equal("C", CStr(BancoTeste.Valor("SELECT situacao FROM atendimento WHERE id_atendimento=@p1", IdAtendimento)))
         Finally
             f.Dispose()
         End Try
@@ -142,6 +154,44 @@ Public Class FormAtendimentoTests
                 f.BtnExcluir.PerformClick()
             End Using
             Assert.Equal("C", CStr(BancoTeste.Valor("SELECT situacao FROM atendimento WHERE id_atendimento=@p1", IdAtendimento)))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Guia_hospitalar_grava_a_visita_pelos_dias_uma_vez()
+        Dim IdPrestador As Integer = PreparaPrestador(1, "S", "N")
+        BancoTeste.Valor("UPDATE prestador SET usa_autorizacao_hospitalar='S' WHERE id_prestador=@p1", IdPrestador)
+        Main.oMedicoConveniado = New ClsMedico(IdPrestador)
+        Main._setup.Carregar()
+        Dim vsMatricula As String = Unico()
+        Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
+        BancoTeste.Valor("INSERT INTO hospitalar (id_pessoa, situacao, visita_hospitalar, valor_visita, dt_alteracao) VALUES (@p1, 'A', 'S', 50.75, current_date - 10)", IdPessoa)
+        Dim IdDespesa As Integer = New Random().Next(900000, 999999999)
+        BancoTeste.Valor("INSERT INTO servico (id_servico, descricao, cbhpm_capitulo, valor, teto_atendimentos) VALUES (@p1, 'DIARIAS', @p2, 100, 1)", IdDespesa, "D" & vsMatricula)
+        BancoTeste.Valor("INSERT INTO prestador_servicos (id_prestador, id_servico) VALUES (@p1, @p2)", IdPrestador, IdDespesa)
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            f.CmbMatricula.Text = vsMatricula
+            Using New Dialogos()
+                f.PesquisaMatricula()
+                f.BtnAutorizacao.PerformClick()
+            End Using
+            f.DatBaixa.Value = Date.Today.AddDays(-3)
+            f.DatAlta.Value = Date.Today
+            f.TxtServico.Text = "D" & vsMatricula
+            f.PesquisaServico()
+            f.InserirItemGrid()
+            ' a primeira gravação para no "UpLoad agora ?" (Sim); a segunda grava sem o anexo (Não)
+            Using New Dialogos(DialogResult.Yes)
+                f.BtnGravar.PerformClick()
+            End Using
+            Using New Dialogos(DialogResult.No, DialogResult.OK, "0")
+                f.BtnGravar.PerformClick()
+            End Using
+            ' 4 dias da diária de 50,75 (os centavos também contam)
+            Assert.Equal(203D, CDec(BancoTeste.Valor("SELECT valor_visita_hospitalar FROM atendimento WHERE id_pessoa=@p1", IdPessoa)))
         Finally
             f.Dispose()
         End Try
