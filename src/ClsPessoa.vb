@@ -14,6 +14,8 @@ Public Class ClsPessoa
     Public Property CPF As String = ""
     Public Property RG As String = ""
     Public Property Endereco As String = ""
+    Public Property Bairro As String = ""
+    Public Property Cidade As String = ""
     Public Property Telefone As String = ""
     Public Property Celular As String = ""
     Public Property Sexo As String = ""
@@ -49,7 +51,7 @@ Public Class ClsPessoa
     ''' <summary>Volta ao estado sem pessoa (Id 0).</summary>
     Public Sub Inicializar()
         Id = 0 : Matricula = "" : Nome = "" : NomeTitular = "" : Situacao = "" : SituacaoAuxiliar = ""
-        CPF = "" : RG = "" : Endereco = "" : Telefone = "" : Celular = "" : Sexo = "" : Email = "" : EmailTitular = ""
+        CPF = "" : RG = "" : Endereco = "" : Bairro = "" : Cidade = "" : Telefone = "" : Celular = "" : Sexo = "" : Email = "" : EmailTitular = ""
         TipoComunicacao = "" : TipoComunicacaoTitular = "" : TipoUsuarioId = 0 : EstadoCivilId = 0 : SecretariaId = 0 : CargoId = 0
         DataNascimento = Nothing : DataNascimentoTitular = Nothing : DataGestante = Nothing : DataConsignacao = Nothing
         ValorConsignacao = 0 : DataLiberaçãoPericia = Nothing : DataLiberaçãoExtracao3M = Nothing : DataRecadastramento = Nothing
@@ -78,6 +80,8 @@ Public Class ClsPessoa
         CPF = Texto(r("cpf"))
         RG = Texto(r("rg"))
         Endereco = Texto(r("endereco"))
+        Bairro = Texto(r("bairro"))
+        Cidade = Texto(r("cidade"))
         Telefone = Texto(r("telefone"))
         Celular = Texto(r("num_celular"))
         Sexo = Texto(r("sexo"))

@@ -66,6 +66,8 @@ Partial Public Class FormContribuinte
         txtCPF.Text = _Pessoa.CPF
         txtRG.Text = _Pessoa.RG
         txtEndereco.Text = _Pessoa.Endereco
+        txtBairro.Text = _Pessoa.Bairro
+        txtCidade.Text = _Pessoa.Cidade
         txtTelefone.Text = _Pessoa.Telefone
         txtCelular.Text = _Pessoa.Celular
         If _Pessoa.Sexo = "M" Then
@@ -230,6 +232,9 @@ Partial Public Class FormContribuinte
         End If
 
 
+        'a aba de dependentes ou de proventos aberta passa a mostrar a pessoa carregada
+        TabControl1_Click(TabControl1, EventArgs.Empty)
+
         vbInsert = False
         Result = True
         Me.Cursor = System.Windows.Forms.Cursors.Default
@@ -259,6 +264,7 @@ Partial Public Class FormContribuinte
 #Region "Controle de Formularios"
     Private Sub btnLimpar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLimpar.Click
         vbInsert = True
+        _Pessoa.Inicializar()
         InicializaBotoes()
         CmbMatricula.Focus()
     End Sub

@@ -60,7 +60,7 @@ Partial Public Class FormContribuinte
             End If
         End If
 
-        'campos na ordem de @p1 a @p21; @p22 é o id_pessoa na alteração; @p23 e @p24 o login e o IP
+        'campos na ordem de @p1 a @p21; @p22 é o id_pessoa na alteração; @p23 e @p24 o login e o IP; @p25 e @p26 o bairro e a cidade
         Dim vetCampos() As Object = {Trim(CmbMatricula.Text), Trim(txtNome.Text), RetornaSituacao(cmbSituacao), IdDoCombo(cmbSituacaoAuxiliar),
             txtCPF.Text, txtRG.Text, txtEndereco.Text, txtTelefone.Text, txtCelular.Text, IIf(cmbSexo.SelectedIndex = 1, "F", IIf(cmbSexo.SelectedIndex = 0, "M", "")),
             IdDoCombo(cmbEstadoCivil), IdDoCombo(cmbTipoUsuario), IdDoCombo(CmbSecretaria), IdDoCombo(CmbCargo),
@@ -73,9 +73,9 @@ Partial Public Class FormContribuinte
 
         Main._PG.Execute("begin", True)
         If vbInsert Then
-            Main._PG.Execute("insert into pessoas (matricula, nome, situacao, situacao_auxiliar, cpf, rg, endereco, telefone, num_celular, sexo, id_estado_civil, id_tipo_usuario, id_secretaria, id_cargo, tipo_comunicacao, dt_nascimento, email, dt_gestante, valor_consignacao, dt_consignacao, dt_libera_pericia, login, ip, dt_alteracao, hr_alteracao) " &
-                             "values (@p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p23, @p24, current_date, substring(cast(current_timestamp as text) from 12 for 5))", True,
-                             vetCampos.Concat({Main._u.Login, Main._t.ObtemEnderecoIP}).ToArray())
+            Main._PG.Execute("insert into pessoas (matricula, nome, situacao, situacao_auxiliar, cpf, rg, endereco, telefone, num_celular, sexo, id_estado_civil, id_tipo_usuario, id_secretaria, id_cargo, tipo_comunicacao, dt_nascimento, email, dt_gestante, valor_consignacao, dt_consignacao, dt_libera_pericia, login, ip, bairro, cidade, dt_alteracao, hr_alteracao) " &
+                             "values (@p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, @p17, @p18, @p19, @p20, @p21, @p23, @p24, @p25, @p26, current_date, substring(cast(current_timestamp as text) from 12 for 5))", True,
+                             vetCampos.Concat({Main._u.Login, Main._t.ObtemEnderecoIP, txtBairro.Text, txtCidade.Text}).ToArray())
             drGeneric = Main._PG.DrQuery("select lastval()", True)
             If drGeneric.Read() Then
                 IdNovo = drGeneric(0)
@@ -83,8 +83,8 @@ Partial Public Class FormContribuinte
         Else
             IdNovo = _Pessoa.Id
             Main._PG.Execute("update pessoas set matricula=@p1, nome=@p2, situacao=@p3, situacao_auxiliar=@p4, cpf=@p5, rg=@p6, endereco=@p7, telefone=@p8, num_celular=@p9, sexo=@p10, id_estado_civil=@p11, id_tipo_usuario=@p12, id_secretaria=@p13, id_cargo=@p14, " &
-                             "tipo_comunicacao=@p15, dt_nascimento=@p16, email=@p17, dt_gestante=@p18, valor_consignacao=@p19, dt_consignacao=@p20, dt_libera_pericia=@p21, login=@p23, ip=@p24, dt_alteracao=current_date, hr_alteracao=substring(cast(current_timestamp as text) from 12 for 5) where id_pessoa=@p22", True,
-                             vetCampos.Concat({Main._u.Login, Main._t.ObtemEnderecoIP}).ToArray())
+                             "tipo_comunicacao=@p15, dt_nascimento=@p16, email=@p17, dt_gestante=@p18, valor_consignacao=@p19, dt_consignacao=@p20, dt_libera_pericia=@p21, login=@p23, ip=@p24, bairro=@p25, cidade=@p26, dt_alteracao=current_date, hr_alteracao=substring(cast(current_timestamp as text) from 12 for 5) where id_pessoa=@p22", True,
+                             vetCampos.Concat({Main._u.Login, Main._t.ObtemEnderecoIP, txtBairro.Text, txtCidade.Text}).ToArray())
         End If
         drGeneric = Nothing
         Main._PG.Execute("insert into alteracao (id_usuario, motivo, reativo, login, ip, dt_alteracao, hr_alteracao) values (@p1, @p2, 'N', @p3, @p4, current_date, substring(cast(current_timestamp as text) from 12 for 5))", True,

@@ -86,10 +86,16 @@ Public Class FormContribuinteTests
         Dim vnId As Integer = Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario, cpf, dt_nascimento, sexo, num_celular, email) " &
                                     "values (@p1, @p2, 'A', 2, @p3, '1980-05-10', 'M', @p4, @p5) returning id_pessoa",
                                     vsUnico, "TITULAR " & vsUnico, CPFValido(vsUnico & "1"), "11" & vsUnico, "t" & vsUnico & "@exemplo.test")
-        Ctl(Of ComboBox)("CmbMatricula").Text = vsUnico
-        Dispara(Ctl(Of ComboBox)("CmbMatricula"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Carrega(vsUnico)
         Return vnId
     End Function
+
+    ' carrega no formulário a pessoa da matricula (Enter), sem o filtro do nome da pessoa anterior
+    Private Sub Carrega(ByVal vsMatricula As String)
+        frm.txtNome.Text = ""
+        Ctl(Of ComboBox)("CmbMatricula").Text = vsMatricula
+        Dispara(Ctl(Of ComboBox)("CmbMatricula"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
 #End Region
 
     <Fact>
@@ -159,6 +165,61 @@ Public Class FormContribuinteTests
         frm.TabControl1.SelectedTab = frm.TabDependentes
         Clica("TabControl1")
         Assert.Equal(2, frm.GrdDependentes.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub BairroECidadeSalvosEMostrados()
+        Dim vnId As Integer = CarregaTitular()
+        frm.txtBairro.Text = "CENTRO"
+        frm.txtCidade.Text = "VILA NOVA"
+        Using New Dialogos("mudou de cidade")
+            Clica("BtnSalvar")
+        End Using
+        Assert.Equal("CENTRO/VILA NOVA", Valor("select concat(bairro, '/', cidade) from pessoas where id_pessoa=@p1", vnId))
+
+        Clica("BtnLimpar")
+        Carrega(vsUnico)
+        Assert.Equal("CENTRO", frm.txtBairro.Text)
+        Assert.Equal("VILA NOVA", frm.txtCidade.Text)
+    End Sub
+
+    <Fact>
+    Public Sub LimparDeixaSemContribuinteAteNovaCarga()
+        CarregaTitular()
+        Clica("BtnLimpar")
+        Using dlg As New Dialogos(DialogResult.No)
+            Clica("BtnExclui")
+            Assert.Contains("Selecione um contribuinte", dlg.Mensagens)
+        End Using
+
+        Carrega(vsUnico)
+        Using dlg As New Dialogos(DialogResult.No)
+            Clica("BtnExclui")
+            Assert.Contains("Confirma a exclusão do contribuinte TITULAR " & vsUnico & " ?", dlg.Mensagens)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AbasAbertasMostramAPessoaCarregada()
+        ' a matricula do titular tem também um dependente; B e C são titulares sós, só B com provento
+        CarregaTitular()
+        Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario) values (@p1, @p2, 'A', 1)", vsUnico, "DEPENDENTE " & vsUnico)
+        For Each vsMatricula As String In {"B" & vsUnico, "C" & vsUnico}
+            Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario) values (@p1, @p1, 'A', 2)", vsMatricula)
+        Next
+        Valor("insert into pessoas_proventos (matricula, ano, mes, tipo, valor) values (@p1, 2024, 1, 'T', 100)", "B" & vsUnico)
+
+        frm.TabControl1.SelectedTab = frm.TabDependentes
+        Clica("TabControl1")
+        Assert.Equal(2, frm.GrdDependentes.Rows.Count)
+        Carrega("B" & vsUnico)
+        Assert.Equal(1, frm.GrdDependentes.Rows.Count)
+
+        frm.TabControl1.SelectedTab = Ctl(Of TabPage)("TabProventos")
+        Clica("TabControl1")
+        Assert.Equal(1, frm.GrdProventos.Rows.Count)
+        Carrega("C" & vsUnico)
+        Assert.Equal(0, frm.GrdProventos.Rows.Count)
     End Sub
 
     <Fact>
