@@ -4,6 +4,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+# o navegador substituto (stubs/Navegador/xdg-open) recebe os endereços e arquivos que o programa abre
+export PATH="$PWD/stubs/Navegador:$PATH"
 # o programa é do português do Brasil (datas dd/mm/aaaa, vírgula decimal): a cultura do Mono vem do LANG
 cultura="LANG=pt_BR.UTF-8 DOTNET_CLI_UI_LANGUAGE=en"
 

@@ -13,7 +13,8 @@ Imports System.Text.RegularExpressions
 ''' </summary>
 Public Class ClsBancoNPG
 
-    Private vsConexao As String
+    ' o texto da conexão; Opções › POOL de conexão troca o do _PG
+    Public vsConexao As String
     Private cnPrincipal As NpgsqlConnection
     Private drPrincipal As NpgsqlDataReader
     ' leitores abertos em conexões próprias, com o método e o ponto do código que os pediu

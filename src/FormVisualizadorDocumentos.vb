@@ -46,7 +46,7 @@ Public Class FormVisualizadorDocumentos
     End Sub
 
     Private Sub BtnBrowser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnBrowser.Click
-        Process.Start(StrImagem)
+        AbreEndereco(StrImagem)
     End Sub
 
     Private Sub FormVisualizadorDocumentos_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize

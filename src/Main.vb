@@ -97,6 +97,19 @@ Module Main
     End Sub
 
     ''' <summary>
+    ''' Abre o endereço (página web ou arquivo) no programa da área de trabalho, como Process.Start(endereço)
+    ''' no Windows. O Mono 6 não entrega mais o endereço ao xdg-open (mono/mono#19836) e lança
+    ''' Win32Exception: fora do Windows o endereço vai direto ao xdg-open do PATH.
+    ''' </summary>
+    Public Sub AbreEndereco(ByVal vsEndereco As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & vsEndereco & """")
+        Else
+            Process.Start(vsEndereco)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' O documento mais recente do tipo IdTipoUpload vinculado a IdVinculado (tabela upload);
     ''' Nothing quando não há.
     ''' </summary>
@@ -109,7 +122,8 @@ Module Main
     ''' <summary>
     ''' Mostra um documento: com vsArquivo, o arquivo em FormVisualizadorDocumentos; com IdVinculado,
     ''' o documento do tipo vnTipoOuUpload vinculado a ele; com IdVinculado 0, o upload de id
-    ''' vnTipoOuUpload. Os guardados vão para formExibeDocumento.
+    ''' vnTipoOuUpload. Os guardados vão para formExibeDocumento; um PDF, que ele não mostra, vai num
+    ''' arquivo temporário ao visualizador da área de trabalho.
     ''' </summary>
     Public Sub MostraDocumento(ByVal vnTipoOuUpload As Integer, ByVal vsArquivo As String, ByVal IdVinculado As Integer)
         If vsArquivo <> "" Then
@@ -128,6 +142,13 @@ Module Main
         End If
         If bDocumento Is Nothing Then
             MsgBox("Documento não encontrado.", MsgBoxStyle.Information)
+            Exit Sub
+        End If
+
+        If Text.Encoding.ASCII.GetString(bDocumento.Take(4).ToArray()) = "%PDF" Then
+            Dim vsArquivoPDF As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
+            IO.File.WriteAllBytes(vsArquivoPDF, bDocumento)
+            AbreEndereco(vsArquivoPDF)
             Exit Sub
         End If
 

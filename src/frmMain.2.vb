@@ -676,8 +676,8 @@ Partial Public Class frmMain
             End If
 
             Dim strWhere As String = ""
-            If cmd = "atualizaproventosmatricula" Then
-                strWhere = " and matricula='" & CDbl(cmd) - CDbl(cmd.Substring(26)) & "'"
+            If cmd.StartsWith("atualizaproventosmatricula") Then
+                strWhere = " and matricula='" & cmd.Substring(26) & "'"
             End If
 
 

@@ -166,6 +166,7 @@ Partial Class frmMain
         '
         'AutorizaçãoRemotaToolStripMenuItem
         '
+        Me.AutorizaçãoRemotaToolStripMenuItem.Enabled = False
         Me.AutorizaçãoRemotaToolStripMenuItem.Name = "AutorizaçãoRemotaToolStripMenuItem"
         Me.AutorizaçãoRemotaToolStripMenuItem.Size = New System.Drawing.Size(360, 22)
         Me.AutorizaçãoRemotaToolStripMenuItem.Text = "Autorização Remota"
@@ -356,9 +357,9 @@ Partial Class frmMain
         'BtnGoogleMaps
         '
         Me.BtnGoogleMaps.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BtnGoogleMaps.Location = New System.Drawing.Point(786, 30)
+        Me.BtnGoogleMaps.Location = New System.Drawing.Point(786, 0)
         Me.BtnGoogleMaps.Name = "BtnGoogleMaps"
-        Me.BtnGoogleMaps.Size = New System.Drawing.Size(70, 30)
+        Me.BtnGoogleMaps.Size = New System.Drawing.Size(70, 24)
         Me.BtnGoogleMaps.TabIndex = 3
         Me.BtnGoogleMaps.Text = "Mapa"
         Me.BtnGoogleMaps.UseVisualStyleBackColor = True
@@ -366,9 +367,9 @@ Partial Class frmMain
         'BtnAnyDesk
         '
         Me.BtnAnyDesk.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BtnAnyDesk.Location = New System.Drawing.Point(856, 30)
+        Me.BtnAnyDesk.Location = New System.Drawing.Point(856, 0)
         Me.BtnAnyDesk.Name = "BtnAnyDesk"
-        Me.BtnAnyDesk.Size = New System.Drawing.Size(70, 30)
+        Me.BtnAnyDesk.Size = New System.Drawing.Size(70, 24)
         Me.BtnAnyDesk.TabIndex = 4
         Me.BtnAnyDesk.Text = "AnyDesk"
         Me.BtnAnyDesk.UseVisualStyleBackColor = True
@@ -376,9 +377,9 @@ Partial Class frmMain
         'BtnAutoAjuda
         '
         Me.BtnAutoAjuda.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.BtnAutoAjuda.Location = New System.Drawing.Point(926, 30)
+        Me.BtnAutoAjuda.Location = New System.Drawing.Point(926, 0)
         Me.BtnAutoAjuda.Name = "BtnAutoAjuda"
-        Me.BtnAutoAjuda.Size = New System.Drawing.Size(70, 30)
+        Me.BtnAutoAjuda.Size = New System.Drawing.Size(70, 24)
         Me.BtnAutoAjuda.TabIndex = 5
         Me.BtnAutoAjuda.Text = "Ajuda"
         Me.BtnAutoAjuda.UseVisualStyleBackColor = True

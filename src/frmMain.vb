@@ -12,7 +12,6 @@ Partial Public Class frmMain
 
     Public drGeneric As NpgsqlDataReader
     Dim vsRetorno As String
-    Dim idGlo_Medico As Integer
     Dim _Pessoa As ClsPessoa
 
     Dim vsJustificativa As String
@@ -35,6 +34,7 @@ Partial Public Class frmMain
             StrConection_NPG_SolsaliaInterno = Replace(StrConection_NPG_SolsaliaInterno, "pooling=false", "")
             oMedicoConveniado.PoolDeConexao = True
         End If
+        _PG.vsConexao = StrConection_NPG_Solsalia
 
     End Sub
 
@@ -78,6 +78,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
+        If frmAtendimento Is Nothing OrElse frmAtendimento.IsDisposed Then ChamaAtendimento()
         If oMedicoConveniado.OrdemClassificacaoServicos = "A" Then
             oMedicoConveniado.OrdemClassificacaoServicos = "C"
         Else
@@ -191,6 +192,7 @@ Partial Public Class frmMain
             MsgBox("O prestador  " & oMedicoConveniado.Nome & " não tem autorizão para digitação de Registros Off Line. Para liberação entre em contato com a PELRENOR. ")
             Exit Sub
         End If
+        If frmAtendimento Is Nothing OrElse frmAtendimento.IsDisposed Then ChamaAtendimento()
         vsJustificativa = InputBox("Informe uma justificativa para esses registros sem a identificação biométrica.")
         If Trim(vsJustificativa) = "" Then
             MsgBox("Obrigatório informar uma justificativa")
@@ -225,14 +227,14 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        System.Diagnostics.Process.Start("http://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(idGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
+        AbreEndereco("http://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(idGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
     End Sub
 
     Private Sub BtnGoogleMaps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGoogleMaps.Click
         If oMedicoConveniado.Endereco = "" Then
             MsgBox("Endereço não disponível")
         Else
-            System.Diagnostics.Process.Start("http://maps.google.com/maps?q=Dormelia,+RS+,+," & oMedicoConveniado.Endereco)
+            AbreEndereco("http://maps.google.com/maps?q=Dormelia,+RS+,+," & oMedicoConveniado.Endereco)
         End If
     End Sub
 
@@ -393,12 +395,12 @@ Partial Public Class frmMain
     Private Sub StatusStrip1_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles StatusStrip1.ItemClicked
 
         If e.ClickedItem.Name = "ToolStripSplitButton1" Then
-            System.Diagnostics.Process.Start("http://www.municipio.example")
+            AbreEndereco("http://www.municipio.example")
             Exit Sub
         End If
 
         If e.ClickedItem.Name = "ToolStripSplitButton2" Then
-            System.Diagnostics.Process.Start("https://www.municipio.example/informatica")
+            AbreEndereco("https://www.municipio.example/informatica")
             Exit Sub
         End If
 

@@ -203,6 +203,20 @@ Public Class FormContribuinteTests
     End Sub
 
     <Fact>
+    Public Sub DocumentoPDFVaiAoVisualizadorDaAreaDeTrabalho()
+        Dim vnId As Integer = CarregaTitular()
+        Dim bPDF As Byte() = Text.Encoding.ASCII.GetBytes("%PDF-1.4 cpf " & vsUnico)
+        Valor("insert into upload (id_tipo_upload, id_tabela_vinculada, imagem) values (22, @p1, @p2)", vnId, bPDF)
+        Dispara(Ctl(Of ComboBox)("CmbMatricula"), "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Using New Dialogos()
+            ' o arquivo temporário com o PDF vai ao navegador substituto; o formExibeDocumento não abre
+            Dim vsArquivo As String = EnderecoAberto(Sub() Clica("BtnVerCPF"))
+            Assert.Equal(bPDF, IO.File.ReadAllBytes(vsArquivo))
+        End Using
+        Assert.Empty(Application.OpenForms.OfType(Of formExibeDocumento)())
+    End Sub
+
+    <Fact>
     Public Sub BiometriaCadastradaPelaImagemEIdentificada()
         Dim vnId As Integer = CarregaTitular()
         Espera(Function() frm.lblSituacao.Text = "Conectado")

@@ -1,11 +1,14 @@
 ''' <summary>
-''' frmMain: o gráfico de atendimentos e o upload da planilha de fechamento.
+''' frmMain: o gráfico de atendimentos, o upload da planilha de fechamento e os itens dos menus.
 ''' </summary>
 Public Class FrmMainTests
 
     Public Sub New()
         BancoTeste.Prepara()
+        Main._s = New ClsSessao
         Main._t = New cTools
+        Main._setup = New ClsSetup
+        Main._util = New ClsUtil
         Main._u = New ClsUsuario With {.Login = "teste"}
         Dim IdPrestador As Integer = Valor("insert into prestador (nome) values ('Prestador Gráfico') returning id_prestador")
         Main.oMedicoConveniado = New ClsMedico(0) With {.Id = IdPrestador}
@@ -36,6 +39,80 @@ Public Class FrmMainTests
             Assert.True(frm.GravaPlanilhaFechamento(StrArquivo))
         End Using
         Assert.Equal(IO.Path.GetFileName(StrArquivo), Valor("select arquivo from upload where id_prestador=@p1 and id_tipo_upload=@p2", oMedicoConveniado.Id, frmMain.IdTipoUploadPlanilhaFechamento))
+    End Sub
+
+    ''' <summary>Usuário de um prestador novo (modo 2, digitação off-line liberada), logado como no início do programa.</summary>
+    Private Function LoginDePrestador() As Integer
+        Dim vsLogin As String = "fm" & Guid.NewGuid().ToString("N").Substring(0, 12)
+        Dim IdPrestador As Integer = Valor("insert into prestador (nome, modo, libera_digitacao_offline) values ('Prestador Menu', 2, 'S') returning id_prestador")
+        Valor("insert into usuario (login, senha, nome, perfil, id_prestador) values (@p1, 'x9', 'Prestador Menu', 'O', @p2)", vsLogin, IdPrestador)
+        Using frm As New frmLogin
+            Assert.True(frm.ValidaLogin(vsLogin, "x9"))
+        End Using
+        Return IdPrestador
+    End Function
+
+    <Fact>
+    Public Sub AjusteDeProventosPorMatriculaImportaSoAMatricula()
+        Main._u = New ClsUsuario With {.Login = "suporte", .vbUsuarioSuporte = True}
+        Main._w = New ClsWorkstation With {.IP = "127.0.0.1"}
+        Main.StrConection_NPG_Transp = Environment.GetEnvironmentVariable("SOLSALIA_TESTE_TRANSP")
+        Dim vsMatricula As String = CStr(New Random().Next(10000000, 99999999))
+        Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario) values (@p1, 'TITULAR A', 'A', 2), (@p1 || '1', 'TITULAR B', 'A', 2)", vsMatricula)
+        Using cn As New NpgsqlConnection(Main.StrConection_NPG_Transp)
+            cn.Open()
+            Dim cmd As New NpgsqlCommand("insert into portaldoservidor.contracheques (matr_externa, ano_ref, mes_ref_item, id_contrato_rh, id_simulacao, descr_simulacao, tipo_pgto_item, cod_rubrica, vl_pgto) " &
+                                         "values (@p1, @p2, 1, 7, 1, 'MENSAL', 1, 1, 1500), (@p1 || '1', @p2, 1, 8, 1, 'MENSAL', 1, 1, 900)", cn)
+            cmd.Parameters.AddWithValue("p1", vsMatricula)
+            cmd.Parameters.AddWithValue("p2", Today.Year)
+            cmd.ExecuteNonQuery()
+        End Using
+
+        Using New Dialogos("atualizaproventosmatricula" & vsMatricula, DialogResult.Yes, "01/" & Today.Year)
+            Using frm As New frmMain
+                frm.AjustesEspeciaisToolStripMenuItem.PerformClick()
+            End Using
+        End Using
+        Assert.Equal(1500D, CDec(Valor("select sum(valor) from pessoas_proventos where matricula=@p1 and ano=@p2 and mes=1", vsMatricula, Today.Year)))
+        Assert.Equal(0L, Valor("select count(*) from pessoas_proventos where matricula=@p1", vsMatricula & "1"))
+    End Sub
+
+    <Fact>
+    Public Sub MensagensLevaOPrestadorDoUsuario()
+        Dim IdPrestador As Integer = LoginDePrestador()
+        Using frm As New frmMain
+            Dim vsEndereco As String = EnderecoAberto(Sub() frm.ToolStripMenuItem3.PerformClick())
+            Assert.Contains("form_id_medico=" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(CStr(IdPrestador))) & "&", vsEndereco)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MarcacaoOffLineComAtendimentoAindaFechado()
+        LoginDePrestador()
+        Using frm As New frmMain
+            frm.Show()
+            ' o Atendimento abre com o alerta da documentação do prestador; depois vem a justificativa
+            Using New Dialogos(DialogResult.OK, "paciente sem leitor na visita")
+                frm.MarcaçãoOFFLineToolStripMenuItem.PerformClick()
+            End Using
+            Assert.True(frm.frmAtendimento.Visible)
+            Assert.Equal("paciente sem leitor na visita", frm.frmAtendimento.vsJustificativa)
+            Assert.True(frm.frmAtendimento.BtnGravar.Enabled)
+        End Using
+        Main.vbModoOFFLine = False
+        Main.vbModoRPJ = False
+    End Sub
+
+    <Fact>
+    Public Sub PoolDeConexaoValeParaAsConexoesDoPG()
+        ' com o pool, a conexão devolvida volta na próxima (o mesmo processo do servidor); sem ele, cada uma é nova
+        Dim fnProcesso As Func(Of Object) = Function() _PG.DsQuery("select pg_backend_pid()").Tables(0).Rows(0)(0)
+        Using frm As New frmMain
+            frm.PoolDeConexãoToolStripMenuItem.PerformClick()
+            Assert.NotEqual(fnProcesso(), fnProcesso())
+            frm.PoolDeConexãoToolStripMenuItem.PerformClick()
+            Assert.Equal(fnProcesso(), fnProcesso())
+        End Using
     End Sub
 
 End Class

@@ -1,7 +1,8 @@
 Imports System.Net
 
 ''' <summary>
-''' Servidores mínimos em localhost que os testes escutam: o SMTP e o provedor de SMS.
+''' Servidores mínimos em localhost que os testes escutam (o SMTP e o provedor de SMS) e o registro do
+''' navegador substituto.
 ''' </summary>
 Public Module ServidoresTeste
 
@@ -58,6 +59,22 @@ Public Module ServidoresTeste
                                             ctx.Response.Close()
                                             Return vsRecebido
                                         End Function)
+    End Function
+
+    ''' <summary>
+    ''' Executa vAcao e devolve o endereço que o navegador substituto (stubs/Navegador, no PATH que o comando
+    ''' de testes põe) anotou em seguida; "" quando nenhum chega em 5 s.
+    ''' </summary>
+    Public Function EnderecoAberto(ByVal vAcao As Action) As String
+        Dim vsRegistro As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "Navegador", "navegador.log")
+        Dim vnAntes As Integer = If(IO.File.Exists(vsRegistro), IO.File.ReadAllLines(vsRegistro).Length, 0)
+        vAcao()
+        For i As Integer = 1 To 50
+            Dim vsLinhas() As String = If(IO.File.Exists(vsRegistro), IO.File.ReadAllLines(vsRegistro), {})
+            If vsLinhas.Length > vnAntes Then Return vsLinhas(vnAntes)
+            Threading.Thread.Sleep(100)
+        Next
+        Return ""
     End Function
 
 End Module
