@@ -350,9 +350,11 @@ Public Class ClsAtendimento
         Dim vsData As String = IIf(IsDBNull(dr(9)), "", Format(dr(9), "dd/MM/yyyy"))
         Dim vsHora As String = dr(10).ToString
         Dim vsLogin As String = dr(11).ToString
+        ' o valor do serviço no meio da linha: o Mono imprime em pontos (1/72"), e a margem direita
+        ' (MarginBounds.Right, em 1/100") cairia fora da página
         Do
             e.Graphics.DrawString(dr(3).ToString, fTexto, Brushes.Black, x, y)
-            e.Graphics.DrawString("R$ " & FormatNumber(dr(8), 2, , TriState.True), fTexto, Brushes.Black, e.MarginBounds.Right - 90, y)
+            e.Graphics.DrawString("R$ " & FormatNumber(dr(8), 2, , TriState.True), fTexto, Brushes.Black, x + e.MarginBounds.Width \ 2, y)
             y += vnLinha
         Loop While dr.Read()
         y += 4
