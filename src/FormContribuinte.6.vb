@@ -125,7 +125,6 @@ Partial Public Class FormContribuinte
 
         If Main._PG.RetornoExecute Then
             MsgBox("Contribuinte excluído com sucesso.")
-            _Pessoa.Inicializar()
             Main._gPessoa = Nothing
             btnLimpar_Click(sender, e)
         End If
