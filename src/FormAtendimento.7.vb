@@ -289,27 +289,27 @@ VerificaPendencias:
 
 
     Private Sub PicEstrelaCheia1_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia1.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaCheia2_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia2.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaCheia3_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia3.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaCheia4_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia4.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaCheia5_Click(sender As Object, e As EventArgs) Handles PicEstrelaCheia5.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaVazia1_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia1.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub grpStatus_Enter(sender As Object, e As EventArgs) Handles grpStatus.Enter
@@ -321,19 +321,19 @@ VerificaPendencias:
     End Sub
 
     Private Sub PicEstrelaVazia2_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia2.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaVazia3_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia3.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaVazia4_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia4.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicEstrelaVazia5_Click(sender As Object, e As EventArgs) Handles PicEstrelaVazia5.Click
-        System.Diagnostics.Process.Start(Avaliacao_Ahref)
+        AbreEndereco(Avaliacao_Ahref)
     End Sub
 
     Private Sub PicPrestador_Click(sender As Object, e As EventArgs) Handles PicPrestador.Click

@@ -198,6 +198,20 @@ Public Class FormAtendimentoTests
     End Sub
 
     <Fact>
+    Public Sub Estrela_da_avaliacao_abre_a_pagina_do_prestador()
+        Dim IdPrestador As Integer = PreparaPrestador(2, "N", "N")
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            Dim vsId As String = "viewAtendimentoAvaliaçoes.php?id=" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(CStr(IdPrestador))) & "&"
+            For Each oEstrela As PictureBox In {f.PicEstrelaVazia1, f.PicEstrelaCheia5}
+                Assert.Contains(vsId, EnderecoAberto(Sub() GetType(PictureBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oEstrela, {EventArgs.Empty})))
+            Next
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Relatorio_de_fisioterapia_escreve_as_sessoes()
         Dim IdPrestador As Integer = PreparaPrestador(2, "N", "N")
         Dim vsMatricula As String = Unico()
