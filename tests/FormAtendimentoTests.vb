@@ -204,7 +204,7 @@ Public Class FormAtendimentoTests
         Try
             Dim vsId As String = "viewAtendimentoAvaliaçoes.php?id=" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(CStr(IdPrestador))) & "&"
             For Each oEstrela As PictureBox In {f.PicEstrelaVazia1, f.PicEstrelaCheia5}
-                Assert.Contains(vsId, EnderecoAberto(Sub() GetType(PictureBox).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(oEstrela, {EventArgs.Empty})))
+                Assert.Contains(vsId, EnderecoAberto(Sub() Dispara(oEstrela, "OnClick", EventArgs.Empty)))
             Next
         Finally
             f.Dispose()

@@ -35,12 +35,6 @@ Public Class FormContribuinteTests
         Return CType(frm.Controls.Find(vsNome, True)(0), T)
     End Function
 
-    ' o evento como o Windows Forms o dispara (controles privados do formulário incluídos)
-    Private Sub Dispara(ByVal oCtl As Control, ByVal vsMetodo As String, ByVal oArgs As EventArgs)
-        oCtl.GetType().GetMethod(vsMetodo, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {oArgs.GetType()}, Nothing).Invoke(oCtl, {oArgs})
-        Application.DoEvents()
-    End Sub
-
     Private Sub Clica(ByVal vsNome As String)
         Dispara(Ctl(Of Control)(vsNome), "OnClick", EventArgs.Empty)
     End Sub

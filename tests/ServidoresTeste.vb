@@ -2,7 +2,7 @@ Imports System.Net
 
 ''' <summary>
 ''' Servidores mínimos em localhost que os testes escutam (o SMTP e o provedor de SMS) e o registro do
-''' navegador substituto.
+''' navegador substituto; o disparo de um evento de controle.
 ''' </summary>
 Public Module ServidoresTeste
 
@@ -60,6 +60,12 @@ Public Module ServidoresTeste
                                             Return vsRecebido
                                         End Function)
     End Function
+
+    ' o evento como o Windows Forms o dispara (controles privados do formulário incluídos)
+    Public Sub Dispara(ByVal oCtl As Control, ByVal vsMetodo As String, ByVal oArgs As EventArgs)
+        oCtl.GetType().GetMethod(vsMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {oArgs.GetType()}, Nothing).Invoke(oCtl, {oArgs})
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>
     ''' Executa vAcao e devolve o endereço que o navegador substituto (stubs/Navegador, no PATH que o comando
