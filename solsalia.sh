@@ -10,7 +10,12 @@ export PATH="$PWD/stubs/Navegador:$PATH"
 cultura="LANG=pt_BR.UTF-8 DOTNET_CLI_UI_LANGUAGE=en"
 
 inicia_postgres() {
-  pg_lsclusters -h | grep -q "^15 *main .*online" || pg_ctlcluster 15 main start
+  if ! pg_lsclusters -h | grep -q "^15 *main .*online"; then
+    # com o cluster parado, a trava do socket é de um servidor que não se encerrou (máquina restaurada);
+    # o pid dela pode ser agora de outro processo, e então o servidor não inicia
+    rm -f /var/run/postgresql/.s.PGSQL.5432 /var/run/postgresql/.s.PGSQL.5432.lock
+    pg_ctlcluster 15 main start
+  fi
   su postgres -c "psql -tAc \"select 1 from pg_roles where rolname='solsalia'\"" | grep -q 1 ||
     su postgres -c "psql -qc \"create role solsalia login password 'solsalia'\""
 }
