@@ -214,7 +214,7 @@ Partial Public Class FormAtendimento
             Me.PicEstrelaVazia5.Visible = True
 
 
-            Avaliacao_Ahref = "http://sistema.example/php/viewAtendimentoAvaliaçoes.php?" & "id=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(iIdGED.ToString)) & "&origem=Solsalia&" & "u=" & _s.CriptaLogin(_u.Login, _u.Senha)
+            Avaliacao_Ahref = "https://sistema.example/php/viewAtendimentoAvaliaçoes.php?" & "id=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(iIdGED.ToString)) & "&origem=Solsalia&" & "u=" & _s.CriptaLogin(_u.Login, _u.Senha)
 
             Dim fMedia As Single = 0
             ds = _PG.DsQuery("SELECT count(*), sum(avaliacao) FROM atendimento_satisfacao where id_prestador=" & iIdGED)

@@ -305,7 +305,7 @@ Partial Public Class FormContribuinte
 
 
     Private Sub BtnCENED_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCENED.Click
-        Main.MostrarPaginaWeb("http://portal.example/php/formCENED.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
+        Main.MostrarPaginaWeb("https://portal.example/php/formCENED.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
 
     End Sub
 
@@ -320,20 +320,20 @@ Partial Public Class FormContribuinte
     End Sub
 
     Private Sub BtnHistoricoAutorizacoes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnHistoricoAutorizacoes.Click
-        Main.MostrarPaginaWeb("http://portal.example/php/ajaxViewFisioterapiaDados2.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
+        Main.MostrarPaginaWeb("https://portal.example/php/ajaxViewFisioterapiaDados2.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
     Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCarteirinha.Click
-        Main.MostrarPaginaWeb("http://portal.example/php/printVsCarteira.php?origem=sifam&id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
+        Main.MostrarPaginaWeb("https://portal.example/php/printVsCarteira.php?origem=sifam&id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
 
     Private Sub BtnHistoricoCarteirinhas_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnHistoricoCarteirinhas.Click
-        Main.MostrarPaginaWeb("http://portal.example/php/printVsCarteiraHistorico.php?origem=sifam&id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 0, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
+        Main.MostrarPaginaWeb("https://portal.example/php/printVsCarteiraHistorico.php?origem=sifam&id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 0, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
     Private Sub btnImprimir_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnImprimir.Click
-        Main.MostrarPaginaWeb("http://portal.example/php/viewContribuinte.php?&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
+        Main.MostrarPaginaWeb("https://portal.example/php/viewContribuinte.php?&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
 #End Region

@@ -367,11 +367,11 @@ Partial Public Class FormContribuinte
 #Region "Botões de Impressão"
 
     Private Sub BtnGuia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGuia.Click
-        Main.MostrarPaginaWeb("http://portal.example/php/formAutorizacao.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
+        Main.MostrarPaginaWeb("https://portal.example/php/formAutorizacao.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
     Private Sub BtnFichaFuncional_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnFichaFuncional.Click
-        Main.MostrarPaginaWeb("http://portal.example/php/printFichaFuncional.php?matricula=" & _Pessoa.Matricula & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
+        Main.MostrarPaginaWeb("https://portal.example/php/printFichaFuncional.php?matricula=" & _Pessoa.Matricula & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
     Private Sub BtnHistoricoValidacao_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnHistoricoValidacao.Click

@@ -89,7 +89,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub TutorialSMSToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TutorialSMSToolStripMenuItem.Click
-        MostrarPaginaWeb("http://portal.example/php/formTutorialSMS.php?&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha), 0, "Solsalia Tutorial SMS", 0, 0)
+        MostrarPaginaWeb("https://portal.example/php/formTutorialSMS.php?&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha), 0, "Solsalia Tutorial SMS", 0, 0)
     End Sub
 
     Private Sub UploadDeCredenciamentoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UploadDeCredenciamentoToolStripMenuItem.Click

@@ -227,7 +227,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        AbreEndereco("http://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(idGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
+        AbreEndereco("https://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(idGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
     End Sub
 
     Private Sub BtnGoogleMaps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGoogleMaps.Click
@@ -239,7 +239,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub BtnAnyDesk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAnyDesk.Click
-        _util.ExecutaShell("anydesk.exe", "AnyDesk", "", AppWinStyle.NormalFocus, "http://downloads.municipio.example/ferramentas/anydesk.exe", True)
+        _util.ExecutaShell("anydesk.exe", "AnyDesk", "", AppWinStyle.NormalFocus, "https://downloads.municipio.example/ferramentas/anydesk.exe", True)
     End Sub
 
     Private Sub BalcãoDeAtendimentoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BalcãoDeAtendimentoToolStripMenuItem.Click
@@ -431,6 +431,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub BtnAutoAjuda_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAutoAjuda.Click
-        MostrarPaginaWeb("http://portal.example/php/formHelp.php?&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha), 0, "Solsalia AutoAjuda", 0, 0)
+        MostrarPaginaWeb("https://portal.example/php/formHelp.php?&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha), 0, "Solsalia AutoAjuda", 0, 0)
     End Sub
 End Class

@@ -202,7 +202,7 @@ Public Class FormAtendimentoTests
         Dim IdPrestador As Integer = PreparaPrestador(2, "N", "N")
         Dim f As FormAtendimento = AbreFormulario()
         Try
-            Dim vsId As String = "viewAtendimentoAvaliaçoes.php?id=" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(CStr(IdPrestador))) & "&"
+            Dim vsId As String = "https://sistema.example/php/viewAtendimentoAvaliaçoes.php?id=" & Convert.ToBase64String(Text.Encoding.UTF8.GetBytes(CStr(IdPrestador))) & "&"
             For Each oEstrela As PictureBox In {f.PicEstrelaVazia1, f.PicEstrelaCheia5}
                 Assert.Contains(vsId, EnderecoAberto(Sub() Dispara(oEstrela, "OnClick", EventArgs.Empty)))
             Next
