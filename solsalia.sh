@@ -48,14 +48,14 @@ else
   fi
   if ! (exec 3<>/dev/tcp/127.0.0.1/8025) 2>/dev/null; then
     dpkg -s python3-aiosmtpd >/dev/null 2>&1 ||
-      DEBIAN_FRONTEND=noninteractive apt-get install -y -qq python3-aiosmtpd >/dev/null
+      { apt-get update -qq; DEBIAN_FRONTEND=noninteractive apt-get install -y -qq python3-aiosmtpd >/dev/null; }
     # o python3 do Debian (pacote python3-aiosmtpd); as mensagens recebidas vão para o log
     nohup /usr/bin/python3 -u -m aiosmtpd -n -l 127.0.0.1:8025 >>/tmp/solsalia-emails.log 2>&1 &
   fi
   # impressora padrão: o cups-pdf imprime os comprovantes em ~/PDF
   if ! lpstat -d 2>/dev/null | grep -q PDF; then
     dpkg -s cups printer-driver-cups-pdf >/dev/null 2>&1 ||
-      DEBIAN_FRONTEND=noninteractive apt-get install -y -qq cups printer-driver-cups-pdf >/dev/null
+      { apt-get update -qq; DEBIAN_FRONTEND=noninteractive apt-get install -y -qq cups printer-driver-cups-pdf >/dev/null; }
     pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
     sleep 1
     lpadmin -p PDF -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd -E
