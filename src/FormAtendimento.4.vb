@@ -406,9 +406,6 @@ Partial Public Class FormAtendimento
 
             StrSituacaoInicialLeitor = "Conectado"
 
-            vnContaDigitalNaoIdentificada = 0
-            vnContaDigitalNaoLocalizada = 0
-            vnContaDigitalRuim = 0
             TotalTentivasBiometricas += 5
 
             If TotalTentivasBiometricas > 10 Then
@@ -426,6 +423,9 @@ Partial Public Class FormAtendimento
                 'SE FOR DE LEITURA E POR VOLTA DE INDENTIFICAÇÃO, NÃO DEVO DESABILITAR O USUÁRIO DE USAR A BIOMETRIA E COMPROMETER 6 TENTATIVAS BIOMETRICAS, CASO ELE TENHA MAIS DE UMA DIGITAL QUE FUNCIONE
                 Main._PG.Execute("update pessoas Set biometrias_invalidas=current_date where id_pessoa=" & _Pessoa.Id, True)
             End If
+            vnContaDigitalNaoIdentificada = 0
+            vnContaDigitalNaoLocalizada = 0
+            vnContaDigitalRuim = 0
 
             Main._s.Ocorrencias("alerta", "solsalia_erro6", "formAtendimento", "VerificaAtivaBNI", "Foram realizadas 5 tentativas de identificação digital sem sucesso.", True, True, True, False, 0, "")
 

@@ -233,4 +233,28 @@ Public Class FormAtendimentoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Cinco_digitais_ilegiveis_marcam_as_biometrias_invalidas()
+        PreparaPrestador(2, "N", "N")
+        Dim vsMatricula As String = Unico()
+        Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            f.CmbMatricula.Text = vsMatricula
+            Using New Dialogos()
+                f.PesquisaMatricula()
+            End Using
+            ' cinco leituras ilegíveis (imagem de 2x2 pontos); ao fim, nem QR code nem SMS
+            Dim miLeitura As Reflection.MethodInfo = GetType(FormAtendimento).GetMethod("AxGrFingerXCtrl1_ImageAcquired", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Using New Dialogos(DialogResult.No, DialogResult.No)
+                For i As Integer = 1 To 5
+                    miLeitura.Invoke(f, {Nothing, New AxGrFingerXLib._IGrFingerXCtrlEvents_ImageAcquiredEvent("", New Byte(3) {}, 2, 2, 500)})
+                Next
+            End Using
+            Assert.Equal(Of Object)(Date.Today, BancoTeste.Valor("SELECT biometrias_invalidas FROM pessoas WHERE id_pessoa=@p1", IdPessoa))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
