@@ -589,6 +589,11 @@ Partial Public Class FormAtendimento
 
         'VERIFICA SE O PERÍODO DE DATAS FOI INFORMADO
         If InStr(vsRetorno, "-") > 0 Then
+            'AS DUAS DATAS PRECISAM ESTAR COMPLETAS (dd/mm/yyyy-dd/mm/yyyy)
+            If Len(vsRetorno) < 21 OrElse Not IsDate(vsRetorno.Substring(0, 10)) OrElse Not IsDate(vsRetorno.Substring(11, 10)) Then
+                MsgBox("Data inválida ")
+                Exit Function
+            End If
             vdData = vsRetorno.Substring(0, 10)
             vdDataFim = vsRetorno.Substring(11, 10)
 

@@ -257,4 +257,26 @@ Public Class FormAtendimentoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Periodo_da_fisioterapia_mal_digitado_e_data_invalida()
+        Dim IdPrestador As Integer = PreparaPrestador(2, "N", "N")
+        Dim f As New FormAtendimento
+        Try
+            ' dia e mês de um dígito, ou o traço sem a data final
+            For Each vsPeriodo As String In {"1/3/2024-31/3/2024", "01/03/2024-"}
+                Using dlg As New Dialogos(vsPeriodo)
+                    Assert.False(f.RelatorioFisioterapiasRealizadasPaciente(0, IdPrestador, "FISIO", "", "", ""))
+                    Assert.Contains("Data inválida ", dlg.Mensagens)
+                End Using
+            Next
+            ' o intervalo dd/mm/aaaa-dd/mm/aaaa continua aceito
+            Using dlg As New Dialogos("01/03/2024-31/03/2024")
+                f.RelatorioFisioterapiasRealizadasPaciente(0, IdPrestador, "FISIO", "", "", "")
+                Assert.Contains("Nenhuma sessão de fisioterapia localizada no período 01/03/2024-31/03/2024.", dlg.Mensagens)
+            End Using
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
