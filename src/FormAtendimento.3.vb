@@ -699,8 +699,8 @@ GravaAtendimento:
         Else
             MsgBox("Atendimento registrado com Sucesso. Identificador N. " & IdUltimoAtendimento)
 
-            ImprimirComprovante()
             If (Not oMedicoConveniado.UsaGrid) Or oMedicoConveniado.Modo = 4 Then GoTo UpLoadAtendimento
+            ImprimirComprovante()
         End If
         ' Modo procedimentos odontologicos 
 Procedimento_Odontologico:
