@@ -52,7 +52,9 @@ Partial Public Class FormAtendimento
         formMessageBox.AcceptButton = btnOK
 
         'EXIBE O FORM CRIADO, ONDE RETORNA DialogResult COM SEU RESPECTIVO RESULTADO
-        Return formMessageBox.ShowDialog()
+        ShowMessage = formMessageBox.ShowDialog()
+        lblMensagem.Font.Dispose()
+        formMessageBox.Dispose()
 
     End Function
 
