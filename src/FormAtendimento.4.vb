@@ -505,7 +505,9 @@ Partial Public Class FormAtendimento
                     grpSenha.Visible = True
                     Exit Sub
                 End If
-
+            Else
+                drSenha.Close()
+                Main._PG.Desconectar()
             End If
         End If
         'CASO SENHA INVÁLIDA
