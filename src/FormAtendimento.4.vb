@@ -533,6 +533,7 @@ Partial Public Class FormAtendimento
 
                     If oMedicoConveniado.Id = 0 Then
                         strProximoPasso = "Selecione o médico e " & strProximoPasso
+                        MsgBox("Senha identificada com sucesso. " & vbCr & vbCr + strProximoPasso, , "Validação de Senha.")
                         Exit Sub
                     End If
 
