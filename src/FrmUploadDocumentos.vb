@@ -73,11 +73,12 @@ Public Class FrmUploadDocumentos
         ' buttons.
         CarregaGED(oMedicoConveniado.Id)
 
-        ' Only the first row is read. If no row exists, both fields keep their designer values.
+        ' Only the first row is read. If no row exists, both fields keep their designer values; a
+        ' null column keeps its field's designer value too.
         Dim ds As DataSet = _PG.DsQuery("SELECT dep_ir, limite_atendimentos FROM prestador WHERE id_prestador=" & oMedicoConveniado.Id)
         If ds.Tables(0).Rows.Count > 0 Then
-            MskDependentes.Text = Trim(ds.Tables(0).Rows(0)(0))
-            MskCapacidade.Text = Trim(ds.Tables(0).Rows(0)(1))
+            If Not IsDBNull(ds.Tables(0).Rows(0)(0)) Then MskDependentes.Text = Trim(ds.Tables(0).Rows(0)(0))
+            If Not IsDBNull(ds.Tables(0).Rows(0)(1)) Then MskCapacidade.Text = Trim(ds.Tables(0).Rows(0)(1))
         End If
 
         ' Columns are read by position (0 to 5), so reordering this select list means renumbering
@@ -85,21 +86,23 @@ Public Class FrmUploadDocumentos
         ' rtbApoio.
         ds = _PG.DsQuery("SELECT situacao, data_situacao, vencimento, telefone, email,to_ascii(observacao ,'LATIN1')FROM prestador_documentos WHERE id_prestador=" & oMedicoConveniado.Id)
         If ds.Tables(0).Rows.Count > 0 Then
-            ' Status codes P, V, R and S map to display words. Any other code leaves the field
-            ' empty, and the later checks compare against these exact words.
+            ' Status codes P, V, R and S map to display words. Any other code, or none, leaves the
+            ' field empty, and the later checks compare against these exact words.
             MskAuditoria.Text = ""
             ' Trim lets a code stored with trailing blanks still match its one-letter value.
-            If Trim(ds.Tables(0).Rows(0)(0)) = "P" Then
-                MskAuditoria.Text = "Pendente"
-            End If
-            If Trim(ds.Tables(0).Rows(0)(0)) = "V" Then
-                MskAuditoria.Text = "Validado"
-            End If
-            If Trim(ds.Tables(0).Rows(0)(0)) = "R" Then
-                MskAuditoria.Text = "Rejeitado"
-            End If
-            If Trim(ds.Tables(0).Rows(0)(0)) = "S" Then
-                MskAuditoria.Text = "Suspenso"
+            If Not IsDBNull(ds.Tables(0).Rows(0)(0)) Then
+                If Trim(ds.Tables(0).Rows(0)(0)) = "P" Then
+                    MskAuditoria.Text = "Pendente"
+                End If
+                If Trim(ds.Tables(0).Rows(0)(0)) = "V" Then
+                    MskAuditoria.Text = "Validado"
+                End If
+                If Trim(ds.Tables(0).Rows(0)(0)) = "R" Then
+                    MskAuditoria.Text = "Rejeitado"
+                End If
+                If Trim(ds.Tables(0).Rows(0)(0)) = "S" Then
+                    MskAuditoria.Text = "Suspenso"
+                End If
             End If
             ' The audit date is shown only when the status matched one of the four known codes.
             If MskAuditoria.Text <> "" And Not IsDBNull(ds.Tables(0).Rows(0)(1)) Then

@@ -147,4 +147,17 @@ Public Class TelasTests
         Assert.Equal(0L, Valor("select count(*) from upload where id_prestador=@p1", IdPrestador))
     End Sub
 
+    <Fact>
+    Public Sub UploadDeDocumentosAbrePrestadorComCamposNulos()
+        Dim IdPrestador As Integer = NovoPrestador()
+        Valor("update prestador set dep_ir=null, limite_atendimentos=null where id_prestador=@p1", IdPrestador)
+        Valor("insert into prestador_documentos (id_prestador, email) values (@p1, 'clinica@exemplo.com')", IdPrestador)
+
+        Using frm As New FrmUploadDocumentos
+            frm.Show()
+            Assert.Equal("", frm.MskCapacidade.Text)
+            Assert.Equal("clinica@exemplo.com", frm.MskEmail.Text)
+        End Using
+    End Sub
+
 End Class
