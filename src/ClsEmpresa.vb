@@ -76,18 +76,8 @@ Public Class ClsEmpresa
     End Property
     Public Property DatabasePW As String
         Get
-            'NEM USAR ENCRYPT, POIS O METODO ESL VAI ACABAR SENDO ENFIAO
-            'NO BINARIO, EXE, E ACABARA EM DLR IGUAL UMA BARATA...
-            'MANTER ESSA SENHA BASE COMO CONTSANTE AQUI!!!'
-            Dim strPasswordBase As String = "u" & LCase(Application.ProductName)
-            ' Lowercasing first lets these case-sensitive replacements also catch vowels that were
-            ' uppercase in the product name. The "u" and other letters stay as they are, so "Demo"
-            ' gives "udemo", then "ud3m0".
-            Dim stRet As String = Replace(strPasswordBase, "a", "4")
-            stRet = Replace(stRet, "e", "3")
-            stRet = Replace(stRet, "i", "1")
-            stRet = Replace(stRet, "o", "0")
-            Return stRet
+            ' a senha do banco do gerenciador vem da configuração SenhaGerenciador (App.config)
+            Return If(System.Configuration.ConfigurationManager.AppSettings("SenhaGerenciador"), "")
         End Get
         Set
         End Set
