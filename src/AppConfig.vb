@@ -9,8 +9,8 @@ Public Class AppConfig
     Private LoginAppConfig As String
 
     ''' <summary>
-    ''' Any failure here is swallowed, leaving _config or section as Nothing, so later calls would
-    ''' throw.
+    ''' A failure here is shown and leaves _config or section as Nothing; GetProperty and
+    ''' GetSection then return "".
     ''' </summary>
     Sub New()
         Try
@@ -18,12 +18,14 @@ Public Class AppConfig
             _config = ConfigurationManager.OpenExeConfiguration(appName)
             section = CType(_config.GetSection("connectionStrings"), ConnectionStringsSection)
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
     Public Function GetProperty(SectionName As String) As String
         Dim resposta As String = ""
         ' The first matching name wins; with no match the result is "".
+        If section Is Nothing Then Return resposta
         For I As Integer = 0 To section.ConnectionStrings.Count - 1
             If section.ConnectionStrings(I).Name = SectionName Then
                 resposta = section.ConnectionStrings.Item(I).ConnectionString
@@ -37,7 +39,7 @@ Public Class AppConfig
 
     Public Function GetSection(SectionName As String) As String
         Dim resposta As String = ""
-        If IsDBNull(_config.AppSettings.Settings(SectionName).Value) Then Return ""
+        If _config Is Nothing OrElse _config.AppSettings.Settings(SectionName) Is Nothing Then Return ""
         resposta = _config.AppSettings.Settings(SectionName).Value
 
         ' Values under six characters are returned unchanged, which also keeps Substring(0, 6)
