@@ -462,16 +462,19 @@ Public Class FrmUploadDocumentos
                                   values ('prestador_documentos','a','" & Replace(MskEmail.Text, "'", "''") & "','email, Documentos Prestador " & oMedicoConveniado.Id & "','" & _u.Login & "',current_date,current_time,'" & _w.IP & "')", True)
 
             ' The document uploads below run after this commit, outside the transaction, so field
-            ' changes stay saved even if an upload fails.
-            _PG.Execute("commit", True)
-            MsgBox("Informações salvas com sucesso.")
+            ' changes stay saved even if an upload fails. A failed statement makes the commit fail
+            ' (the server rolls the transaction back), and then no success is shown.
+            If _PG.Execute("commit", True) Then MsgBox("Informações salvas com sucesso.")
         Catch
+            _PG.Execute("rollback", True)
             MsgBox("Houve uma falha na gravação das informações. Procure apoio Técnico.")
         End Try
+        ' cada upload abre e fecha a sua própria conexão
+        _PG.Desconectar()
 
         ' Uploads run in a fixed order: 34, then 6 to 18. The first failure shows its message and
         ' leaves the handler. Uploads earlier in the list stay stored, later ones are not tried,
-        ' and the closing Desconectar and summary message are skipped.
+        ' and the summary message is skipped.
         If StrFoto <> "" Then
             If Not GravaMesmo(34, StrFoto) Then
                 MsgBox("Erro ao salvar Upload FOTO.")
