@@ -215,7 +215,8 @@ Public Class FrmUploadDocumentos
     End Sub
     ''' <summary>
     ''' Returns the full path of the chosen PDF or JPEG, or "" when the dialog is cancelled. Callers
-    ''' treat "" as nothing pending for upload.
+    ''' treat "" as nothing pending for upload. They turn their view button off before asking, so
+    ''' a cancel turns the buttons of the stored documents on again.
     ''' </summary>
     Private Function BuscaArquivo(Tipo As String) As String
         BuscaArquivo = ""
@@ -227,6 +228,8 @@ Public Class FrmUploadDocumentos
         filedialog1.RestoreDirectory = True
         If filedialog1.ShowDialog = DialogResult.OK Then
             BuscaArquivo = filedialog1.FileName
+        Else
+            CarregaGED(oMedicoConveniado.Id)
         End If
 
 
