@@ -52,7 +52,9 @@ Partial Public Class FormAtendimento
         formMessageBox.AcceptButton = btnOK
 
         'EXIBE O FORM CRIADO, ONDE RETORNA DialogResult COM SEU RESPECTIVO RESULTADO
-        Return formMessageBox.ShowDialog()
+        ShowMessage = formMessageBox.ShowDialog()
+        lblMensagem.Font.Dispose()
+        formMessageBox.Dispose()
 
     End Function
 
@@ -406,9 +408,6 @@ Partial Public Class FormAtendimento
 
             StrSituacaoInicialLeitor = "Conectado"
 
-            vnContaDigitalNaoIdentificada = 0
-            vnContaDigitalNaoLocalizada = 0
-            vnContaDigitalRuim = 0
             TotalTentivasBiometricas += 5
 
             If TotalTentivasBiometricas > 10 Then
@@ -426,6 +425,9 @@ Partial Public Class FormAtendimento
                 'SE FOR DE LEITURA E POR VOLTA DE INDENTIFICAÇÃO, NÃO DEVO DESABILITAR O USUÁRIO DE USAR A BIOMETRIA E COMPROMETER 6 TENTATIVAS BIOMETRICAS, CASO ELE TENHA MAIS DE UMA DIGITAL QUE FUNCIONE
                 Main._PG.Execute("update pessoas Set biometrias_invalidas=current_date where id_pessoa=" & _Pessoa.Id, True)
             End If
+            vnContaDigitalNaoIdentificada = 0
+            vnContaDigitalNaoLocalizada = 0
+            vnContaDigitalRuim = 0
 
             Main._s.Ocorrencias("alerta", "solsalia_erro6", "formAtendimento", "VerificaAtivaBNI", "Foram realizadas 5 tentativas de identificação digital sem sucesso.", True, True, True, False, 0, "")
 
@@ -503,7 +505,9 @@ Partial Public Class FormAtendimento
                     grpSenha.Visible = True
                     Exit Sub
                 End If
-
+            Else
+                drSenha.Close()
+                Main._PG.Desconectar()
             End If
         End If
         'CASO SENHA INVÁLIDA
@@ -529,6 +533,7 @@ Partial Public Class FormAtendimento
 
                     If oMedicoConveniado.Id = 0 Then
                         strProximoPasso = "Selecione o médico e " & strProximoPasso
+                        MsgBox("Senha identificada com sucesso. " & vbCr & vbCr + strProximoPasso, , "Validação de Senha.")
                         Exit Sub
                     End If
 
@@ -589,6 +594,11 @@ Partial Public Class FormAtendimento
 
         'VERIFICA SE O PERÍODO DE DATAS FOI INFORMADO
         If InStr(vsRetorno, "-") > 0 Then
+            'AS DUAS DATAS PRECISAM ESTAR COMPLETAS (dd/mm/yyyy-dd/mm/yyyy)
+            If Len(vsRetorno) < 21 OrElse Not IsDate(vsRetorno.Substring(0, 10)) OrElse Not IsDate(vsRetorno.Substring(11, 10)) Then
+                MsgBox("Data inválida ")
+                Exit Function
+            End If
             vdData = vsRetorno.Substring(0, 10)
             vdDataFim = vsRetorno.Substring(11, 10)
 

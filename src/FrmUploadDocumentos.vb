@@ -73,11 +73,12 @@ Public Class FrmUploadDocumentos
         ' buttons.
         CarregaGED(oMedicoConveniado.Id)
 
-        ' Only the first row is read. If no row exists, both fields keep their designer values.
+        ' Only the first row is read. If no row exists, both fields keep their designer values; a
+        ' null column keeps its field's designer value too.
         Dim ds As DataSet = _PG.DsQuery("SELECT dep_ir, limite_atendimentos FROM prestador WHERE id_prestador=" & oMedicoConveniado.Id)
         If ds.Tables(0).Rows.Count > 0 Then
-            MskDependentes.Text = Trim(ds.Tables(0).Rows(0)(0))
-            MskCapacidade.Text = Trim(ds.Tables(0).Rows(0)(1))
+            If Not IsDBNull(ds.Tables(0).Rows(0)(0)) Then MskDependentes.Text = Trim(ds.Tables(0).Rows(0)(0))
+            If Not IsDBNull(ds.Tables(0).Rows(0)(1)) Then MskCapacidade.Text = Trim(ds.Tables(0).Rows(0)(1))
         End If
 
         ' Columns are read by position (0 to 5), so reordering this select list means renumbering
@@ -85,21 +86,23 @@ Public Class FrmUploadDocumentos
         ' rtbApoio.
         ds = _PG.DsQuery("SELECT situacao, data_situacao, vencimento, telefone, email,to_ascii(observacao ,'LATIN1')FROM prestador_documentos WHERE id_prestador=" & oMedicoConveniado.Id)
         If ds.Tables(0).Rows.Count > 0 Then
-            ' Status codes P, V, R and S map to display words. Any other code leaves the field
-            ' empty, and the later checks compare against these exact words.
+            ' Status codes P, V, R and S map to display words. Any other code, or none, leaves the
+            ' field empty, and the later checks compare against these exact words.
             MskAuditoria.Text = ""
             ' Trim lets a code stored with trailing blanks still match its one-letter value.
-            If Trim(ds.Tables(0).Rows(0)(0)) = "P" Then
-                MskAuditoria.Text = "Pendente"
-            End If
-            If Trim(ds.Tables(0).Rows(0)(0)) = "V" Then
-                MskAuditoria.Text = "Validado"
-            End If
-            If Trim(ds.Tables(0).Rows(0)(0)) = "R" Then
-                MskAuditoria.Text = "Rejeitado"
-            End If
-            If Trim(ds.Tables(0).Rows(0)(0)) = "S" Then
-                MskAuditoria.Text = "Suspenso"
+            If Not IsDBNull(ds.Tables(0).Rows(0)(0)) Then
+                If Trim(ds.Tables(0).Rows(0)(0)) = "P" Then
+                    MskAuditoria.Text = "Pendente"
+                End If
+                If Trim(ds.Tables(0).Rows(0)(0)) = "V" Then
+                    MskAuditoria.Text = "Validado"
+                End If
+                If Trim(ds.Tables(0).Rows(0)(0)) = "R" Then
+                    MskAuditoria.Text = "Rejeitado"
+                End If
+                If Trim(ds.Tables(0).Rows(0)(0)) = "S" Then
+                    MskAuditoria.Text = "Suspenso"
+                End If
             End If
             ' The audit date is shown only when the status matched one of the four known codes.
             If MskAuditoria.Text <> "" And Not IsDBNull(ds.Tables(0).Rows(0)(1)) Then
@@ -212,7 +215,8 @@ Public Class FrmUploadDocumentos
     End Sub
     ''' <summary>
     ''' Returns the full path of the chosen PDF or JPEG, or "" when the dialog is cancelled. Callers
-    ''' treat "" as nothing pending for upload.
+    ''' treat "" as nothing pending for upload. They turn their view button off before asking, so
+    ''' a cancel turns the buttons of the stored documents on again.
     ''' </summary>
     Private Function BuscaArquivo(Tipo As String) As String
         BuscaArquivo = ""
@@ -224,6 +228,8 @@ Public Class FrmUploadDocumentos
         filedialog1.RestoreDirectory = True
         If filedialog1.ShowDialog = DialogResult.OK Then
             BuscaArquivo = filedialog1.FileName
+        Else
+            CarregaGED(oMedicoConveniado.Id)
         End If
 
 
@@ -459,16 +465,19 @@ Public Class FrmUploadDocumentos
                                   values ('prestador_documentos','a','" & Replace(MskEmail.Text, "'", "''") & "','email, Documentos Prestador " & oMedicoConveniado.Id & "','" & _u.Login & "',current_date,current_time,'" & _w.IP & "')", True)
 
             ' The document uploads below run after this commit, outside the transaction, so field
-            ' changes stay saved even if an upload fails.
-            _PG.Execute("commit", True)
-            MsgBox("Informações salvas com sucesso.")
+            ' changes stay saved even if an upload fails. A failed statement makes the commit fail
+            ' (the server rolls the transaction back), and then no success is shown.
+            If _PG.Execute("commit", True) Then MsgBox("Informações salvas com sucesso.")
         Catch
+            _PG.Execute("rollback", True)
             MsgBox("Houve uma falha na gravação das informações. Procure apoio Técnico.")
         End Try
+        ' cada upload abre e fecha a sua própria conexão
+        _PG.Desconectar()
 
         ' Uploads run in a fixed order: 34, then 6 to 18. The first failure shows its message and
         ' leaves the handler. Uploads earlier in the list stay stored, later ones are not tried,
-        ' and the closing Desconectar and summary message are skipped.
+        ' and the summary message is skipped.
         If StrFoto <> "" Then
             If Not GravaMesmo(34, StrFoto) Then
                 MsgBox("Erro ao salvar Upload FOTO.")

@@ -233,4 +233,50 @@ Public Class FormAtendimentoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Cinco_digitais_ilegiveis_marcam_as_biometrias_invalidas()
+        PreparaPrestador(2, "N", "N")
+        Dim vsMatricula As String = Unico()
+        Dim IdPessoa As Integer = NovaPessoa(vsMatricula)
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            f.CmbMatricula.Text = vsMatricula
+            Using New Dialogos()
+                f.PesquisaMatricula()
+            End Using
+            ' cinco leituras ilegíveis (imagem de 2x2 pontos); ao fim, nem QR code nem SMS
+            Dim miLeitura As Reflection.MethodInfo = GetType(FormAtendimento).GetMethod("AxGrFingerXCtrl1_ImageAcquired", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Using New Dialogos(DialogResult.No, DialogResult.No)
+                For i As Integer = 1 To 5
+                    miLeitura.Invoke(f, {Nothing, New AxGrFingerXLib._IGrFingerXCtrlEvents_ImageAcquiredEvent("", New Byte(3) {}, 2, 2, 500)})
+                Next
+            End Using
+            Assert.Equal(Of Object)(Date.Today, BancoTeste.Valor("SELECT biometrias_invalidas FROM pessoas WHERE id_pessoa=@p1", IdPessoa))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Periodo_da_fisioterapia_mal_digitado_e_data_invalida()
+        Dim IdPrestador As Integer = PreparaPrestador(2, "N", "N")
+        Dim f As New FormAtendimento
+        Try
+            ' dia e mês de um dígito, ou o traço sem a data final
+            For Each vsPeriodo As String In {"1/3/2024-31/3/2024", "01/03/2024-"}
+                Using dlg As New Dialogos(vsPeriodo)
+                    Assert.False(f.RelatorioFisioterapiasRealizadasPaciente(0, IdPrestador, "FISIO", "", "", ""))
+                    Assert.Contains("Data inválida ", dlg.Mensagens)
+                End Using
+            Next
+            ' o intervalo dd/mm/aaaa-dd/mm/aaaa continua aceito
+            Using dlg As New Dialogos("01/03/2024-31/03/2024")
+                f.RelatorioFisioterapiasRealizadasPaciente(0, IdPrestador, "FISIO", "", "", "")
+                Assert.Contains("Nenhuma sessão de fisioterapia localizada no período 01/03/2024-31/03/2024.", dlg.Mensagens)
+            End Using
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
 End Class
