@@ -9,6 +9,7 @@ Partial Public Class FormAtendimento
         Dim oTools As New cTools
         If oMedicoConveniado.Modo <> 1 And oMedicoConveniado.Modo <> 3 Then '1 importação a partir de txt separado por ; e 3 CSV
             MsgBox("Funcionalidade não disponível para a configuração atual.")
+            Exit Sub
         End If
 
         Dim Dialog As New OpenFileDialog With {
@@ -19,12 +20,14 @@ Partial Public Class FormAtendimento
         Dialog.FilterIndex = 2
         If Dialog.ShowDialog() = DialogResult.OK Then
             StrArquivoDespesasHospitalres = Dialog.FileName
+        Else
+            Exit Sub
         End If
-        ' Nothing compares equal to "" in VB, so this also ends the import when no file was ever
-        ' chosen. A cancelled dialog keeps the previously chosen path.
+        ' Nothing compares equal to "" in VB, so this also ends the import when the dialog gave no file.
         If StrArquivoDespesasHospitalres = "" Then Exit Sub
         If (UCase(StrArquivoDespesasHospitalres.Substring(StrArquivoDespesasHospitalres.Length - 3, 3))) <> "XML" And (UCase(StrArquivoDespesasHospitalres.Substring(StrArquivoDespesasHospitalres.Length - 3, 3))) <> "TXT" And (UCase(StrArquivoDespesasHospitalres.Substring(StrArquivoDespesasHospitalres.Length - 3, 3))) <> "CSV" Then
             MsgBox("Documento anexado deve ser tipo XML ou TXT ou CSV.")
+            Exit Sub
         End If
 
         If oMedicoConveniado.Modo = 1 Then 'IMPORTAÇÃO TXT separado por ;
@@ -63,16 +66,17 @@ Partial Public Class FormAtendimento
                             MsgBox("Despesas não localizada, detalhe:" & strlinha)
                         End If
                     Loop
-                    StreamReader.Close()
                     Exit Sub
                 Catch ex As Exception
                     _s.Ocorrencias("erro", "ImportarDespesas", "DisparaMens", "FormAtendimento", Err.Description & " - N." & Err.Number, True, True, True, False, _Pessoa.Id, "")
+                Finally
+                    StreamReader.Close()
                 End Try
             Else
                 MsgBox("Arquivo " & StrArquivoDespesasHospitalres & " não encontrado.")
             End If
         Else 'IMPORTAÇÃO PARA  "cbhmp"
-            ' Any mode other than 1 takes this path. Each line is a single procedure-table code.
+            ' Mode 3 takes this path. Each line is a single procedure-table code.
             Dim StreamReader As IO.StreamReader
             Dim strlinha As String = ""
             Dim nlinha As Integer
@@ -110,11 +114,12 @@ Partial Public Class FormAtendimento
                             End If
                         End If
                     Loop
-                    StreamReader.Close()
                     MsgBox("Fim de importação.")
                     Exit Sub
                 Catch ex As Exception
                     _s.Ocorrencias("erro", "ImportarDespesas", "DisparaMens", "FormAtendimento", Err.Description & " - N." & Err.Number, True, True, True, False, _Pessoa.Id, "")
+                Finally
+                    StreamReader.Close()
                 End Try
             End If
         End If

@@ -3,8 +3,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Responde às janelas modais (MsgBox, InputBox) que o código mostra durante um teste, que de
 ''' outro modo ficariam esperando. Cada resposta da fila vale para uma janela: um DialogResult
-''' (Yes, No, OK, Cancel) para MsgBox, um texto para InputBox. Sem resposta na fila, confirma
-''' (OK ou Yes). Os textos das mensagens ficam em Mensagens.
+''' (Yes, No, OK, Cancel) para MsgBox, um texto para InputBox, o caminho do arquivo para
+''' OpenFileDialog. Sem resposta na fila, confirma (OK ou Yes). Os textos das mensagens ficam em Mensagens.
 ''' Uso: Using dlg As New Dialogos(DialogResult.Yes, "123") ... End Using
 ''' </summary>
 Public Class Dialogos
@@ -25,9 +25,14 @@ Public Class Dialogos
             If Not frm.Modal Then Continue For
             Dim campoTexto As FieldInfo = frm.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim caixa As TextBox = frm.Controls.OfType(Of TextBox)().FirstOrDefault()
+            ' no OpenFileDialog do Mono o arquivo vai na caixa de combinação editável e o botão Abrir o confirma
+            Dim caixaArquivo As ComboBox = frm.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
             Mensagens.Add(If(campoTexto IsNot Nothing, CStr(campoTexto.GetValue(frm)), frm.Controls.OfType(Of Label)().Select(Function(l) l.Text).FirstOrDefault()))
             Dim resposta As Object = If(respostas.Count > 0, respostas.Dequeue(), Nothing)
-            If TypeOf resposta Is String Then
+            If TypeOf resposta Is String AndAlso caixaArquivo IsNot Nothing Then
+                caixaArquivo.Text = CStr(resposta)
+                frm.AcceptButton.PerformClick()
+            ElseIf TypeOf resposta Is String Then
                 If caixa IsNot Nothing Then caixa.Text = CStr(resposta)
                 frm.DialogResult = DialogResult.OK
             ElseIf TypeOf resposta Is DialogResult Then

@@ -233,4 +233,44 @@ Public Class FormAtendimentoTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Importacao_de_despesas_le_e_fecha_so_o_arquivo_escolhido()
+        PreparaPrestador(1, "S", "N")
+        Dim IdDespesa As Integer = New Random().Next(900000, 999999999)
+        BancoTeste.Valor("INSERT INTO servico (id_servico, descricao, cbhpm_capitulo, valor) VALUES (@p1, 'GAZE', @p2, 12)", IdDespesa, IdDespesa.ToString)
+        Dim vsArquivo As String = IO.Path.Combine(IO.Path.GetTempPath, "despesas" & Unico() & ".txt")
+        ' modo 1: cabeçalho, um item e uma linha sem código, que encerra a leitura
+        IO.File.WriteAllLines(vsArquivo, {"codigo;descricao", IdDespesa & ";GAZE", ";"})
+        Dim f As FormAtendimento = AbreFormulario()
+        Try
+            Using New Dialogos(vsArquivo)
+                Dispara(f.BtnImportarDespesas, "OnClick", EventArgs.Empty)
+            End Using
+            Assert.Equal(12D, CDec(f.mskTotal.Text))
+            ' o arquivo foi fechado: pode ser regravado
+            IO.File.WriteAllLines(vsArquivo, {"", IdDespesa.ToString})
+            ' o diálogo cancelado não importa de novo o arquivo anterior
+            Using New Dialogos(DialogResult.Cancel)
+                Dispara(f.BtnImportarDespesas, "OnClick", EventArgs.Empty)
+            End Using
+            Assert.Equal(12D, CDec(f.mskTotal.Text))
+            ' modo 3 (um código CBHPM por linha): a linha 1 vazia encerra, e o arquivo também é fechado
+            Main.oMedicoConveniado.Modo = 3
+            Using dlg As New Dialogos(vsArquivo)
+                Dispara(f.BtnImportarDespesas, "OnClick", EventArgs.Empty)
+                Assert.Contains("Linha 1 está vazia. Processamento Encerrado.", dlg.Mensagens)
+            End Using
+            IO.File.WriteAllLines(vsArquivo, {IdDespesa.ToString})
+            ' nos outros modos a importação não existe: só o aviso
+            Main.oMedicoConveniado.Modo = 5
+            Using New Dialogos(DialogResult.OK, vsArquivo)
+                Dispara(f.BtnImportarDespesas, "OnClick", EventArgs.Empty)
+            End Using
+            Assert.Equal(12D, CDec(f.mskTotal.Text))
+        Finally
+            f.Dispose()
+            IO.File.Delete(vsArquivo)
+        End Try
+    End Sub
+
 End Class
