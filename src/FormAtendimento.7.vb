@@ -15,6 +15,8 @@ Partial Public Class FormAtendimento
         TabAtendimento.TabPages.Remove(TabHospitalar)
         TabAtendimento.TabPages.Remove(TabExamesVinculados)
         TabAtendimento.Enabled = False
+        'NO MODO 1 (HOSPITALAR) A ABA PRINCIPAL FICA BLOQUEADA ATÉ O BOTÃO INFORMAR DESPESAS
+        TabPrincipal.Enabled = True
         _ServicoPrincipal = New ClsServico
         BtnAlerta.Visible = False
         BtnGravar.Enabled = False
@@ -124,7 +126,6 @@ Partial Public Class FormAtendimento
             If oMedicoConveniado.Modo = 5 Then
                 TabAtendimento.SelectedTab.Text = "Procedimentos"
             End If
-            TabPrincipal.Enabled = True
             Me.GrpServicoInformado.Visible = True
             Me.GrpGridServicos.Visible = True
             If oMedicoConveniado.UsaAutorizacaoHospitalar Then
@@ -337,7 +338,7 @@ VerificaPendencias:
     End Sub
 
     Private Sub PicPrestador_Click(sender As Object, e As EventArgs) Handles PicPrestador.Click
-        MostraDocumento(34, "", oMedicoConveniado.Id)
+        MostraDocumento(34, "", If(oMedicoConveniado.ResponsavelFinanceiro_Id > 0, oMedicoConveniado.ResponsavelFinanceiro_Id, oMedicoConveniado.Id))
     End Sub
 
     Private Sub PicNFSe_Click(sender As Object, e As EventArgs) Handles PicNFSe.Click
@@ -371,8 +372,8 @@ VerificaPendencias:
     End Sub
 
     Private Sub PicPrescricao_Click_1(sender As Object, e As EventArgs) Handles PicPrescricao.Click
-        GrpUpload.Visible = False
         If idUploadAtendimento > 0 Then
+            GrpUpload.Visible = False
             MostraDocumento(idUploadAtendimento, "", 0)
             MostrarPaginaWeb("http://sistema.example/php/viewGED.php?id_p=1&id_upload=" & idUploadAtendimento, 0, "Instituto Exemplo - Fechamento Financeiro", 900, 650)
         Else
