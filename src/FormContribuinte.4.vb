@@ -16,8 +16,8 @@ Partial Public Class FormContribuinte
         End If
         Main._gPessoa = _Pessoa
 
-        Dim dt As TimeSpan = System.DateTime.Today.Subtract(_Pessoa.DataNascimento)
-        lblIdade.Text = "Idade: " & CStr(New DateTime(dt.Ticks).Year - 1) + " anos." & vbCr
+        Dim dt As Date = _Pessoa.DataNascimento
+        lblIdade.Text = "Idade: " & CStr(Today.Year - dt.Year - If(dt.AddYears(Today.Year - dt.Year) > Today, 1, 0)) + " anos." & vbCr
         CmbMatricula.Text = _Pessoa.Matricula
 
         Try
@@ -26,7 +26,7 @@ Partial Public Class FormContribuinte
             Dim vA_TM As New MemoryStream(imagemFoto)
             picPessoa.Image = System.Drawing.Image.FromStream(vA_TM)
         Catch
-
+            picPessoa.Image = Nothing
         End Try
 
         Me.Refresh()
@@ -390,7 +390,7 @@ Partial Public Class FormContribuinte
         If Not Main._PG.Conectar(True) Then
             Exit Sub
         End If
-        Main._PG.Execute("update pessoas set solsalia_senha='', senha='' where id_pessoa=" & _Pessoa.Id, True)
+        If vl_info > 0 Then Main._PG.Execute("update pessoas set solsalia_senha='', senha='' where id_pessoa=" & _Pessoa.Id, True)
         Main._PG.Desconectar()
 
 

@@ -702,7 +702,7 @@ Partial Class FormContribuinte
         Me.txtCidade.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtCidade.Location = New System.Drawing.Point(105, 41)
         Me.txtCidade.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
-        Me.txtCidade.MaxLength = 14
+        Me.txtCidade.MaxLength = 60
         Me.txtCidade.Name = "txtCidade"
         Me.txtCidade.Size = New System.Drawing.Size(227, 22)
         Me.txtCidade.TabIndex = 6
@@ -1105,7 +1105,7 @@ Partial Class FormContribuinte
         Me.txtBairro.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtBairro.Location = New System.Drawing.Point(473, 165)
         Me.txtBairro.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
-        Me.txtBairro.MaxLength = 14
+        Me.txtBairro.MaxLength = 60
         Me.txtBairro.Name = "txtBairro"
         Me.txtBairro.Size = New System.Drawing.Size(178, 22)
         Me.txtBairro.TabIndex = 17

@@ -39,6 +39,14 @@ Public Class FormContribuinteTests
         Dispara(Ctl(Of Control)(vsNome), "OnClick", EventArgs.Empty)
     End Sub
 
+    ' digita o texto na caixa, tecla a tecla (WM_CHAR), depois de apagá-la
+    Private Sub Digita(ByVal txt As TextBox, ByVal vsTexto As String)
+        txt.Text = ""
+        For Each c As Char In vsTexto
+            GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(txt, {Message.Create(txt.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+    End Sub
+
     Private Sub Espera(ByVal vbPronto As Func(Of Boolean))
         Dim dtLimite As Date = Now.AddSeconds(15)
         Do Until vbPronto() Or Now > dtLimite
@@ -98,6 +106,10 @@ Public Class FormContribuinteTests
         Assert.Equal("TITULAR " & vsUnico, frm.txtNome.Text)
         ' nascido em 10/05/1980: a idade em anos completos
         Assert.StartsWith("Idade: " & (Today.Year - 1980 - If(Today < New Date(Today.Year, 5, 10), 1, 0)) & " anos.", frm.lblIdade.Text)
+        ' na véspera do aniversário de 35 anos a idade ainda é 34
+        Valor("update pessoas set dt_nascimento=@p1 where matricula=@p2", Today.AddYears(-35).AddDays(1), vsUnico)
+        Carrega(vsUnico)
+        Assert.StartsWith("Idade: 34 anos.", frm.lblIdade.Text)
 
         Clica("BtnLimpar")
         frm.txtNome.Text = "TITULAR " & vsUnico
@@ -164,17 +176,17 @@ Public Class FormContribuinteTests
     <Fact>
     Public Sub BairroECidadeSalvosEMostrados()
         Dim vnId As Integer = CarregaTitular()
-        frm.txtBairro.Text = "CENTRO"
-        frm.txtCidade.Text = "VILA NOVA"
+        Digita(frm.txtBairro, "JARDIM DAS ACACIAS")
+        Digita(frm.txtCidade, "SAO JOSE DOS CAMPOS")
         Using New Dialogos("mudou de cidade")
             Clica("BtnSalvar")
         End Using
-        Assert.Equal("CENTRO/VILA NOVA", Valor("select concat(bairro, '/', cidade) from pessoas where id_pessoa=@p1", vnId))
+        Assert.Equal("JARDIM DAS ACACIAS/SAO JOSE DOS CAMPOS", Valor("select concat(bairro, '/', cidade) from pessoas where id_pessoa=@p1", vnId))
 
         Clica("BtnLimpar")
         Carrega(vsUnico)
-        Assert.Equal("CENTRO", frm.txtBairro.Text)
-        Assert.Equal("VILA NOVA", frm.txtCidade.Text)
+        Assert.Equal("JARDIM DAS ACACIAS", frm.txtBairro.Text)
+        Assert.Equal("SAO JOSE DOS CAMPOS", frm.txtCidade.Text)
     End Sub
 
     <Fact>
@@ -196,7 +208,14 @@ Public Class FormContribuinteTests
     <Fact>
     Public Sub AbasAbertasMostramAPessoaCarregada()
         ' a matricula do titular tem também um dependente; B e C são titulares sós, só B com provento
-        CarregaTitular()
+        Dim vnId As Integer = CarregaTitular()
+        ' só o titular tem foto
+        Using bmp As New Bitmap(30, 40), ms As New IO.MemoryStream
+            bmp.Save(ms, Imaging.ImageFormat.Png)
+            Valor("insert into upload (id_tipo_upload, id_tabela_vinculada, imagem) values (33, @p1, @p2)", vnId, ms.ToArray())
+        End Using
+        Carrega(vsUnico)
+        Assert.Equal(40, frm.picPessoa.Image.Height)
         Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario) values (@p1, @p2, 'A', 1)", vsUnico, "DEPENDENTE " & vsUnico)
         For Each vsMatricula As String In {"B" & vsUnico, "C" & vsUnico}
             Valor("insert into pessoas (matricula, nome, situacao, id_tipo_usuario) values (@p1, @p1, 'A', 2)", vsMatricula)
@@ -208,6 +227,7 @@ Public Class FormContribuinteTests
         Assert.Equal(2, frm.GrdDependentes.Rows.Count)
         Carrega("B" & vsUnico)
         Assert.Equal(1, frm.GrdDependentes.Rows.Count)
+        Assert.Null(frm.picPessoa.Image)
 
         frm.TabControl1.SelectedTab = Ctl(Of TabPage)("TabProventos")
         Clica("TabControl1")
@@ -286,6 +306,19 @@ Public Class FormContribuinteTests
             Clica("BtnConsultaBiomatria")
             Assert.Contains(dlg.Mensagens, Function(m) m.StartsWith("Digital identificada. ID = " & Valor("select id_digital from digital where id_pessoa=@p1", vnId)))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub BiometriaNaoGravadaMantemASenha()
+        Dim vnId As Integer = CarregaTitular()
+        Valor("update pessoas set senha='1234', solsalia_senha='S' where id_pessoa=@p1", vnId)
+        ' qualidade boa sem modelo extraído: a gravação da digital falha
+        GetType(FormContribuinte).GetField("QualidadeDaDigital", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, 3)
+        Using dlg As New Dialogos()
+            Clica("BtnSalvarBiometria")
+            Assert.Contains("Erro ao gravar digital. Digital não localizada.", dlg.Mensagens)
+        End Using
+        Assert.Equal("1234", Valor("select senha from pessoas where id_pessoa=@p1", vnId))
     End Sub
 
     <Fact>
