@@ -322,6 +322,15 @@ Public Class FormContribuinteTests
     End Sub
 
     <Fact>
+    Public Sub HistoricoDeCarteirinhasAbrePorHttps()
+        CarregaTitular()
+        Clica("BtnHistoricoCarteirinhas")
+        Dim frmPagina As FormPaginaWeb = Application.OpenForms.OfType(Of FormPaginaWeb)().Single()
+        Assert.Equal("https", frmPagina.WebView21.Source.Scheme)
+        frmPagina.Close()
+    End Sub
+
+    <Fact>
     Public Sub EnviaSMSAoCelular()
         CarregaTitular()
         Dim vnPorta As Integer = PortaLivre()
