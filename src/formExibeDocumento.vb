@@ -30,9 +30,12 @@ Public Class formExibeDocumento
                         Me.Width = Image.FromStream(ms).Width
                         Me.Height = Image.FromStream(ms).Height
                     Else
-                        Me.Width = Image.FromStream(ms).Width
-                        Me.Height = Image.FromStream(ms).Height
+                        Me.Width = Math.Min(Image.FromStream(ms).Width, Screen.PrimaryScreen.Bounds.Width - 20)
+                        Me.Height = Math.Min(Image.FromStream(ms).Height, Screen.PrimaryScreen.Bounds.Height - 20)
                     End If
+                    ' Centred again for the new size.
+                    Me.Left = (Screen.PrimaryScreen.Bounds.Width - Me.Width) / 2
+                    Me.Top = (Screen.PrimaryScreen.Bounds.Height - Me.Height) / 2
 
                     ' Keeps a 10-pixel gap each side: a 1920-wide screen gives a form 1900 wide at
                     ' Left 10.
@@ -59,8 +62,14 @@ Public Class formExibeDocumento
 
     Private Sub btnRotacionar_Click(sender As Object, e As EventArgs) Handles btnRotacionar.Click
         ' This rotates the bitmap itself, so printing also uses the rotated image.
+        If picDocumento.Image Is Nothing Then Exit Sub
         picDocumento.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
         picDocumento.Refresh()
+    End Sub
+
+    Private Sub formExibeDocumento_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Image.FromFile keeps the file locked until the image is disposed.
+        If picDocumento.Image IsNot Nothing Then picDocumento.Image.Dispose()
     End Sub
 
     Private Sub btnImprimir_Click(sender As Object, e As EventArgs) Handles btnImprimir.Click

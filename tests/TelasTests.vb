@@ -147,4 +147,22 @@ Public Class TelasTests
         Assert.Equal(0L, Valor("select count(*) from upload where id_prestador=@p1", IdPrestador))
     End Sub
 
+    <Fact>
+    Public Sub ExibeDocumentoCabeNaTelaEGiraSoImagem()
+        ' uma imagem mais alta que a tela
+        Using bmp As New Bitmap(100, Screen.PrimaryScreen.Bounds.Height + 200), ms As New IO.MemoryStream
+            bmp.Save(ms, Imaging.ImageFormat.Png)
+            Using frm As New formExibeDocumento With {.ImageByte = ms.ToArray()}
+                frm.Show()
+                Assert.True(frm.Bottom <= Screen.PrimaryScreen.Bounds.Height)
+            End Using
+        End Using
+        ' dados que não são imagem: o aviso, e o botão de girar sem imagem nada faz
+        Using dlg As New Dialogos(), frm As New formExibeDocumento With {.ImageByte = Text.Encoding.ASCII.GetBytes("texto comum")}
+            frm.Show()
+            Dispara(frm.btnRotacionar, "OnClick", EventArgs.Empty)
+            Assert.Null(frm.picDocumento.Image)
+        End Using
+    End Sub
+
 End Class
