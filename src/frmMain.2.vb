@@ -44,6 +44,7 @@ Partial Public Class frmMain
 
                 While rs.Read
 
+                    idAtendimentoAutorizacao = 0
                     drGeneric = _PG.DrQuery("SELECT id_atendimento_autorizacao, codigo_procedimento, sessoes_autorizadas,sessoes_realizadas,matricula FROM atendimento_autorizacao WHERE sessoes_realizadas < sessoes_autorizadas and id_pessoa=" & rs("id_requisitante"), True)
                     If drGeneric.HasRows Then
                         drGeneric.Read()
@@ -130,7 +131,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
             rs = _PG.DrQuery("select id_atendimento, valor from atendimento where solsalia=10 
                             and id_atendimento in (select id_atendimento from atendimento_servico ats inner join atendimento a using (id_atendimento) where solsalia=10 group by id_atendimento having count(*)>1)                       
-                            and valor <> (select sum(ats1.valor) from atendimento_servico ats1 inner join atendimento a using (id_atendimento) where solsalia=10 ) 
+                            and valor <> (select sum(ats1.valor) from atendimento_servico ats1 inner join atendimento a using (id_atendimento) where solsalia=10 and ats1.id_atendimento=atendimento.id_atendimento) 
                         ", True)
             If rs.HasRows Then
                 While rs.Read

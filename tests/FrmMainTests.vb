@@ -52,9 +52,18 @@ Public Class FrmMainTests
         Return IdPrestador
     End Function
 
+    ''' <summary>Roda uma rotina de Opções › Ajustes especiais como usuário de suporte; as respostas começam pelo código da rotina.</summary>
+    Private Sub ExecutaAjuste(ByVal ParamArray vetRespostas() As Object)
+        Main._u = New ClsUsuario With {.Login = "suporte", .vbUsuarioSuporte = True}
+        Using New Dialogos(vetRespostas)
+            Using frm As New frmMain
+                frm.AjustesEspeciaisToolStripMenuItem.PerformClick()
+            End Using
+        End Using
+    End Sub
+
     <Fact>
     Public Sub AjusteDeProventosPorMatriculaImportaSoAMatricula()
-        Main._u = New ClsUsuario With {.Login = "suporte", .vbUsuarioSuporte = True}
         Main._w = New ClsWorkstation With {.IP = "127.0.0.1"}
         Main.StrConection_NPG_Transp = Environment.GetEnvironmentVariable("SOLSALIA_TESTE_TRANSP")
         Dim vsMatricula As String = CStr(New Random().Next(10000000, 99999999))
@@ -68,13 +77,32 @@ Public Class FrmMainTests
             cmd.ExecuteNonQuery()
         End Using
 
-        Using New Dialogos("atualizaproventosmatricula" & vsMatricula, DialogResult.Yes, "01/" & Today.Year)
-            Using frm As New frmMain
-                frm.AjustesEspeciaisToolStripMenuItem.PerformClick()
-            End Using
-        End Using
+        ExecutaAjuste("atualizaproventosmatricula" & vsMatricula, DialogResult.Yes, "01/" & Today.Year)
         Assert.Equal(1500D, CDec(Valor("select sum(valor) from pessoas_proventos where matricula=@p1 and ano=@p2 and mes=1", vsMatricula, Today.Year)))
         Assert.Equal(0L, Valor("select count(*) from pessoas_proventos where matricula=@p1", vsMatricula & "1"))
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDeFisioterapiasLevaAAutorizacaoDaPropriaPessoa()
+        ' a sessão de quem tem autorização em aberto leva a dela; a seguinte, de quem não tem, nenhuma
+        Dim IdComAutorizacao As Integer = Valor("insert into pessoas (matricula, nome) values ('71', 'COM AUTORIZACAO') returning id_pessoa")
+        Dim IdSemAutorizacao As Integer = Valor("insert into pessoas (matricula, nome) values ('72', 'SEM AUTORIZACAO') returning id_pessoa")
+        Dim IdAutorizacao As Integer = Valor("insert into atendimento_autorizacao (id_pessoa, sessoes_autorizadas, sessoes_realizadas) values (@p1, 10, 2) returning id_atendimento_autorizacao", IdComAutorizacao)
+        Valor("insert into fisioterapia_sessoes (id_medicos, id_requisitante, matricula, dt_realizada, hr_realizada, login, ip, dt_alteracao) " &
+              "values (453, @p1, '71', '2021-05-20', '10:00', 'fisio', '10.0.0.1', '2021-06-02'), (453, @p2, '72', '2021-05-21', '11:00', 'fisio', '10.0.0.1', '2021-06-02')", IdComAutorizacao, IdSemAutorizacao)
+        ExecutaAjuste("r08062021")
+        Assert.Equal(IdAutorizacao, CInt(Valor("select autorizacao from atendimento where id_pessoa=@p1", IdComAutorizacao)))
+        Assert.Equal(0, CInt(Valor("select autorizacao from atendimento where id_pessoa=@p1", IdSemAutorizacao)))
+    End Sub
+
+    <Fact>
+    Public Sub AjusteDeConsultasAntigasSoTiraServicoDaConsultaQueNaoFecha()
+        ' 30 = 10 + 20 fecha; 10 <> 10 + 10 tem um serviço a mais
+        Dim IdFecha As Integer = Valor("insert into atendimento (solsalia, valor) values (10, 30) returning id_atendimento")
+        Dim IdSobra As Integer = Valor("insert into atendimento (solsalia, valor) values (10, 10) returning id_atendimento")
+        Valor("insert into atendimento_servico (id_atendimento, valor) values (@p1, 10), (@p1, 20), (@p2, 10), (@p2, 10)", IdFecha, IdSobra)
+        ExecutaAjuste("atualizaconsultasantigas")
+        Assert.Equal("2|1", Valor("select string_agg(n::text, '|' order by id_atendimento) from (select id_atendimento, count(*) n from atendimento_servico where id_atendimento in (@p1, @p2) group by 1) c", IdFecha, IdSobra))
     End Sub
 
     <Fact>
