@@ -239,6 +239,7 @@ Partial Public Class frmMain
                         _PG.Execute("commit", True)
                     Else
                         If MsgBox("erro na exportação da imagem, id." & rs("id_pessoa_documentos") & ". Deseja prosseguir atualização ?", vbYesNo) = vbNo Then Exit Sub
+                        idokdocPessoa = 0
                     End If
 
                 End While
@@ -286,7 +287,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "33", rs.Item("id_pessoa"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_pessoa")) Then idokfotoPessoa = 1
@@ -524,7 +525,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "39", rs.Item("id_atendimento_autorizacao"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_atendimento_autorizacao")) Then idokdocPessoa = 1
@@ -542,7 +543,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "40", rs.Item("id_atendimento_autorizacao"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_atendimento_autorizacao")) Then idokdocPessoa = 1
@@ -606,7 +607,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "35", rs.Item("id_prestador"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_prestador")) Then idokdocPessoa = 1
@@ -619,7 +620,7 @@ Partial Public Class frmMain
                             _PG.Execute("commit", True)
                         Else
                             If MsgBox("erro na exportação da imagem, id." & rs("id_prestador") & ". Deseja prosseguir atualização ?", vbYesNo) = vbNo Then Exit Sub
-
+                            idokdocPessoa = 0
                         End If
                     End If
 

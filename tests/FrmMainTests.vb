@@ -106,6 +106,20 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
+    Public Sub ExportacaoParaOGEDSegueDepoisDeUmaFalha()
+        ' um documento antigo, sem data de alteração, não se exporta; o operador segue e o seguinte fica exportado
+        Dim IdFalha As Integer = Valor("insert into pessoa_documentos (id_pessoa, img_rg, login, ip) values (1, '\x01', 'cad', '10.0.0.1') returning id_pessoa_documentos")
+        Dim IdCerto As Integer = Valor("insert into pessoa_documentos (id_pessoa, img_rg, login, ip, dt_alteracao, hr_alteracao) values (1, '\x01', 'cad', '10.0.0.1', current_date, '10:00') returning id_pessoa_documentos")
+        ExecutaAjuste("convertedocumentopessoa")
+        Assert.Equal("10.0.0.1|0", Valor("select string_agg(ip, '|' order by id_pessoa_documentos) from pessoa_documentos where id_pessoa_documentos in (@p1, @p2)", IdFalha, IdCerto))
+        ' a imagem da leitora que não se baixa falha; a foto em branco, que não se baixa, fica marcada
+        Dim IdSemImagem As Integer = Valor("insert into prestador (nome, imagem_leitor, ip) values ('Leitora A', 'semimagem.jpg', '10.0.0.1') returning id_prestador")
+        Dim IdFotoBranca As Integer = Valor("insert into prestador (nome, imagem_leitor, ip) values ('Leitora B', 'fotobranca.jpg', '10.0.0.1') returning id_prestador")
+        ExecutaAjuste("converteLeitoraBiometrica")
+        Assert.Equal("10.0.0.1|0", Valor("select string_agg(ip, '|' order by id_prestador) from prestador where id_prestador in (@p1, @p2)", IdSemImagem, IdFotoBranca))
+    End Sub
+
+    <Fact>
     Public Sub MensagensLevaOPrestadorDoUsuario()
         Dim IdPrestador As Integer = LoginDePrestador()
         Using frm As New frmMain
