@@ -50,8 +50,11 @@ Partial Public Class frmMain
                 ' Obter o stream de resposta
                 Using stream As Stream = response.GetResponseStream()
 
-                    ' Ler a imagem no objeto Image do GDI+
-                    Return System.Drawing.Image.FromStream(stream)
+                    ' Ler a imagem no objeto Image do GDI+, de uma cópia em memória: o GDI+ lê do stream
+                    ' enquanto a imagem existir, e o da resposta se fecha aqui
+                    Dim ms As New MemoryStream
+                    stream.CopyTo(ms)
+                    Return System.Drawing.Image.FromStream(ms)
                 End Using
             End Using
 
