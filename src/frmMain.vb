@@ -120,16 +120,19 @@ Partial Public Class frmMain
                 frmAtendimento.TipoAutorizacaoRemota = drGeneric("tipo")
                 If dataAutorizacao < Date.Today.Date.AddDays(-5) Then
                     MsgBox("A data da autorização informada não pode ser anterior a 5 dias da data da autorização. ")
+                    _PG.Desconectar()
                     Return
                 End If
 
                 If drGeneric(2) <> oMedicoConveniado.Id Then
                     MsgBox("Esta autorização não foi solicitada para o médico selecionado. Verique com o Paciente o médico que ele selecionou na autorização.")
+                    _PG.Desconectar()
                     Return
                 End If
 
                 If drGeneric(3) = "C" Then
                     MsgBox("Esta autorização está cancelada.")
+                    _PG.Desconectar()
                     Return
                 End If
 

@@ -120,6 +120,21 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
+    Public Sub AutorizacaoRemotaRecusadaLiberaAConexao()
+        Dim IdAutorizacao As Integer = Valor("insert into atendimento_autorizacao (data, id_prestador, situacao, tipo) values (current_date - 10, @p1, 'P', 'R') returning id_atendimento_autorizacao", oMedicoConveniado.Id)
+        Using frm As New frmMain, frmAtendimento As New FormAtendimento
+            frm.frmAtendimento = frmAtendimento
+            frmAtendimento._Pessoa.Id = 1
+            frm.AutorizaçãoRemotaToolStripMenuItem.Enabled = True
+            Using dlg As New Dialogos(CStr(IdAutorizacao))
+                frm.AutorizaçãoRemotaToolStripMenuItem.PerformClick()
+                Assert.Contains("anterior a 5 dias", dlg.Mensagens(1))
+            End Using
+        End Using
+        Assert.Null(GetType(ClsBancoNPG).GetField("cnPrincipal", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(_PG))
+    End Sub
+
+    <Fact>
     Public Sub MensagensLevaOPrestadorDoUsuario()
         Dim IdPrestador As Integer = LoginDePrestador()
         Using frm As New frmMain
