@@ -739,6 +739,7 @@ Partial Public Class frmMain
                 End If
                 Me.Cursor = Cursors.Default
                 _PG.Execute("commit", True)
+                _PGTransp.Desconectar()
                 MsgBox("Rotina finalizada com sucesso. Funcionários Lidos:" & totalRegistros & " registros atualizados :" & totalIdentificados)
             End If
         Else

@@ -294,12 +294,12 @@ Partial Public Class frmMain
             mail.vbHTML = True
             If mail.vbHTML Then
                 mail.vsMensagem = "Comunicamos o teste de envio de email pelo Solsalia<BR>"
-                mail.vsMensagem &= "Em " & Format(Date.Today, "dd/MM/yyyy") & ",as " & Format(Date.Now, "hh:mm") & ", matricula " & _Pessoa.Matricula & ", paciente " & _Pessoa.Nome & ".<BR>"
+                mail.vsMensagem &= "Em " & Format(Date.Today, "dd/MM/yyyy") & ",as " & Format(Date.Now, "HH:mm") & ", matricula " & _Pessoa.Matricula & ", paciente " & _Pessoa.Nome & ".<BR>"
                 mail.vsMensagem &= "<BR> PELRENOR/Solsalia"
                 mail.vsMensagem &= "<BR><BR><font size=2> clique <a href='portal.example/php/formMensagemDesativa.php?p=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(_Pessoa.Id)) & "'> aqui</a> para não receber mais mensagens.</font>"
             Else
                 mail.vsMensagem = "Comunicamos o teste de envio de email pelo Solsalia" & Chr(10) & Chr(13)
-                mail.vsMensagem &= "Em " & Format(Date.Today, "dd/MM/yyyy") & ",as " & Format(Date.Now, "hh:mm") & ", matricula " & _Pessoa.Matricula & ", paciente " & _Pessoa.Nome & "." & Chr(10) & Chr(13)
+                mail.vsMensagem &= "Em " & Format(Date.Today, "dd/MM/yyyy") & ",as " & Format(Date.Now, "HH:mm") & ", matricula " & _Pessoa.Matricula & ", paciente " & _Pessoa.Nome & "." & Chr(10) & Chr(13)
                 mail.vsMensagem &= Chr(13) & " PELRENOR/Solsalia"
                 mail.vsMensagem &= Chr(13) & " clique <a href='portal.example/php/formMensagemDesativa.php?p=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(_Pessoa.Id)) & "'> aqui</a> para não receber mais mensagens."
             End If
@@ -418,7 +418,7 @@ Partial Public Class frmMain
         If IsNothing(frmContribuinte) = False Then
             frmContribuinte.Close()
         End If
-        frmLogin.Show()
+        frmLogin.ShowDialog()
 
         AtualizaLinhaSessao()
     End Sub
