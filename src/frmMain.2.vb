@@ -44,6 +44,7 @@ Partial Public Class frmMain
 
                 While rs.Read
 
+                    idAtendimentoAutorizacao = 0
                     drGeneric = _PG.DrQuery("SELECT id_atendimento_autorizacao, codigo_procedimento, sessoes_autorizadas,sessoes_realizadas,matricula FROM atendimento_autorizacao WHERE sessoes_realizadas < sessoes_autorizadas and id_pessoa=" & rs("id_requisitante"), True)
                     If drGeneric.HasRows Then
                         drGeneric.Read()
@@ -130,7 +131,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
             rs = _PG.DrQuery("select id_atendimento, valor from atendimento where solsalia=10 
                             and id_atendimento in (select id_atendimento from atendimento_servico ats inner join atendimento a using (id_atendimento) where solsalia=10 group by id_atendimento having count(*)>1)                       
-                            and valor <> (select sum(ats1.valor) from atendimento_servico ats1 inner join atendimento a using (id_atendimento) where solsalia=10 ) 
+                            and valor <> (select sum(ats1.valor) from atendimento_servico ats1 inner join atendimento a using (id_atendimento) where solsalia=10 and ats1.id_atendimento=atendimento.id_atendimento) 
                         ", True)
             If rs.HasRows Then
                 While rs.Read
@@ -238,6 +239,7 @@ Partial Public Class frmMain
                         _PG.Execute("commit", True)
                     Else
                         If MsgBox("erro na exportação da imagem, id." & rs("id_pessoa_documentos") & ". Deseja prosseguir atualização ?", vbYesNo) = vbNo Then Exit Sub
+                        idokdocPessoa = 0
                     End If
 
                 End While
@@ -285,7 +287,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "33", rs.Item("id_pessoa"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_pessoa")) Then idokfotoPessoa = 1
@@ -523,7 +525,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "39", rs.Item("id_atendimento_autorizacao"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_atendimento_autorizacao")) Then idokdocPessoa = 1
@@ -541,7 +543,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "40", rs.Item("id_atendimento_autorizacao"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_atendimento_autorizacao")) Then idokdocPessoa = 1
@@ -605,7 +607,7 @@ Partial Public Class frmMain
 
                             imagecapturada = CapturarImagem(caminhoimg)
 
-                            docPessoa = (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte()))
+                            docPessoa = If(imagecapturada Is Nothing, Nothing, (New ImageConverter).ConvertTo(imagecapturada, GetType(Byte())))
 
                             If Not _PG.InsereArquivoBinario(0, "35", rs.Item("id_prestador"), "", 0, docPessoa,
                                                         "administrador", "192.168.0.0", Now.Date, TimeOfDay.ToString(), "A", rs.Item("id_prestador")) Then idokdocPessoa = 1
@@ -618,7 +620,7 @@ Partial Public Class frmMain
                             _PG.Execute("commit", True)
                         Else
                             If MsgBox("erro na exportação da imagem, id." & rs("id_prestador") & ". Deseja prosseguir atualização ?", vbYesNo) = vbNo Then Exit Sub
-
+                            idokdocPessoa = 0
                         End If
                     End If
 
@@ -737,6 +739,7 @@ Partial Public Class frmMain
                 End If
                 Me.Cursor = Cursors.Default
                 _PG.Execute("commit", True)
+                _PGTransp.Desconectar()
                 MsgBox("Rotina finalizada com sucesso. Funcionários Lidos:" & totalRegistros & " registros atualizados :" & totalIdentificados)
             End If
         Else
