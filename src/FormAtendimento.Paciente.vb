@@ -823,7 +823,7 @@ Partial Public Class FormAtendimento
     Private Sub BtnAlerta_Click(sender As Object, e As EventArgs) Handles BtnAlerta.Click
         Dim frmMensagem As New FormExibirMensagem
         frmMensagem.Text = "Alerta de Pendências"
-        frmMensagem.RtbMensagm.Text = AlertaTotal
+        frmMensagem.RtbMensagem.Text = AlertaTotal
         frmMensagem.ShowDialog()
     End Sub
 

@@ -22,18 +22,18 @@ Partial Class FormExibirMensagem
     'Não o modifique usando o editor de códigos.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
-        Me.RtbMensagm = New System.Windows.Forms.RichTextBox()
+        Me.RtbMensagem = New System.Windows.Forms.RichTextBox()
         Me.btnFuncao = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
-        'RtbMensagm
+        'RtbMensagem
         '
-        Me.RtbMensagm.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.RtbMensagm.Location = New System.Drawing.Point(12, 12)
-        Me.RtbMensagm.Name = "RtbMensagm"
-        Me.RtbMensagm.Size = New System.Drawing.Size(509, 200)
-        Me.RtbMensagm.TabIndex = 0
-        Me.RtbMensagm.Text = ""
+        Me.RtbMensagem.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.RtbMensagem.Location = New System.Drawing.Point(12, 12)
+        Me.RtbMensagem.Name = "RtbMensagem"
+        Me.RtbMensagem.Size = New System.Drawing.Size(509, 200)
+        Me.RtbMensagem.TabIndex = 0
+        Me.RtbMensagem.Text = ""
         '
         'btnFuncao
         '
@@ -54,13 +54,13 @@ Partial Class FormExibirMensagem
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(532, 246)
         Me.Controls.Add(Me.btnFuncao)
-        Me.Controls.Add(Me.RtbMensagm)
+        Me.Controls.Add(Me.RtbMensagem)
         Me.Name = "FormExibirMensagem"
         Me.Text = "Mensagem "
         Me.ResumeLayout(False)
 
     End Sub
 
-    Friend WithEvents RtbMensagm As RichTextBox
+    Friend WithEvents RtbMensagem As RichTextBox
     Friend WithEvents btnFuncao As Button
 End Class
