@@ -5,7 +5,7 @@ Public Class FormVisualizadorDocumentos
     Public StrImagem As String
     Public ByteImagem As Byte()
 
-    Private Sub FormExibirImagem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormVisualizadorDocumentos_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             picImagem.Load(StrImagem)
             picImagem.Refresh()
