@@ -24,7 +24,7 @@ Partial Class FormVisualizadorDocumentos
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FormVisualizadorDocumentos))
         Me.btnImprimir = New System.Windows.Forms.Button()
-        Me.btnLimpar = New System.Windows.Forms.Button()
+        Me.btnRotacionar = New System.Windows.Forms.Button()
         Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
         Me.PrintDialog1 = New System.Windows.Forms.PrintDialog()
         Me.BtnBrowser = New System.Windows.Forms.Button()
@@ -43,15 +43,15 @@ Partial Class FormVisualizadorDocumentos
         Me.btnImprimir.Size = New System.Drawing.Size(38, 38)
         Me.btnImprimir.TabIndex = 87
         '
-        'btnLimpar
+        'btnRotacionar
         '
-        Me.btnLimpar.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnLimpar.Image = CType(resources.GetObject("btnLimpar.Image"), System.Drawing.Image)
-        Me.btnLimpar.Location = New System.Drawing.Point(48, 11)
-        Me.btnLimpar.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
-        Me.btnLimpar.Name = "btnLimpar"
-        Me.btnLimpar.Size = New System.Drawing.Size(39, 38)
-        Me.btnLimpar.TabIndex = 88
+        Me.btnRotacionar.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnRotacionar.Image = CType(resources.GetObject("btnRotacionar.Image"), System.Drawing.Image)
+        Me.btnRotacionar.Location = New System.Drawing.Point(48, 11)
+        Me.btnRotacionar.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.btnRotacionar.Name = "btnRotacionar"
+        Me.btnRotacionar.Size = New System.Drawing.Size(39, 38)
+        Me.btnRotacionar.TabIndex = 88
         '
         'PrintDocument1
         '
@@ -87,7 +87,7 @@ Partial Class FormVisualizadorDocumentos
         Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(728, 606)
         Me.Controls.Add(Me.BtnBrowser)
-        Me.Controls.Add(Me.btnLimpar)
+        Me.Controls.Add(Me.btnRotacionar)
         Me.Controls.Add(Me.btnImprimir)
         Me.Controls.Add(Me.picImagem)
         Me.Name = "FormVisualizadorDocumentos"
@@ -98,7 +98,7 @@ Partial Class FormVisualizadorDocumentos
 
     End Sub
     Friend WithEvents btnImprimir As System.Windows.Forms.Button
-    Friend WithEvents btnLimpar As System.Windows.Forms.Button
+    Friend WithEvents btnRotacionar As System.Windows.Forms.Button
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
     Friend WithEvents BtnBrowser As System.Windows.Forms.Button

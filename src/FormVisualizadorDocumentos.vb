@@ -35,7 +35,7 @@ Public Class FormVisualizadorDocumentos
         End If
     End Sub
 
-    Private Sub btnLimpar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLimpar.Click
+    Private Sub btnRotacionar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRotacionar.Click
         picImagem.Image.RotateFlip(System.Drawing.RotateFlipType.Rotate90FlipNone)
         picImagem.Refresh()
     End Sub
