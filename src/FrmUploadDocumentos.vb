@@ -239,7 +239,7 @@ Public Class FrmUploadDocumentos
     ''' The chosen file is only remembered here and previewed from disk. It is sent to the database
     ''' later by btnGravar_Click.
     ''' </summary>
-    Private Sub btnPesquisar_Click(sender As Object, e As EventArgs) Handles btnPesquisarFoto.Click
+    Private Sub btnPesquisarFoto_Click(sender As Object, e As EventArgs) Handles btnPesquisarFoto.Click
         btnFoto.Enabled = False
         StrFoto = BuscaArquivo("foto")
         If StrFoto <> "" Then
