@@ -1,7 +1,6 @@
 Imports System.Drawing.Printing
 Imports Npgsql
 Imports System.Media
-Imports Solsalia.TextFile
 Imports GrFingerXLib
 Imports System.Net.Http
 Imports System.Diagnostics
