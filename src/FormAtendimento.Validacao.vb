@@ -662,7 +662,7 @@ Partial Public Class FormAtendimento
         _Atendimento.ImprimirRecibo(
         e,
         drServicos, 'VARIÁVEL GLOBAL
-        StrVesaoApp
+        StrVersaoApp
     )
 
     End Sub
