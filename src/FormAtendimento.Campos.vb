@@ -47,7 +47,7 @@ Partial Public Class FormAtendimento
     ''' The build number is padded to at least two digits by the "0#" format, so version 1.4.7 shows
     ''' as "1.4.07".
     ''' </summary>
-    Dim StrVersaoApp As String = Application.ProductName.ToString & " Versão " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & Format(My.Application.Info.Version.Build, "0#")
+    Dim StrVersaoApp As String = Application.ProductName & " Versão " & My.Application.Info.Version.Major & "." & My.Application.Info.Version.Minor & "." & Format(My.Application.Info.Version.Build, "0#")
     Dim IntContaTentativasSenhaGerencial As Integer = 0
     Dim BolCorrecao As Boolean = False
     Dim BolConsulta As Boolean = False
