@@ -39,7 +39,7 @@ Partial Class FormAtendimento
     Friend WithEvents BtnExcluir As Button
     Friend WithEvents PicAutorizacao As PictureBox
     Friend WithEvents GrpSenhaGerencial As GroupBox
-    Friend WithEvents BtnSenhaGerecnial As Button
+    Friend WithEvents BtnSenhaGerencial As Button
     Friend WithEvents MskSenhaGerencial As MaskedTextBox
     Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
     Friend WithEvents BtnGravar As Button

@@ -80,7 +80,7 @@ Partial Class FormAtendimento
         Me.LblGuia = New System.Windows.Forms.Label()
         Me.PicAutorizacao = New System.Windows.Forms.PictureBox()
         Me.GrpSenhaGerencial = New System.Windows.Forms.GroupBox()
-        Me.BtnSenhaGerecnial = New System.Windows.Forms.Button()
+        Me.BtnSenhaGerencial = New System.Windows.Forms.Button()
         Me.MskSenhaGerencial = New System.Windows.Forms.MaskedTextBox()
         Me.PrintDocument1 = New System.Drawing.Printing.PrintDocument()
         Me.LogList = New System.Windows.Forms.ListBox()
@@ -934,7 +934,7 @@ Partial Class FormAtendimento
         'GrpSenhaGerencial
         '
         Me.GrpSenhaGerencial.BackColor = System.Drawing.Color.Red
-        Me.GrpSenhaGerencial.Controls.Add(Me.BtnSenhaGerecnial)
+        Me.GrpSenhaGerencial.Controls.Add(Me.BtnSenhaGerencial)
         Me.GrpSenhaGerencial.Controls.Add(Me.MskSenhaGerencial)
         Me.GrpSenhaGerencial.ForeColor = System.Drawing.Color.White
         Me.GrpSenhaGerencial.Location = New System.Drawing.Point(374, 273)
@@ -947,15 +947,15 @@ Partial Class FormAtendimento
         Me.GrpSenhaGerencial.Text = "Senha Gerencial"
         Me.GrpSenhaGerencial.Visible = False
         '
-        'BtnSenhaGerecnial
+        'BtnSenhaGerencial
         '
-        Me.BtnSenhaGerecnial.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BtnSenhaGerecnial.Image = CType(resources.GetObject("BtnSenhaGerecnial.Image"), System.Drawing.Image)
-        Me.BtnSenhaGerecnial.Location = New System.Drawing.Point(135, 19)
-        Me.BtnSenhaGerecnial.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
-        Me.BtnSenhaGerecnial.Name = "BtnSenhaGerecnial"
-        Me.BtnSenhaGerecnial.Size = New System.Drawing.Size(33, 22)
-        Me.BtnSenhaGerecnial.TabIndex = 8
+        Me.BtnSenhaGerencial.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnSenhaGerencial.Image = CType(resources.GetObject("BtnSenhaGerencial.Image"), System.Drawing.Image)
+        Me.BtnSenhaGerencial.Location = New System.Drawing.Point(135, 19)
+        Me.BtnSenhaGerencial.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.BtnSenhaGerencial.Name = "BtnSenhaGerencial"
+        Me.BtnSenhaGerencial.Size = New System.Drawing.Size(33, 22)
+        Me.BtnSenhaGerencial.TabIndex = 8
         '
         'MskSenhaGerencial
         '

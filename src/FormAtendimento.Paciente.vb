@@ -366,7 +366,7 @@ Partial Public Class FormAtendimento
         If e.KeyCode = Keys.Enter Then btnValidaSenha_Click(sender, EventArgs.Empty)
     End Sub
 
-    Friend Sub BtnSenhaGerecnial_Click(sender As Object, e As EventArgs) Handles BtnSenhaGerecnial.Click
+    Friend Sub BtnSenhaGerencial_Click(sender As Object, e As EventArgs) Handles BtnSenhaGerencial.Click
         Dim dsSenha As DataSet
         'SENHA GERENCIAL: A DE UM USUÁRIO DO PRESTADOR
         dsSenha = _PG.DsQuery("SELECT login FROM usuario WHERE id_prestador=@p1 and senha=@p2", oMedicoConveniado.Id, MskSenhaGerencial.Text)
@@ -393,7 +393,7 @@ Partial Public Class FormAtendimento
     End Sub
 
     Private Sub MskSenhaGerencial_KeyDown(sender As Object, e As KeyEventArgs) Handles MskSenhaGerencial.KeyDown
-        If e.KeyCode = Keys.Enter Then BtnSenhaGerecnial_Click(sender, EventArgs.Empty)
+        If e.KeyCode = Keys.Enter Then BtnSenhaGerencial_Click(sender, EventArgs.Empty)
     End Sub
 
     ''' <summary>
