@@ -96,7 +96,7 @@ Partial Public Class FormAtendimento
         vnContaDigitalRuim = 0
         vnContaDigitalNaoIdentificada = 0
         vnContaDigitalNaoLocalizada = 0
-        TotalTentivasBiometricas = 0
+        TotalTentativasBiometricas = 0
         IdAutorizacaoRemota = 0
         TipoAutorizacaoRemota = ""
         vbModoBNI = False

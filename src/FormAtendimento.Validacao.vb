@@ -408,9 +408,9 @@ Partial Public Class FormAtendimento
 
             StrSituacaoInicialLeitor = "Conectado"
 
-            TotalTentivasBiometricas += 5
+            TotalTentativasBiometricas += 5
 
-            If TotalTentivasBiometricas > 10 Then
+            If TotalTentativasBiometricas > 10 Then
                 Main._s.Ocorrencias("alerta", "solsalia_erro10", "formAtendimento", "VerificaAtivaBNI", "Foram realizadas mais de 10 tentativas de identificação digital sem sucesso. Utilize os métodos de apoio como QrCode e SMS ou encaminhe o paciente para verificar na PELRENOR seus dados biométricos. Se após 10 tentativas não houve sucesso na identificação, muito provável que você não irá consiguir identificar a biometria, não insista mais, busque apoio.", True, True, True, False, 0, "")
             End If
 

@@ -195,7 +195,7 @@ Partial Public Class FormAtendimento
     Dim vbSalvouAutomatico As Boolean
 
     Dim StrArquivoDespesasHospitalres As String
-    Dim TotalTentivasBiometricas As Integer
+    Dim TotalTentativasBiometricas As Integer
 
     ''' <summary>
     ''' Images hold GDI+ resources because Image implements IDisposable. Replacing one of these
