@@ -19,13 +19,13 @@ Partial Public Class FormAtendimento
         Dialog.Filter = "XML/TXT/CSV files (*.xml, *.txt, *.CSV)|*.xml; *.txt; *.CSV"
         Dialog.FilterIndex = 2
         If Dialog.ShowDialog() = DialogResult.OK Then
-            StrArquivoDespesasHospitalres = Dialog.FileName
+            StrArquivoDespesasHospitalares = Dialog.FileName
         Else
             Exit Sub
         End If
         ' Nothing compares equal to "" in VB, so this also ends the import when the dialog gave no file.
-        If StrArquivoDespesasHospitalres = "" Then Exit Sub
-        If (UCase(StrArquivoDespesasHospitalres.Substring(StrArquivoDespesasHospitalres.Length - 3, 3))) <> "XML" And (UCase(StrArquivoDespesasHospitalres.Substring(StrArquivoDespesasHospitalres.Length - 3, 3))) <> "TXT" And (UCase(StrArquivoDespesasHospitalres.Substring(StrArquivoDespesasHospitalres.Length - 3, 3))) <> "CSV" Then
+        If StrArquivoDespesasHospitalares = "" Then Exit Sub
+        If (UCase(StrArquivoDespesasHospitalares.Substring(StrArquivoDespesasHospitalares.Length - 3, 3))) <> "XML" And (UCase(StrArquivoDespesasHospitalares.Substring(StrArquivoDespesasHospitalares.Length - 3, 3))) <> "TXT" And (UCase(StrArquivoDespesasHospitalares.Substring(StrArquivoDespesasHospitalares.Length - 3, 3))) <> "CSV" Then
             MsgBox("Documento anexado deve ser tipo XML ou TXT ou CSV.")
             Exit Sub
         End If
@@ -34,8 +34,8 @@ Partial Public Class FormAtendimento
             Dim StreamReader As IO.StreamReader
             Dim strlinha As String = ""
             Dim strColuna1, strColuna2, strColuna3 As String
-            If IO.File.Exists(StrArquivoDespesasHospitalres) Then
-                StreamReader = New IO.StreamReader(StrArquivoDespesasHospitalres)
+            If IO.File.Exists(StrArquivoDespesasHospitalares) Then
+                StreamReader = New IO.StreamReader(StrArquivoDespesasHospitalares)
                 Try
                     ' The first line is read and discarded, so it is treated as a header and never
                     ' imported.
@@ -73,7 +73,7 @@ Partial Public Class FormAtendimento
                     StreamReader.Close()
                 End Try
             Else
-                MsgBox("Arquivo " & StrArquivoDespesasHospitalres & " não encontrado.")
+                MsgBox("Arquivo " & StrArquivoDespesasHospitalares & " não encontrado.")
             End If
         Else 'IMPORTAÇÃO PARA  "cbhmp"
             ' Mode 3 takes this path. Each line is a single procedure-table code.
@@ -81,8 +81,8 @@ Partial Public Class FormAtendimento
             Dim strlinha As String = ""
             Dim nlinha As Integer
 
-            If IO.File.Exists(StrArquivoDespesasHospitalres) Then
-                StreamReader = New IO.StreamReader(StrArquivoDespesasHospitalres)
+            If IO.File.Exists(StrArquivoDespesasHospitalares) Then
+                StreamReader = New IO.StreamReader(StrArquivoDespesasHospitalares)
                 Try
                     nlinha = 0
                     Do Until StreamReader.EndOfStream = True

@@ -194,7 +194,7 @@ Partial Public Class FormAtendimento
 
     Dim vbSalvouAutomatico As Boolean
 
-    Dim StrArquivoDespesasHospitalres As String
+    Dim StrArquivoDespesasHospitalares As String
     Dim TotalTentativasBiometricas As Integer
 
     ''' <summary>
