@@ -371,7 +371,7 @@ VerificaPendencias:
         End If
     End Sub
 
-    Private Sub PicPrescricao_Click_1(sender As Object, e As EventArgs) Handles PicPrescricao.Click
+    Private Sub PicPrescricao_Click(sender As Object, e As EventArgs) Handles PicPrescricao.Click
         If idUploadAtendimento > 0 Then
             GrpUpload.Visible = False
             MostraDocumento(idUploadAtendimento, "", 0)

@@ -13,7 +13,7 @@ Partial Public Class FormAtendimento
     ''' entered data for correction, unless a record was saved. Exit Sub skips both and leaves any
     ''' open connection as it is.
     ''' </summary>
-    Private Sub btnGravar_Click_1(sender As Object, e As EventArgs) Handles BtnGravar.Click
+    Private Sub BtnGravar_Click(sender As Object, e As EventArgs) Handles BtnGravar.Click
         Dim drTemp As NpgsqlDataReader, sqlx As String = ""
         ' CURRENT_DATE is unquoted, so the database supplies its own date. A date taken from the
         ' user is stored as a quoted 'yyyy/MM/dd' literal instead.

@@ -9,7 +9,7 @@ Partial Public Class FormAtendimento
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub Timer1_Tick_1(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
 
 
         ' A tick that arrives while the warning is still open, or after logging failed, ends the

@@ -359,7 +359,7 @@ Partial Public Class FormAtendimento
                         If vnGlo_ModoAtual = "2" And oMedicoConveniado.FazExameNoConsultorio = False And oMedicoConveniado.Dentista = False And oMedicoConveniado.Fisioterapeuta = False Then
                             'CASO TUDO OK COM A VERIFICACAO, NÃO NECESSITA ABRIR A TELA DE AUTORIZAÇAO DO ATENDIMENTO, PASSA DIRETO PARA A GRAVAÇÃO DO MESMO
                             vbSalvouAutomatico = True
-                            btnGravar_Click_1("", EventArgs.Empty)
+                            BtnGravar_Click("", EventArgs.Empty)
 
                             'DEMAIS MODOS: CONFERÊNCIA ANTES DE GRAVAR
                         Else
@@ -539,7 +539,7 @@ Partial Public Class FormAtendimento
 
                     If oMedicoConveniado.FazExameNoConsultorio = False And oMedicoConveniado.Dentista = False And oMedicoConveniado.Fisioterapeuta = False Then
                         'CASO TUDO OK COM A VERIFICACAO, NÃO NECESSITA ABRIR A TELA DE AUTORIZAÇAO DO ATENDIMENTO, PASSA DIRETO PARA A GRAVAÇÃO DO MESMO
-                        btnGravar_Click_1("", EventArgs.Empty)
+                        BtnGravar_Click("", EventArgs.Empty)
                         Exit Sub
                     End If
                 End If
@@ -668,7 +668,7 @@ Partial Public Class FormAtendimento
     End Sub
 
 
-    Private Sub btnExcluir_Click_1(sender As Object, e As EventArgs) Handles BtnExcluir.Click
+    Private Sub BtnExcluir_Click(sender As Object, e As EventArgs) Handles BtnExcluir.Click
 
         If BolCorrecao Then
             _Atendimento.CancelarAtendimento(frmLogin.TxtUsuario.Text, IdAtendimentoCorrecao)
