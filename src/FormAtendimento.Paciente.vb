@@ -678,7 +678,7 @@ Partial Public Class FormAtendimento
         mskTotal.Text = _Atendimento.TotalAtendimento().ToString
     End Sub
 
-    Private Sub LblDente_Click(sender As Object, e As EventArgs) Handles Lbl11.Click, Lbl12.Click, Lbl13.Click, Lbl14.Click, Lbl15.Click, Lbl16.Click, Lbl17.Click, Lbl18.Click,
+    Private Sub LblDenteArcada_Click(sender As Object, e As EventArgs) Handles Lbl11.Click, Lbl12.Click, Lbl13.Click, Lbl14.Click, Lbl15.Click, Lbl16.Click, Lbl17.Click, Lbl18.Click,
         Lbl21.Click, Lbl22.Click, Lbl23.Click, Lbl24.Click, Lbl25.Click, Lbl26.Click, Lbl27.Click, Lbl28.Click,
         lbl31.Click, lbl32.Click, lbl33.Click, lbl34.Click, lbl35.Click, lbl36.Click, lbl37.Click, lbl38.Click,
         lbl41.Click, lbl42.Click, lbl43.Click, lbl44.Click, lbl45.Click, lbl46.Click, lbl47.Click, lbl48.Click,
