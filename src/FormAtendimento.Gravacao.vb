@@ -17,7 +17,7 @@ Partial Public Class FormAtendimento
         Dim drTemp As NpgsqlDataReader, sqlx As String = ""
         ' CURRENT_DATE is unquoted, so the database supplies its own date. A date taken from the
         ' user is stored as a quoted 'yyyy/MM/dd' literal instead.
-        Dim dataatendimento As String = "CURRENT_DATE", inicadasiva As Integer = 0, Excedente As String = ""
+        Dim dataatendimento As String = "CURRENT_DATE", Excedente As String = ""
 
         BolGravacao = True
         'Precisam preencher campos antes de poder gravar:
