@@ -14,7 +14,7 @@ Partial Public Class FormAtendimento
     ''' open connection as it is.
     ''' </summary>
     Private Sub BtnGravar_Click(sender As Object, e As EventArgs) Handles BtnGravar.Click
-        Dim drTemp As NpgsqlDataReader, sqlx As String = ""
+        Dim drTemp As NpgsqlDataReader, vsDataRealizacao As String = ""
         ' CURRENT_DATE is unquoted, so the database supplies its own date. A date taken from the
         ' user is stored as a quoted 'yyyy/MM/dd' literal instead.
         Dim dataatendimento As String = "CURRENT_DATE", Excedente As String = ""
@@ -325,30 +325,30 @@ BuscaData:
             If (vbModoRPJ) Then 'Modo Registro Posterior Justificado
                 ' The prompt repeats until the date lies between the system closing date and the
                 ' server date, both inclusive. Cancel returns an empty string and clears the form.
-                sqlx = InputBox("Informe a data de realização do atendimento :", "Modo RPJ-Registro Posterior Justificado", Format(Now, "dd/MM/yyyy"))
-                If sqlx = "" Then GoTo fimsub 'Usuario clicou em cancelar
-                If Not IsDate(sqlx) Then
+                vsDataRealizacao = InputBox("Informe a data de realização do atendimento :", "Modo RPJ-Registro Posterior Justificado", Format(Now, "dd/MM/yyyy"))
+                If vsDataRealizacao = "" Then GoTo fimsub 'Usuario clicou em cancelar
+                If Not IsDate(vsDataRealizacao) Then
                     MsgBox(" Data Invalida, por favor informe uma data no formato dd/mm/yyyy ", MsgBoxStyle.Critical, " Data inválida ")
                     GoTo BuscaData
-                ElseIf CDate(sqlx) > _s.DataServidor Then
+                ElseIf CDate(vsDataRealizacao) > _s.DataServidor Then
                     MsgBox("Impossível informar data superior a data atual.", MsgBoxStyle.Critical, " Data inválida ")
                     GoTo BuscaData
-                ElseIf CDate(sqlx) < _setup.Data_Fechamento_Sistema Then
+                ElseIf CDate(vsDataRealizacao) < _setup.Data_Fechamento_Sistema Then
                     MsgBox("Impossível informar data inferior a data de fechamento do sistema (" & _setup.Data_Fechamento_Sistema & ").", MsgBoxStyle.Critical, " Data inválida ")
                     GoTo BuscaData
                 End If
-            Else : sqlx = _s.DataServidor
+            Else : vsDataRealizacao = _s.DataServidor
             End If
             ' Outside RPJ the server date is used. Either way the value is stored quoted.
-            dataatendimento = "'" & Format(CDate(sqlx), "yyyy/MM/dd") & "'"
+            dataatendimento = "'" & Format(CDate(vsDataRealizacao), "yyyy/MM/dd") & "'"
             If Not oMedicoConveniado.LiberaRestricoesDigitacaoRPJ And Not vbModoBNI Then
-                If Not oMedicoConveniado.VerificaRestricoesOffLine(CDate(sqlx), "G") Then GoTo BuscaData
+                If Not oMedicoConveniado.VerificaRestricoesOffLine(CDate(vsDataRealizacao), "G") Then GoTo BuscaData
                 If Not _PG.Conectar(True) Then Exit Sub
                 If oMedicoConveniado.LiberaDigitacaoDireta Then
                 Else
                     ' In RPJ mode this sends the user back to the prompt; otherwise the message is
                     ' shown and the flow continues.
-                    If CDate(sqlx) = _s.DataServidor Then
+                    If CDate(vsDataRealizacao) = _s.DataServidor Then
                         MsgBox("Impossível informar data igual a data atual.", MsgBoxStyle.Critical, " Data inválida ")
                         If (vbModoRPJ) Then GoTo BuscaData 'Operação não permitido
                     End If
@@ -361,7 +361,7 @@ BuscaData:
                         drTemp = _PG.DrQuery("SELECT biometrias_invalidas FROM pessoas WHERE matricula = '" & Replace(CmbMatricula.Text, "'", "''") & "'", True)
                         If drTemp.HasRows Then
                             drTemp.Read()
-                            If _s.DataServidor = CDate(sqlx) Then
+                            If _s.DataServidor = CDate(vsDataRealizacao) Then
                                 If (drTemp.Item(0).ToString <> "") Then
                                     If (drTemp.Item(0) <> _s.DataServidor) Then
                                         MsgBox("O modo BNI-Biometria não identificada só é ativado após 5 tentativas inválidas e essa situação não ocorre ainda hoje.")
