@@ -236,11 +236,11 @@ Novo_Atendimento:
             If Trim(StrJustificativaCorrecao) = "" Then GoTo fimsub
             ' Length is measured on the untrimmed text, so leading and trailing spaces count
             ' toward the 10 to 100 characters. A blank answer was already rejected above.
-            If Not StrJustificativaCorrecao.ToString.Length >= 10 Then
+            If Not StrJustificativaCorrecao.Length >= 10 Then
                 MsgBox("A Justificativa precisa ter no mínimo 10 caracteres.")
                 GoTo fimsub
             End If
-            If Not StrJustificativaCorrecao.ToString.Length <= 100 Then
+            If Not StrJustificativaCorrecao.Length <= 100 Then
                 MsgBox("Informe no máximo 100 caracteres.")
                 GoTo fimsub
             End If
@@ -775,7 +775,7 @@ UpLoadAtendimento:
             End If
             ' The tray icon is shown only while the upload runs.
             NotifyIcon1.Visible = True
-            If (_PG.InsereArquivoBinario(CInt(oMedicoConveniado.Id),
+            If (_PG.InsereArquivoBinario(oMedicoConveniado.Id,
                                         StrTipoUpLoad,
                                         _Atendimento.IdAtendimento,
                                         txtArquivoDespesas.Text,

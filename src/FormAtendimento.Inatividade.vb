@@ -32,7 +32,7 @@ Partial Public Class FormAtendimento
 
                 ' Only the horizontal mouse position is compared, so purely vertical movement does
                 ' not count as activity.
-                If vtTempoConexao.TotalMinutes > +oMedicoConveniado.Expirar And vnPosicaoMouse = nPosicaoMouse Then
+                If vtTempoConexao.TotalMinutes > oMedicoConveniado.Expirar And vnPosicaoMouse = nPosicaoMouse Then
 
                     ' At 100000 ms, the next tick, and so the shutdown, comes about 100 s later
                     ' unless the user cancels.
