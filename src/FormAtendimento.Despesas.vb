@@ -138,7 +138,7 @@ Partial Public Class FormAtendimento
         TxtServico.Enabled = True
         BtnPesquisarServico.Enabled = True
 
-        If nkeycode = 46 Then ' Delete
+        If nkeycode = Keys.Delete Then
             If DrgServicosAtendimento.Rows.Count = 0 Then Exit Sub
             ' Only rows with a positive id in column 0 can be deleted.
             If DrgServicosAtendimento.CurrentRow.Cells(0).Value > 0 Then
