@@ -179,7 +179,6 @@ Partial Public Class FormAtendimento
     ''' </summary>
     Private Function ProcuraItemRepetidoNoGrid(ByVal Grid As DataGridView, ByVal IdItem As Integer) As Integer
 
-        Dim ind As Integer = 0
         Dim i As Integer = 0
         Dim x As Integer = 0
         Dim RetorNumero As Integer = 0
