@@ -9,7 +9,7 @@ Partial Public Class FormAtendimento
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub Timer1_Tick_1(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
 
 
         ' A tick that arrives while the warning is still open, or after logging failed, ends the
@@ -32,7 +32,7 @@ Partial Public Class FormAtendimento
 
                 ' Only the horizontal mouse position is compared, so purely vertical movement does
                 ' not count as activity.
-                If vtTempoConexao.TotalMinutes > +oMedicoConveniado.Expirar And vnPosicaoMouse = nPosicaoMouse Then
+                If vtTempoConexao.TotalMinutes > oMedicoConveniado.Expirar And vnPosicaoMouse = nPosicaoMouse Then
 
                     ' At 100000 ms, the next tick, and so the shutdown, comes about 100 s later
                     ' unless the user cancels.

@@ -96,7 +96,7 @@ Partial Public Class FormAtendimento
         vnContaDigitalRuim = 0
         vnContaDigitalNaoIdentificada = 0
         vnContaDigitalNaoLocalizada = 0
-        TotalTentivasBiometricas = 0
+        TotalTentativasBiometricas = 0
         IdAutorizacaoRemota = 0
         TipoAutorizacaoRemota = ""
         vbModoBNI = False
@@ -366,7 +366,7 @@ Partial Public Class FormAtendimento
         If e.KeyCode = Keys.Enter Then btnValidaSenha_Click(sender, EventArgs.Empty)
     End Sub
 
-    Friend Sub BtnSenhaGerecnial_Click(sender As Object, e As EventArgs) Handles BtnSenhaGerecnial.Click
+    Friend Sub BtnSenhaGerencial_Click(sender As Object, e As EventArgs) Handles BtnSenhaGerencial.Click
         Dim dsSenha As DataSet
         'SENHA GERENCIAL: A DE UM USUÁRIO DO PRESTADOR
         dsSenha = _PG.DsQuery("SELECT login FROM usuario WHERE id_prestador=@p1 and senha=@p2", oMedicoConveniado.Id, MskSenhaGerencial.Text)
@@ -393,7 +393,7 @@ Partial Public Class FormAtendimento
     End Sub
 
     Private Sub MskSenhaGerencial_KeyDown(sender As Object, e As KeyEventArgs) Handles MskSenhaGerencial.KeyDown
-        If e.KeyCode = Keys.Enter Then BtnSenhaGerecnial_Click(sender, EventArgs.Empty)
+        If e.KeyCode = Keys.Enter Then BtnSenhaGerencial_Click(sender, EventArgs.Empty)
     End Sub
 
     ''' <summary>
@@ -678,7 +678,7 @@ Partial Public Class FormAtendimento
         mskTotal.Text = _Atendimento.TotalAtendimento().ToString
     End Sub
 
-    Private Sub LblDente_Click(sender As Object, e As EventArgs) Handles Lbl11.Click, Lbl12.Click, Lbl13.Click, Lbl14.Click, Lbl15.Click, Lbl16.Click, Lbl17.Click, Lbl18.Click,
+    Private Sub LblDenteArcada_Click(sender As Object, e As EventArgs) Handles Lbl11.Click, Lbl12.Click, Lbl13.Click, Lbl14.Click, Lbl15.Click, Lbl16.Click, Lbl17.Click, Lbl18.Click,
         Lbl21.Click, Lbl22.Click, Lbl23.Click, Lbl24.Click, Lbl25.Click, Lbl26.Click, Lbl27.Click, Lbl28.Click,
         lbl31.Click, lbl32.Click, lbl33.Click, lbl34.Click, lbl35.Click, lbl36.Click, lbl37.Click, lbl38.Click,
         lbl41.Click, lbl42.Click, lbl43.Click, lbl44.Click, lbl45.Click, lbl46.Click, lbl47.Click, lbl48.Click,

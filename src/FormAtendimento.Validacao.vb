@@ -359,7 +359,7 @@ Partial Public Class FormAtendimento
                         If vnGlo_ModoAtual = "2" And oMedicoConveniado.FazExameNoConsultorio = False And oMedicoConveniado.Dentista = False And oMedicoConveniado.Fisioterapeuta = False Then
                             'CASO TUDO OK COM A VERIFICACAO, NÃO NECESSITA ABRIR A TELA DE AUTORIZAÇAO DO ATENDIMENTO, PASSA DIRETO PARA A GRAVAÇÃO DO MESMO
                             vbSalvouAutomatico = True
-                            btnGravar_Click_1("", EventArgs.Empty)
+                            BtnGravar_Click("", EventArgs.Empty)
 
                             'DEMAIS MODOS: CONFERÊNCIA ANTES DE GRAVAR
                         Else
@@ -408,9 +408,9 @@ Partial Public Class FormAtendimento
 
             StrSituacaoInicialLeitor = "Conectado"
 
-            TotalTentivasBiometricas += 5
+            TotalTentativasBiometricas += 5
 
-            If TotalTentivasBiometricas > 10 Then
+            If TotalTentativasBiometricas > 10 Then
                 Main._s.Ocorrencias("alerta", "solsalia_erro10", "formAtendimento", "VerificaAtivaBNI", "Foram realizadas mais de 10 tentativas de identificação digital sem sucesso. Utilize os métodos de apoio como QrCode e SMS ou encaminhe o paciente para verificar na PELRENOR seus dados biométricos. Se após 10 tentativas não houve sucesso na identificação, muito provável que você não irá consiguir identificar a biometria, não insista mais, busque apoio.", True, True, True, False, 0, "")
             End If
 
@@ -539,7 +539,7 @@ Partial Public Class FormAtendimento
 
                     If oMedicoConveniado.FazExameNoConsultorio = False And oMedicoConveniado.Dentista = False And oMedicoConveniado.Fisioterapeuta = False Then
                         'CASO TUDO OK COM A VERIFICACAO, NÃO NECESSITA ABRIR A TELA DE AUTORIZAÇAO DO ATENDIMENTO, PASSA DIRETO PARA A GRAVAÇÃO DO MESMO
-                        btnGravar_Click_1("", EventArgs.Empty)
+                        BtnGravar_Click("", EventArgs.Empty)
                         Exit Sub
                     End If
                 End If
@@ -662,13 +662,13 @@ Partial Public Class FormAtendimento
         _Atendimento.ImprimirRecibo(
         e,
         drServicos, 'VARIÁVEL GLOBAL
-        StrVesaoApp
+        StrVersaoApp
     )
 
     End Sub
 
 
-    Private Sub btnExcluir_Click_1(sender As Object, e As EventArgs) Handles BtnExcluir.Click
+    Private Sub BtnExcluir_Click(sender As Object, e As EventArgs) Handles BtnExcluir.Click
 
         If BolCorrecao Then
             _Atendimento.CancelarAtendimento(frmLogin.TxtUsuario.Text, IdAtendimentoCorrecao)
