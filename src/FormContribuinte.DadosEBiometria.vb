@@ -323,7 +323,7 @@ Partial Public Class FormContribuinte
         Main.MostrarPaginaWeb("https://portal.example/php/ajaxViewFisioterapiaDados2.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCarteirinha.Click
+    Private Sub BtnCarteirinha_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCarteirinha.Click
         Main.MostrarPaginaWeb("https://portal.example/php/printVsCarteira.php?origem=sifam&id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
