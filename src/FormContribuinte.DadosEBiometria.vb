@@ -450,7 +450,7 @@ Partial Public Class FormContribuinte
         Main._PG.Desconectar()
     End Sub
 
-    Private Sub cmRegistroSolsalia_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbRegistroSolsalia.SelectedIndexChanged
+    Private Sub CmbRegistroSolsalia_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbRegistroSolsalia.SelectedIndexChanged
         If CmbRegistroSolsalia.SelectedIndex = 1 Then ' 1 = senha 0 = Biometria
             grpSenha.Enabled = True
             grpSenhaConfirmacao.Enabled = True
