@@ -420,7 +420,7 @@ Partial Public Class FormContribuinte
 
     End Sub
 
-    Private Sub btnValidaSenhaConfirmacao_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidaSenhaConfirmacao.Click
+    Private Sub btnValidaSenhaConfirmacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidaSenhaConfirmacao.Click
         If _Pessoa.Id = 0 Then
             MsgBox("Informe um Paciente")
             Exit Sub
