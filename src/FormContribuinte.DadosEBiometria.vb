@@ -278,7 +278,7 @@ Partial Public Class FormContribuinte
 
 #Region "Pesquisas"
 
-    Private Sub txtCPF_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCPFPesquisa.KeyPress
+    Private Sub txtCPFPesquisa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCPFPesquisa.KeyPress
         If IsNumeric(e.KeyChar) Then
             If txtCPFPesquisa.TextLength < txtCPFPesquisa.MaxLength Then
                 txtCPFPesquisa.Text += e.KeyChar
