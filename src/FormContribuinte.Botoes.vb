@@ -464,7 +464,7 @@ Partial Public Class FormContribuinte
         vbIdentificouDigital = False
     End Sub
 
-    Private Sub BtnConsultaBiomatria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnConsultaBiomatria.Click
+    Private Sub BtnConsultaBiometria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnConsultaBiometria.Click
         Dim vnEscore As Integer = 0
         Dim vnStatus As Integer
 

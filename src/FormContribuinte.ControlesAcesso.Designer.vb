@@ -28,7 +28,7 @@ Partial Class FormContribuinte
   Friend WithEvents CmbRegistroSolsalia As System.Windows.Forms.ComboBox
   Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
   Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
-  Friend WithEvents BtnConsultaBiomatria As System.Windows.Forms.Button
+  Friend WithEvents BtnConsultaBiometria As System.Windows.Forms.Button
   Public WithEvents grdIdentifica As System.Windows.Forms.DataGridView
   Friend WithEvents BtnPesquisaFoto As System.Windows.Forms.Button
   Friend WithEvents lblBiometrias As System.Windows.Forms.Label

@@ -456,7 +456,7 @@ Partial Public Class FormContribuinte
             grpSenhaConfirmacao.Enabled = True
             GrpBiometria.Enabled = False
             lblSenha.Visible = True
-            BtnConsultaBiomatria.Enabled = False
+            BtnConsultaBiometria.Enabled = False
             BtnSalvarBiometria.Enabled = False
             lblSituacao.Visible = False
 
@@ -468,7 +468,7 @@ Partial Public Class FormContribuinte
             grpSenhaConfirmacao.Enabled = False
             GrpBiometria.Enabled = True
             lblSenha.Visible = False
-            BtnConsultaBiomatria.Enabled = True
+            BtnConsultaBiometria.Enabled = True
             BtnSalvarBiometria.Enabled = True
         End If
     End Sub

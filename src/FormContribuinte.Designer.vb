@@ -117,7 +117,7 @@ Partial Class FormContribuinte
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.ListBox1 = New System.Windows.Forms.ListBox()
         Me.Panel5 = New System.Windows.Forms.Panel()
-        Me.BtnConsultaBiomatria = New System.Windows.Forms.Button()
+        Me.BtnConsultaBiometria = New System.Windows.Forms.Button()
         Me.GrpBiometria = New System.Windows.Forms.GroupBox()
         Me.lblSenha = New System.Windows.Forms.Label()
         Me.picMain = New System.Windows.Forms.PictureBox()
@@ -1318,7 +1318,7 @@ Partial Class FormContribuinte
         '
         Me.Panel5.BackColor = System.Drawing.SystemColors.ControlLight
         Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Panel5.Controls.Add(Me.BtnConsultaBiomatria)
+        Me.Panel5.Controls.Add(Me.BtnConsultaBiometria)
         Me.Panel5.Controls.Add(Me.GrpBiometria)
         Me.Panel5.Controls.Add(Me.grpSenha)
         Me.Panel5.Controls.Add(Me.grpSenhaConfirmacao)
@@ -1328,18 +1328,18 @@ Partial Class FormContribuinte
         Me.Panel5.Size = New System.Drawing.Size(436, 168)
         Me.Panel5.TabIndex = 315
         '
-        'BtnConsultaBiomatria
+        'BtnConsultaBiometria
         '
-        Me.BtnConsultaBiomatria.BackColor = System.Drawing.Color.LightYellow
-        Me.BtnConsultaBiomatria.Enabled = False
-        Me.BtnConsultaBiomatria.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BtnConsultaBiomatria.Location = New System.Drawing.Point(352, 15)
-        Me.BtnConsultaBiomatria.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
-        Me.BtnConsultaBiomatria.Name = "BtnConsultaBiomatria"
-        Me.BtnConsultaBiomatria.Size = New System.Drawing.Size(63, 65)
-        Me.BtnConsultaBiomatria.TabIndex = 313
-        Me.BtnConsultaBiomatria.Text = "Consultar Biometria"
-        Me.BtnConsultaBiomatria.UseVisualStyleBackColor = False
+        Me.BtnConsultaBiometria.BackColor = System.Drawing.Color.LightYellow
+        Me.BtnConsultaBiometria.Enabled = False
+        Me.BtnConsultaBiometria.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnConsultaBiometria.Location = New System.Drawing.Point(352, 15)
+        Me.BtnConsultaBiometria.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.BtnConsultaBiometria.Name = "BtnConsultaBiometria"
+        Me.BtnConsultaBiometria.Size = New System.Drawing.Size(63, 65)
+        Me.BtnConsultaBiometria.TabIndex = 313
+        Me.BtnConsultaBiometria.Text = "Consultar Biometria"
+        Me.BtnConsultaBiometria.UseVisualStyleBackColor = False
         '
         'GrpBiometria
         '

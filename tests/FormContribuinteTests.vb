@@ -303,7 +303,7 @@ Public Class FormContribuinteTests
 
         ColocaDedo("dedo2.png")
         Using dlg As New Dialogos()
-            Clica("BtnConsultaBiomatria")
+            Clica("BtnConsultaBiometria")
             Assert.Contains(dlg.Mensagens, Function(m) m.StartsWith("Digital identificada. ID = " & Valor("select id_digital from digital where id_pessoa=@p1", vnId)))
         End Using
     End Sub
