@@ -23,8 +23,8 @@ Partial Public Class FormContribuinte
         Try
             Dim imagemFoto As Byte()
             imagemFoto = Main.CarregaDocumentoGED(33, _Pessoa.Id)
-            Dim vA_TM As New MemoryStream(imagemFoto)
-            picPessoa.Image = System.Drawing.Image.FromStream(vA_TM)
+            Dim msFoto As New MemoryStream(imagemFoto)
+            picPessoa.Image = System.Drawing.Image.FromStream(msFoto)
         Catch
             picPessoa.Image = Nothing
         End Try
