@@ -376,13 +376,13 @@ Partial Public Class FormContribuinte
         If Not Main._PG.Conectar(True) Then
             Exit Sub
         End If
-        Dim xxx As NpgsqlDataReader
+        Dim drOutraMatricula As NpgsqlDataReader
         Dim vl As Long
-        xxx = Main._PG.DrQuery("SELECT id_pessoa,  to_ascii(nome,'LATIN1') as nome, matricula FROM pessoas WHERE nome='" & Replace(_Pessoa.Nome, "'", "''") & "' and dt_nascimento='" & Format(_Pessoa.DataNascimento, "yyyy/MM/dd ") & "' and id_pessoa <>" & _Pessoa.Id, True)
+        drOutraMatricula = Main._PG.DrQuery("SELECT id_pessoa,  to_ascii(nome,'LATIN1') as nome, matricula FROM pessoas WHERE nome='" & Replace(_Pessoa.Nome, "'", "''") & "' and dt_nascimento='" & Format(_Pessoa.DataNascimento, "yyyy/MM/dd ") & "' and id_pessoa <>" & _Pessoa.Id, True)
 
-        If xxx.HasRows Then
-            xxx.Read()
-            vl = _toolsSiFam.Enroll(1, xxx(0), _u.Login)
+        If drOutraMatricula.HasRows Then
+            drOutraMatricula.Read()
+            vl = _toolsSiFam.Enroll(1, drOutraMatricula(0), _u.Login)
         End If
         Main._PG.Desconectar()
 
