@@ -153,7 +153,7 @@ Partial Public Class FormContribuinte
 
             ' An invalid CPF ends the search before any query runs, so the function returns False
             ' and the cursor is not reset.
-            If Main._t.ValidaCPF(txtCPFPesquisa.Text.ToString()) = False Then
+            If Main._t.ValidaCPF(txtCPFPesquisa.Text) = False Then
                 MsgBox("CPF inválido !")
                 Exit Function
             End If
