@@ -1,6 +1,5 @@
 #Region "Imports"
 
-Imports p = System.Windows.Forms.Cursors
 Imports System.Management
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
@@ -228,7 +227,7 @@ Partial Public Class FormContribuinte
         End If
 
         ' Only reached when rows were found. The early exits above leave the cursor as it was.
-        Me.Cursor = p.Default
+        Me.Cursor = Cursors.Default
         Me.Refresh()
 
         Return Result
