@@ -344,14 +344,13 @@ Partial Public Class FormContribuinte
         'captura os eventos de tecla pressionada
         Dim KCode As Short = CShort(e.KeyCode)
 
-        ' 13 is Enter and 27 is Escape. The grid is only shown with two or more rows, so
-        ' CurrentRow has a row to read.
-        If KCode = 13 Then
+        ' The grid is only shown with two or more rows, so CurrentRow has a row to read.
+        If KCode = Keys.Enter Then
             CarregaDadosContribuinte(CLng(grdContribuintes.CurrentRow.Cells(0).Value), False)
             grdContribuintes.Visible = False
         End If
 
-        If KCode = 27 Then
+        If KCode = Keys.Escape Then
             grdContribuintes.Visible = False
         End If
 
