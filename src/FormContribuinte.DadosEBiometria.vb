@@ -342,15 +342,12 @@ Partial Public Class FormContribuinte
 #Region "Captura de digital"
 
     Private Sub BtnBiometria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnBiometria.Click
-        Dim vl_info As Integer
         If _Pessoa.Id = 0 Then
             MsgBox("Selecione um paciente")
             Exit Sub
         End If
-        vl_info = 0
 
-        Dim myProcess As Process
-        myProcess = Process.Start(Main.vsGlo_AppPath + "LeitorSolsalia.exe ", _Pessoa.Id & " " & Main._u.Login & " " & Main.vnGlo_ModoAtual)
+        Process.Start(Main.vsGlo_AppPath + "LeitorSolsalia.exe ", _Pessoa.Id & " " & Main._u.Login & " " & Main.vnGlo_ModoAtual)
 
     End Sub
 
