@@ -115,10 +115,8 @@ Partial Public Class FormContribuinte
             CmbRegistroSolsalia.SelectedIndex = 0
             'Biometria
 
-            Dim vl_ds = New DataSet
             grdIdentifica.DataSource = Nothing
-            vl_ds = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & IntPessoa & " order by id_digital desc ")
-            grdIdentifica.DataSource = vl_ds.Tables(0)
+            grdIdentifica.DataSource = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & IntPessoa & " order by id_digital desc ").Tables(0)
             grdIdentifica.Refresh()
             lblBiometrias.Text = "Biometrias existentes:" & grdIdentifica.Rows.Count
         End If
@@ -398,10 +396,8 @@ Partial Public Class FormContribuinte
                 _s.Ocorrencias("erro", "294", "clsAtnedimento", "EnviarNotificacao", "Digital cadastrada com sucesso. ID = " & vl_info, True, True, True, False, _Pessoa.Id, "")
             End If
 
-            Dim vl_ds = New DataSet
             grdIdentifica.DataSource = Nothing
-            vl_ds = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & _Pessoa.Id & " order by id_digital desc ")
-            grdIdentifica.DataSource = vl_ds.Tables(0)
+            grdIdentifica.DataSource = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & _Pessoa.Id & " order by id_digital desc ").Tables(0)
             grdIdentifica.Refresh()
             lblBiometrias.Text = "Biometrias existentes:" & grdIdentifica.Rows.Count
 
