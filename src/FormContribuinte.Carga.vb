@@ -1,6 +1,5 @@
 #Region "Imports"
 
-Imports p = System.Windows.Forms.Cursors
 Imports System.Management
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
@@ -153,7 +152,7 @@ Partial Public Class FormContribuinte
 
             ' An invalid CPF ends the search before any query runs, so the function returns False
             ' and the cursor is not reset.
-            If Main._t.ValidaCPF(txtCPFPesquisa.Text.ToString()) = False Then
+            If Main._t.ValidaCPF(txtCPFPesquisa.Text) = False Then
                 MsgBox("CPF inválido !")
                 Exit Function
             End If
@@ -228,7 +227,7 @@ Partial Public Class FormContribuinte
         End If
 
         ' Only reached when rows were found. The early exits above leave the cursor as it was.
-        Me.Cursor = p.Default
+        Me.Cursor = Cursors.Default
         Me.Refresh()
 
         Return Result
@@ -345,14 +344,13 @@ Partial Public Class FormContribuinte
         'captura os eventos de tecla pressionada
         Dim KCode As Short = CShort(e.KeyCode)
 
-        ' 13 is Enter and 27 is Escape. The grid is only shown with two or more rows, so
-        ' CurrentRow has a row to read.
-        If KCode = 13 Then
+        ' The grid is only shown with two or more rows, so CurrentRow has a row to read.
+        If KCode = Keys.Enter Then
             CarregaDadosContribuinte(CLng(grdContribuintes.CurrentRow.Cells(0).Value), False)
             grdContribuintes.Visible = False
         End If
 
-        If KCode = 27 Then
+        If KCode = Keys.Escape Then
             grdContribuintes.Visible = False
         End If
 

@@ -23,8 +23,8 @@ Partial Public Class FormContribuinte
         Try
             Dim imagemFoto As Byte()
             imagemFoto = Main.CarregaDocumentoGED(33, _Pessoa.Id)
-            Dim vA_TM As New MemoryStream(imagemFoto)
-            picPessoa.Image = System.Drawing.Image.FromStream(vA_TM)
+            Dim msFoto As New MemoryStream(imagemFoto)
+            picPessoa.Image = System.Drawing.Image.FromStream(msFoto)
         Catch
             picPessoa.Image = Nothing
         End Try
@@ -115,10 +115,8 @@ Partial Public Class FormContribuinte
             CmbRegistroSolsalia.SelectedIndex = 0
             'Biometria
 
-            Dim vl_ds = New DataSet
             grdIdentifica.DataSource = Nothing
-            vl_ds = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & IntPessoa & " order by id_digital desc ")
-            grdIdentifica.DataSource = vl_ds.Tables(0)
+            grdIdentifica.DataSource = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & IntPessoa & " order by id_digital desc ").Tables(0)
             grdIdentifica.Refresh()
             lblBiometrias.Text = "Biometrias existentes:" & grdIdentifica.Rows.Count
         End If
@@ -278,7 +276,7 @@ Partial Public Class FormContribuinte
 
 #Region "Pesquisas"
 
-    Private Sub txtCPF_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCPFPesquisa.KeyPress
+    Private Sub txtCPFPesquisa_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCPFPesquisa.KeyPress
         If IsNumeric(e.KeyChar) Then
             If txtCPFPesquisa.TextLength < txtCPFPesquisa.MaxLength Then
                 txtCPFPesquisa.Text += e.KeyChar
@@ -323,7 +321,7 @@ Partial Public Class FormContribuinte
         Main.MostrarPaginaWeb("https://portal.example/php/ajaxViewFisioterapiaDados2.php?id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
-    Private Sub Button10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCarteirinha.Click
+    Private Sub BtnCarteirinha_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCarteirinha.Click
         Main.MostrarPaginaWeb("https://portal.example/php/printVsCarteira.php?origem=sifam&id_pessoa=" & _Pessoa.Id & "&print=Solsalia" & "&u=" & Main._s.CriptaLogin(Main._u.Login, Main._u.Senha), 1, "Solsalia - Visualizador de Documentos Eletrônicos", 0, 0)
     End Sub
 
@@ -342,15 +340,12 @@ Partial Public Class FormContribuinte
 #Region "Captura de digital"
 
     Private Sub BtnBiometria_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnBiometria.Click
-        Dim vl_info As Integer
         If _Pessoa.Id = 0 Then
             MsgBox("Selecione um paciente")
             Exit Sub
         End If
-        vl_info = 0
 
-        Dim myProcess As Process
-        myProcess = Process.Start(Main.vsGlo_AppPath + "LeitorSolsalia.exe ", _Pessoa.Id & " " & Main._u.Login & " " & Main.vnGlo_ModoAtual)
+        Process.Start(Main.vsGlo_AppPath + "LeitorSolsalia.exe ", _Pessoa.Id & " " & Main._u.Login & " " & Main.vnGlo_ModoAtual)
 
     End Sub
 
@@ -376,13 +371,13 @@ Partial Public Class FormContribuinte
         If Not Main._PG.Conectar(True) Then
             Exit Sub
         End If
-        Dim xxx As NpgsqlDataReader
+        Dim drOutraMatricula As NpgsqlDataReader
         Dim vl As Long
-        xxx = Main._PG.DrQuery("SELECT id_pessoa,  to_ascii(nome,'LATIN1') as nome, matricula FROM pessoas WHERE nome='" & Replace(_Pessoa.Nome, "'", "''") & "' and dt_nascimento='" & Format(_Pessoa.DataNascimento, "yyyy/MM/dd ") & "' and id_pessoa <>" & _Pessoa.Id, True)
+        drOutraMatricula = Main._PG.DrQuery("SELECT id_pessoa,  to_ascii(nome,'LATIN1') as nome, matricula FROM pessoas WHERE nome='" & Replace(_Pessoa.Nome, "'", "''") & "' and dt_nascimento='" & Format(_Pessoa.DataNascimento, "yyyy/MM/dd ") & "' and id_pessoa <>" & _Pessoa.Id, True)
 
-        If xxx.HasRows Then
-            xxx.Read()
-            vl = _toolsSiFam.Enroll(1, xxx(0), _u.Login)
+        If drOutraMatricula.HasRows Then
+            drOutraMatricula.Read()
+            vl = _toolsSiFam.Enroll(1, drOutraMatricula(0), _u.Login)
         End If
         Main._PG.Desconectar()
 
@@ -401,10 +396,8 @@ Partial Public Class FormContribuinte
                 _s.Ocorrencias("erro", "294", "clsAtnedimento", "EnviarNotificacao", "Digital cadastrada com sucesso. ID = " & vl_info, True, True, True, False, _Pessoa.Id, "")
             End If
 
-            Dim vl_ds = New DataSet
             grdIdentifica.DataSource = Nothing
-            vl_ds = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & _Pessoa.Id & " order by id_digital desc ")
-            grdIdentifica.DataSource = vl_ds.Tables(0)
+            grdIdentifica.DataSource = Main._PG.DsQuery("SELECT id_digital as ID,login as Login, dt_alteracao as Data, hr_alteracao as Hora FROM digital WHERE id_pessoa= " & _Pessoa.Id & " order by id_digital desc ").Tables(0)
             grdIdentifica.Refresh()
             lblBiometrias.Text = "Biometrias existentes:" & grdIdentifica.Rows.Count
 
@@ -420,7 +413,7 @@ Partial Public Class FormContribuinte
 
     End Sub
 
-    Private Sub btnValidaSenhaConfirmacao_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidaSenhaConfirmacao.Click
+    Private Sub btnValidaSenhaConfirmacao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidaSenhaConfirmacao.Click
         If _Pessoa.Id = 0 Then
             MsgBox("Informe um Paciente")
             Exit Sub
@@ -450,13 +443,13 @@ Partial Public Class FormContribuinte
         Main._PG.Desconectar()
     End Sub
 
-    Private Sub cmRegistroSolsalia_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbRegistroSolsalia.SelectedIndexChanged
+    Private Sub CmbRegistroSolsalia_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmbRegistroSolsalia.SelectedIndexChanged
         If CmbRegistroSolsalia.SelectedIndex = 1 Then ' 1 = senha 0 = Biometria
             grpSenha.Enabled = True
             grpSenhaConfirmacao.Enabled = True
             GrpBiometria.Enabled = False
             lblSenha.Visible = True
-            BtnConsultaBiomatria.Enabled = False
+            BtnConsultaBiometria.Enabled = False
             BtnSalvarBiometria.Enabled = False
             lblSituacao.Visible = False
 
@@ -468,7 +461,7 @@ Partial Public Class FormContribuinte
             grpSenhaConfirmacao.Enabled = False
             GrpBiometria.Enabled = True
             lblSenha.Visible = False
-            BtnConsultaBiomatria.Enabled = True
+            BtnConsultaBiometria.Enabled = True
             BtnSalvarBiometria.Enabled = True
         End If
     End Sub
