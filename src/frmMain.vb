@@ -324,7 +324,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAtendimento.Click
+    Private Sub MnuAtendimento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAtendimento.Click
         ChamaAtendimento()
     End Sub
     Public Sub ChamaAtendimento()
@@ -360,7 +360,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuCadastro.Click
+    Private Sub MnuCadastro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuCadastro.Click
         ChamaCadastro()
     End Sub
     Public Sub ChamaCadastro()
