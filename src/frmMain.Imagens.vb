@@ -4,9 +4,6 @@ Imports System.Net
 Imports Microsoft.Web.WebView2.Core
 Imports Microsoft.Web.WebView2.WinForms
 Imports System.Management
-Imports Solsalia.clsMain.Daftar
-Imports Solsalia.clsMain
-Imports Solsalia.clsMain._DB
 Imports System.Security.Policy
 
 Imports System.Windows.Forms.DataVisualization
