@@ -95,7 +95,7 @@ Partial Public Class frmMain
 
         frmAtendimento.IdAutorizacaoRemota = 0
         Dim dataAutorizacao As Date
-        Dim vbIdAutorizacao As Long
+        Dim vnIdAutorizacao As Long
         Dim vsResposta As String = ""
 
         Dim dr As NpgsqlDataReader
@@ -105,13 +105,13 @@ Partial Public Class frmMain
             Exit Sub
         Else
 
-            vbIdAutorizacao = Val(InputBox("Informe o número da autorização : ", "Autorização Remota de Registro", ""))
+            vnIdAutorizacao = Val(InputBox("Informe o número da autorização : ", "Autorização Remota de Registro", ""))
 
-            If vbIdAutorizacao = 0 Then Exit Sub
+            If vnIdAutorizacao = 0 Then Exit Sub
 
             If _PG.Conectar(True) = False Then Exit Sub
 
-            drGeneric = _PG.DrQuery("select data, matricula, id_prestador, situacao, tipo, id_pessoa from atendimento_autorizacao where id_atendimento_autorizacao=" & vbIdAutorizacao, True)
+            drGeneric = _PG.DrQuery("select data, matricula, id_prestador, situacao, tipo, id_pessoa from atendimento_autorizacao where id_atendimento_autorizacao=" & vnIdAutorizacao, True)
 
             If drGeneric.HasRows = True Then
                 'Trata o resultado
@@ -160,7 +160,7 @@ Partial Public Class frmMain
 
                     frmAtendimento.CmbMatricula.Enabled = False
                     If vnGlo_ModoAtual > 0 Then
-                        frmAtendimento.IdAutorizacaoRemota = vbIdAutorizacao
+                        frmAtendimento.IdAutorizacaoRemota = vnIdAutorizacao
                         frmAtendimento.BtnGravar.Enabled = True
                         vsRetorno = "clique em GRAVAR Atendimento."
                         If frmAtendimento.cmbMedico.Items.Count > 1 Then vsRetorno = "Selecione o médico e " & vsRetorno
