@@ -650,7 +650,7 @@ Partial Public Class frmMain
                 Exit Sub
             End If
 
-            If ano_mes.ToString().Length <> 7 Then
+            If ano_mes.Length <> 7 Then
                 MsgBox("Informe o Período no padrão mm/aaaa!")
                 Exit Sub
             End If

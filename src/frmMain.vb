@@ -199,9 +199,9 @@ Partial Public Class frmMain
         vsJustificativa = InputBox("Informe uma justificativa para esses registros sem a identificação biométrica.")
         If Trim(vsJustificativa) = "" Then
             MsgBox("Obrigatório informar uma justificativa")
-        ElseIf vsJustificativa.ToString.Length < 10 Then
+        ElseIf vsJustificativa.Length < 10 Then
             MsgBox("A Justificativa precisa ter no mínimo 10 caracteres.")
-        ElseIf vsJustificativa.ToString.Length > 100 Then
+        ElseIf vsJustificativa.Length > 100 Then
             MsgBox("Informe no máximo 100 caracteres.")
         Else
             vbModoOFFLine = True
