@@ -230,7 +230,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        AbreEndereco("https://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(idGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
+        AbreEndereco("https://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(IdGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
     End Sub
 
     Private Sub BtnGoogleMaps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGoogleMaps.Click
