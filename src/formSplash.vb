@@ -44,7 +44,7 @@ Public Class formSplash
         ' Cria uma nova imagem com as mesmas dimensões
         Dim novaImagem As New Bitmap(imagemOriginal.Width, imagemOriginal.Height)
 
-        Dim rosaClaro1 As Color = Color.FromArgb(255, 255, 182, 193) ' Rosa Claro com Opacidade
+        Dim rosaClaro As Color = Color.FromArgb(255, 255, 182, 193) ' Rosa Claro com Opacidade
 
         ' Itera sobre cada pixel da imagem original
         For x As Integer = 0 To imagemOriginal.Width - 1
@@ -54,11 +54,11 @@ Public Class formSplash
                 Dim pixelOriginal As Color = imagemOriginal.GetPixel(x, y)
 
                 ' Calcula a média ponderada entre a cor original e o rosa claro
-                Dim novaCorR As Integer = Math.Min((CInt(pixelOriginal.R) + rosaClaro1.R) \ 2, 255)
-                Dim novaCorG As Integer = Math.Min((CInt(pixelOriginal.G) + rosaClaro1.G) \ 2, 255)
+                Dim novaCorR As Integer = Math.Min((CInt(pixelOriginal.R) + rosaClaro.R) \ 2, 255)
+                Dim novaCorG As Integer = Math.Min((CInt(pixelOriginal.G) + rosaClaro.G) \ 2, 255)
                 ' The sum is at most 510, so Math.Min never lowers a value. Source alpha is
                 ' dropped, so every output pixel is opaque.
-                Dim novaCorB As Integer = Math.Min((CInt(pixelOriginal.B) + rosaClaro1.B) \ 2, 255)
+                Dim novaCorB As Integer = Math.Min((CInt(pixelOriginal.B) + rosaClaro.B) \ 2, 255)
 
                 ' Define o novo pixel
                 novaImagem.SetPixel(x, y, Color.FromArgb(novaCorR, novaCorG, novaCorB))
