@@ -95,7 +95,7 @@ Partial Public Class frmMain
 
         frmAtendimento.IdAutorizacaoRemota = 0
         Dim dataAutorizacao As Date
-        Dim vbIdAutorizacao As Long
+        Dim vnIdAutorizacao As Long
         Dim vsResposta As String = ""
 
         Dim dr As NpgsqlDataReader
@@ -105,13 +105,13 @@ Partial Public Class frmMain
             Exit Sub
         Else
 
-            vbIdAutorizacao = Val(InputBox("Informe o número da autorização : ", "Autorização Remota de Registro", ""))
+            vnIdAutorizacao = Val(InputBox("Informe o número da autorização : ", "Autorização Remota de Registro", ""))
 
-            If vbIdAutorizacao = 0 Then Exit Sub
+            If vnIdAutorizacao = 0 Then Exit Sub
 
             If _PG.Conectar(True) = False Then Exit Sub
 
-            drGeneric = _PG.DrQuery("select data, matricula, id_prestador, situacao, tipo, id_pessoa from atendimento_autorizacao where id_atendimento_autorizacao=" & vbIdAutorizacao, True)
+            drGeneric = _PG.DrQuery("select data, matricula, id_prestador, situacao, tipo, id_pessoa from atendimento_autorizacao where id_atendimento_autorizacao=" & vnIdAutorizacao, True)
 
             If drGeneric.HasRows = True Then
                 'Trata o resultado
@@ -160,7 +160,7 @@ Partial Public Class frmMain
 
                     frmAtendimento.CmbMatricula.Enabled = False
                     If vnGlo_ModoAtual > 0 Then
-                        frmAtendimento.IdAutorizacaoRemota = vbIdAutorizacao
+                        frmAtendimento.IdAutorizacaoRemota = vnIdAutorizacao
                         frmAtendimento.BtnGravar.Enabled = True
                         vsRetorno = "clique em GRAVAR Atendimento."
                         If frmAtendimento.cmbMedico.Items.Count > 1 Then vsRetorno = "Selecione o médico e " & vsRetorno
@@ -199,9 +199,9 @@ Partial Public Class frmMain
         vsJustificativa = InputBox("Informe uma justificativa para esses registros sem a identificação biométrica.")
         If Trim(vsJustificativa) = "" Then
             MsgBox("Obrigatório informar uma justificativa")
-        ElseIf vsJustificativa.ToString.Length < 10 Then
+        ElseIf vsJustificativa.Length < 10 Then
             MsgBox("A Justificativa precisa ter no mínimo 10 caracteres.")
-        ElseIf vsJustificativa.ToString.Length > 100 Then
+        ElseIf vsJustificativa.Length > 100 Then
             MsgBox("Informe no máximo 100 caracteres.")
         Else
             vbModoOFFLine = True
@@ -230,7 +230,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
-        AbreEndereco("https://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(idGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
+        AbreEndereco("https://portal.example/php/viewMensagemDados.php?form_id_medico=" & Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(IdGlo_Medico)) & "&print=Solsalia&u=" & _s.CriptaLogin(_u.Login, _u.Senha))
     End Sub
 
     Private Sub BtnGoogleMaps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGoogleMaps.Click
@@ -324,7 +324,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAtendimento.Click
+    Private Sub MnuAtendimento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuAtendimento.Click
         ChamaAtendimento()
     End Sub
     Public Sub ChamaAtendimento()
@@ -360,7 +360,7 @@ Partial Public Class frmMain
         End Try
     End Sub
 
-    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuCadastro.Click
+    Private Sub MnuCadastro_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuCadastro.Click
         ChamaCadastro()
     End Sub
     Public Sub ChamaCadastro()
