@@ -71,7 +71,7 @@ Public Class ClsSessao
     '''   vbLogLocal    - grava a linha no log local em texto (quando _e.UsaLogLocalTXT); as
     '''                   rotinas em lote de frmMain passam False para não encher o arquivo.
     '''   vbLogRemoto   - grava na tabela ocorrencia (quando UsaLogRemoto); todos passam True
-    '''                   ("só a falha do auxiliar chega a este aviso", frmMain.3.vb).
+    '''                   ("só a falha do auxiliar chega a este aviso", frmMain.Imagens.vb).
     '''   vbRastreamento - grava também login e IP (quando UsaRastreamentoLog); as
     '''                   rotinas em lote passam False.
     '''   vbExibeMensagem - mostra a mensagem ao usuário; todos passam False, pois quem chama já

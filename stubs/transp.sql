@@ -1,6 +1,6 @@
 -- Substituto do banco do servidor da folha de pagamento (StrConection_NPG_Transp):
 -- o banco real não está disponível; um segundo banco local faz o papel dele,
--- só com a tabela de contracheques que a rotina "atualizaproventos" lê (frmMain.2.vb).
+-- só com a tabela de contracheques que a rotina "atualizaproventos" lê (frmMain.AjustesEspeciais.vb).
 -- Criar o banco antes:
 --   CREATE DATABASE solsalia_transp ENCODING 'LATIN1' LC_COLLATE 'C' LC_CTYPE 'C' TEMPLATE template0;
 
