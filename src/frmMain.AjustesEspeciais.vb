@@ -155,7 +155,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
 
             Dim docPessoa As Byte() = Nothing
-            Dim idokdocPessoa, idokfotoPessoa As Integer
+            Dim idokdocPessoa As Integer
             idokdocPessoa = 0
 
             Me.Cursor = Cursors.WaitCursor
@@ -261,7 +261,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
 
             Dim docPessoa As Byte() = Nothing
-            Dim idokdocPessoa, idokfotoPessoa As Integer
+            Dim idokfotoPessoa As Integer
             idokfotoPessoa = 0
 
             Me.Cursor = Cursors.WaitCursor
@@ -330,7 +330,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
 
             Dim docPessoa As Byte() = Nothing
-            Dim idokdocPessoa, idokfotoPessoa As Integer
+            Dim idokdocPessoa As Integer
             idokdocPessoa = 0
 
             Me.Cursor = Cursors.WaitCursor
@@ -433,7 +433,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
 
             Dim docPessoa As Byte() = Nothing
-            Dim idokdocPessoa, idokfotoPessoa As Integer
+            Dim idokdocPessoa As Integer
             idokdocPessoa = 0
 
             Me.Cursor = Cursors.WaitCursor
@@ -500,7 +500,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
 
             Dim docPessoa As Byte() = Nothing
-            Dim idokdocPessoa, idokfotoPessoa As Integer
+            Dim idokdocPessoa As Integer
             idokdocPessoa = 0
 
             Me.Cursor = Cursors.WaitCursor
@@ -582,7 +582,7 @@ Partial Public Class frmMain
             _PG.Execute("begin", True)
 
             Dim docPessoa As Byte() = Nothing
-            Dim idokdocPessoa, idokfotoPessoa As Integer
+            Dim idokdocPessoa As Integer
             idokdocPessoa = 0
 
             Me.Cursor = Cursors.WaitCursor
