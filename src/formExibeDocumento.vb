@@ -30,7 +30,7 @@ Public Class formExibeDocumento
                         Me.Width = Image.FromStream(ms).Width
                         Me.Height = Image.FromStream(ms).Height
                     Else
-                        Me.Width = Math.Min(Image.FromStream(ms).Width, Screen.PrimaryScreen.Bounds.Width - 20)
+                        Me.Width = Image.FromStream(ms).Width
                         Me.Height = Math.Min(Image.FromStream(ms).Height, Screen.PrimaryScreen.Bounds.Height - 20)
                     End If
                     ' Centred again for the new size.
